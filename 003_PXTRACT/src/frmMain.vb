@@ -9,8 +9,8 @@ Public Class frmMain
 
     Dim ConfigFileCopy As ConfigFileInfo            'Local copy of the config file information 
     ''' <summary>
-    ''' WorkingDirectory is set only by the folder browse button and by opening a control file.
-    ''' Before either of those it holds Nothing.
+    ''' WorkingDirectory is the last existing folder shown in the working directory box, or the
+    ''' folder of the control file opened.
     ''' </summary>
     Dim WorkingDirectory As String                  'Working directory
 
@@ -296,8 +296,6 @@ Public Class frmMain
             OpenFolder.Description = "Select a Current Working Directory:"
             If OpenFolder.ShowDialog() = DialogResult.OK Then
                 CurrentDirectory.Text = OpenFolder.SelectedPath
-                ' Choosing a folder here also sets WorkingDirectory. Typing a path into the box
-                ' does not.
                 WorkingDirectory = OpenFolder.SelectedPath
             End If
         Else
@@ -564,7 +562,7 @@ Public Class frmMain
         ' The grid serves both code lists. Its rows are written as state codes only for ICODE 1
         ' and as station codes only for ICODE 2.
         If ExtractAllStationsInStatesButton.Checked Then
-            For linest = 0 To StationsCodesList.Rows.Count - 1
+            For linest = 0 To StationsCodesList.Rows.Count - 2
                 ' Each code goes on its own line ending in !END!, because each line is read as a
                 ' separate subgroup.
                 AddLineTo(FullContent, "    ! IDSTATE = " & StationsCodesList.Item(0, linest).Value & "  !  !END!")
@@ -606,7 +604,7 @@ Public Class frmMain
         AddLineTo(FullContent, " ")
 
         If ExtractSpecifiedStationsButton.Checked Then
-            For linest = 0 To StationsCodesList.Rows.Count - 1
+            For linest = 0 To StationsCodesList.Rows.Count - 2
                 AddLineTo(FullContent, "    ! IDSTN = " & StationsCodesList.Item(0, linest).Value & "  !  !END!")
             Next
         End If
@@ -791,6 +789,7 @@ Public Class frmMain
                 ListOutputFile.Text = CurrentDirectory.Text & "\" & IO.Path.GetFileName(ListOutputFile.Text)
             End If
             ConfigFileCopy.WorkDir = CurrentDirectory.Text
+            WorkingDirectory = CurrentDirectory.Text
             ConfigFileCopy.Update()
         End If
 
@@ -1026,7 +1025,7 @@ Public Class frmMain
             ' fill them in order from RowIndex, so NSTA must come before those entries in the file
             ' and be at least as large as their count. With NSTA = 3 the grid holds 3 rows plus
             ' its empty new row, so Rows.Count is 4.
-            StationsCodesList.Rows.Add(CInt(VarVal))
+            If CInt(VarVal) > 0 Then StationsCodesList.Rows.Add(CInt(VarVal))
 
          Case "IDSTATE"
             ' CInt turns a code such as 04 into 4, and that value is what Save later writes back.

@@ -207,9 +207,9 @@ Public Class MainForm
         For i = 0 To CalpuffFilesTable.RowCount - 2
             j = 1
             While j < (SpeciesNumberBox.Text * 2)
-                ' In VB string comparison Nothing equals "", so rows just added with no values get
-                ' A = 1 and B = 0. B is only filled when A is empty.
-                If CalpuffFilesTable.Item(j, i).Value = "" Then
+                ' CStr(Nothing) is "", so rows just added with no values get A = 1 and B = 0, while
+                ' values read from a control file (Doubles) stay. B is only filled when A is empty.
+                If CStr(CalpuffFilesTable.Item(j, i).Value) = "" Then
                     CalpuffFilesTable.Item(j, i).Value = CStr(1.0)
                     CalpuffFilesTable.Item(j + 1, i).Value = CStr(0.0)
                 End If
@@ -549,7 +549,7 @@ Public Class MainForm
         CurrentLineIndex = 0
 
         ' Record number of Calpuff files
-        NumberValue = Trim(Split(ContentArray(CurrentLineIndex), "-")(0))
+        NumberValue = Trim(Split(ContentArray(CurrentLineIndex), " - ")(0))
         If Not IsNumeric(NumberValue) OrElse CInt(NumberValue) < 0 Then
             ' Not a number or negative
             MessageBox.Show("Unable to read the number of Calpuff files entered, value = " & NumberValue & ", please check the format", "CALSUM")
@@ -563,16 +563,16 @@ Public Class MainForm
         ' Record file names
         CurrentLineIndex = CurrentLineIndex + 1
         For i = 0 To CalpuffFilesTable.RowCount - 2
-            CalpuffFilesTable.Item(0, i).Value = Trim(Split(ContentArray(CurrentLineIndex + i), "-")(0))
+            CalpuffFilesTable.Item(0, i).Value = Trim(Split(ContentArray(CurrentLineIndex + i), " - ")(0))
         Next i
         CurrentLineIndex = CurrentLineIndex + CalpuffFilesTable.RowCount - 1
 
         ' Output file name
-        OutputFileBox.Text = Trim(Split(ContentArray(CurrentLineIndex), "-")(0))
+        OutputFileBox.Text = Trim(Split(ContentArray(CurrentLineIndex), " - ")(0))
         CurrentLineIndex = CurrentLineIndex + 1
 
         ' find compression flag for OUTPUT file (T, F)
-        NumberValue = Trim(Split(ContentArray(CurrentLineIndex), "-")(0))
+        NumberValue = Trim(Split(ContentArray(CurrentLineIndex), " - ")(0))
         If NumberValue <> "T" And NumberValue <> "F" Then
             MessageBox.Show("Compression file option value must be true (T) or false (F), value entered =" & NumberValue & ", please check the format", "CALSUM")
             Return False
@@ -586,7 +586,7 @@ Public Class MainForm
         CurrentLineIndex = CurrentLineIndex + 1
 
         ' Record the number of species 
-        NumberValue = Trim(Split(ContentArray(CurrentLineIndex), "-")(0))
+        NumberValue = Trim(Split(ContentArray(CurrentLineIndex), " - ")(0))
         If Not IsNumeric(NumberValue) OrElse CInt(NumberValue) < 0 Then
             ' Not a number or negative
             MessageBox.Show("Unable to read the number of species entered, value = " & NumberValue & ", please check the format", "CALSUM")
@@ -607,7 +607,7 @@ Public Class MainForm
 
         For i = 0 To CalpuffFilesTable.RowCount - 2
             ' Read for each file
-            NumberValue = Trim(Split(ContentArray(CurrentLineIndex + i), "-")(0))
+            NumberValue = Trim(Split(ContentArray(CurrentLineIndex + i), " - ")(0))
 
             splitpart = Split(NumberValue, " ")
             ' Test if the number of scaling factors in each file = number of species*2

@@ -250,7 +250,7 @@ Public Class frmSoundingOptions
 
     Private Sub TopPressureBox_keyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TopPressureBox.KeyDown
 
-        CheckIsKeyNumeric(e)
+        CheckIsKeyNumericInt(e)
 
     End Sub
 

@@ -163,10 +163,10 @@ Public Class frmSoundingSub
         End If
     End Sub
     Private Sub PressureLevelBox_keyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PressureLevelBox.KeyDown
-        CheckIsKeyNumeric(e)
+        CheckIsKeyNumericInt(e)
     End Sub
 
     Private Sub HeightBox_keyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles HeightBox.KeyDown
-        CheckIsKeyNumeric(e)
+        CheckIsKeyNumericInt(e)
     End Sub
 End Class

@@ -88,8 +88,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Picks a start folder for a file dialog. That is the text itself if it is a directory, else
-    ''' its parent folder if that exists, else WorkingDirectory. WorkingDirectory stays Nothing
-    ''' until a folder is browsed or a control file is opened. For example, "c:\work\ctgcomp.exe"
+    ''' its parent folder if that exists, else WorkingDirectory, the last existing folder shown in
+    ''' the working directory box or the opened control file's folder. For example, "c:\work\ctgcomp.exe"
     ''' gives "c:\work".
     ''' </summary>
     Public Function GuessBrowsingFolder(ByVal FileName As String) As String
@@ -524,7 +524,6 @@ Public Class frmMain
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim Answer As MsgBoxResult
         Dim Save As SaveFileDialog = New SaveFileDialog
-        Dim Ok As Boolean
 
         ' The user is asked only when the parameters were edited. A No answer closes without
         ' saving.
@@ -532,18 +531,16 @@ Public Class frmMain
             Answer = MsgBox("Do you want to save the changes before exiting?", vbYesNoCancel)
 
             If Answer = vbYes Then
-                If Ok Then
                     If ParametersCorrect() Then
                         ConfigFileCopy.WorkDir = WorkingDirectory
                         ConfigFileCopy.Replace("CTGCOMP_EXE", ExecutableFile.Text)
                         ConfigFileCopy.Replace("CTGCOMP_PARAM", ParameterFile.Text)
                         ConfigFileCopy.Update()
-                        If ConfigFileCopy.IsWriteOk Then MsgBox(ConfigFileCopy.ErrorMessage, vbExclamation)
+                        If Not ConfigFileCopy.IsWriteOk Then MsgBox(ConfigFileCopy.ErrorMessage, vbExclamation)
                         SaveControlFile(False)
                     Else ' the fields are incorrect
                         e.Cancel = True
                     End If
-                End If
 
 
             ElseIf Answer = vbCancel Then
@@ -616,6 +613,7 @@ Public Class frmMain
 
             End If
             ConfigFileCopy.WorkDir = CurrentDirectory.Text
+            WorkingDirectory = CurrentDirectory.Text
             ' The config file is rewritten on every change that lands on an existing folder, not
             ' only on save.
             ConfigFileCopy.Update()

@@ -112,7 +112,7 @@ Public Class frmPRTMETProc
     End Function
 
     Private Sub BeginCellxBox_keyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BeginCellxBox.KeyDown, BeginCellyBox.KeyDown, EndCellxBox.KeyDown, EndCellyBox.KeyDown
-        CheckIsKeyNumeric(e)
+        CheckIsKeyNumericInt(e)
     End Sub
 
     Private Function ParametersCorrect() As Boolean

@@ -8,7 +8,7 @@ Public Class MyDataGridView
      '   from any class
      ' More information on extending the existing classes can be obtained from MSDN under datagridview class Members
 
-     Function IsDuplicate(ByVal val As String, ByVal Table As DataGridView, ByVal Col As Integer) As Integer
+     Function IsDuplicate(ByVal val As String, ByVal Table As DataGridView, Optional ByVal Col As Integer = 0) As Integer
 
          'this function is to find out the if the value present in the table
 
@@ -137,7 +137,7 @@ Public Class MyDataGridView
 
          If shStationFile.ShowDialog = Windows.Forms.DialogResult.OK Then
              For index = 0 To shStationFile.FileNames.Length - 1
-                 If IsDuplicate(shStationFile.FileNames(index), Me, 1) = -1 Then
+                 If IsDuplicate(shStationFile.FileNames(index), Me, 0) = -1 Then
                      ' Every file is inserted at the same row, so the files end up in reverse
                      ' order. For example, A, B and C chosen for row 2 leave C in row 2, B in
                      ' row 3 and A in row 4.
@@ -289,8 +289,9 @@ Public Class MyDataGridView
          '   Here this function will return an output if the file is in the table already 
 
          Dim rowIndex As Integer
-         ' Duplicates are always looked up in column 1, whichever column is being edited.
-         rowIndex = IsDuplicate(e.FormattedValue, Me, 1)
+         ' Duplicates are always looked up in the file name column, whichever column is being
+         ' edited: column 1 where a file format list comes first, else column 0.
+         rowIndex = IsDuplicate(e.FormattedValue, Me, If(TypeOf Columns(0) Is DataGridViewComboBoxColumn, 1, 0))
          If Me.Item(e.ColumnIndex, e.RowIndex).IsInEditMode Then
              ' An empty value passes, and so does a value that only matches its own row. This
              ' lets a cell keep its existing file.

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text
 Imports System.Runtime.InteropServices
 
-Module Utils
+Public Module Utils
 
 #Region "STRUCTURES"
     Public Structure Time
@@ -161,7 +161,7 @@ Module Utils
                     sNum = sNum + sComp
                 Case "A" To "Z"
                     sNum = sNum + sComp
-                Case ","
+                Case ",", "*"
                     sNum = sNum + sComp
                 ' Characters not listed, such as a second "=" or ";", are dropped from the value.
                 Case Else
@@ -183,6 +183,24 @@ Module Utils
         End If
     End Function
 
+    Public Function ConvBool(ByVal b As Boolean) As String
+        'convert a Boolean into its control file value T or F
+        If b Then
+            Return "T"
+        Else
+            Return "F"
+        End If
+    End Function
+
+    Public Function ConvBoolToIntValue(ByVal b As Boolean) As String
+        'convert a Boolean into its control file value 1 or 0
+        If b Then
+            Return "1"
+        Else
+            Return "0"
+        End If
+    End Function
+
     Public Sub ConvSecIntoMinAndSec(ByVal MinutesAndSeconds As Integer, ByVal Minutes As Integer, ByVal Seconds As Integer)
         Minutes = MinutesAndSeconds \ 60
         If Minutes = 60 Then
@@ -193,7 +211,7 @@ Module Utils
     End Sub
 
     'public routines call to private routine
-    Private Function TwoDigitString(ByVal i As Integer) As String
+    Public Function TwoDigitString(ByVal i As Integer) As String
         'if integer is 9 or less, make a two-digit string with leading 0
         'otherwise,just return the integer as a string
         If i < 10 Then

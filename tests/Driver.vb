@@ -1,0 +1,153 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Linq
+
+''' <summary>
+''' Drives a program's form as a user would: clicks its own controls and answers the dialogs its
+''' handlers open (message boxes, About, file and folder dialogs) from a queue, on a timer that
+''' ticks inside the dialog's modal loop.
+''' </summary>
+Public Class Driver
+    Implements IDisposable
+
+    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+    ' A button caption ("Yes", "No", "OK", "Cancel") for a message box or form, or a path for a
+    ' file or folder dialog ("a|b" for several files).
+    Private ReadOnly Answers As New Queue(Of String)
+    Private ReadOnly Ticker As New Timer With {.Interval = 50}
+    Public ReadOnly Form As Form
+    ''' <summary>The text of every dialog answered, in order; "UNEXPECTED: ..." when none was queued.</summary>
+    Public ReadOnly Shown As New List(Of String)
+    ''' <summary>A working folder of its own (lower case: the programs lower-case their paths).</summary>
+    Public ReadOnly Dir As String
+
+    ''' <summary>
+    ''' Writes CALPRO.CFG beside the programs (WorkDir and the app's processor files in Dir; the
+    ''' editor is edit.sh in Dir, which writes the file it is given to edited.txt), then makes and
+    ''' shows the form.
+    ''' </summary>
+    Public Sub New(ByVal app As String, ByVal make As Func(Of Form))
+        Dir = Path.Combine(Path.GetTempPath(), "suite" & Guid.NewGuid.ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(Dir)
+        ' Mono's file dialogs start on the desktop folder when no initial folder is given.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+        File.WriteAllText(InDir(app.ToLower & ".exe"), "")
+        File.WriteAllText(InDir("params.txt"), "")
+        File.WriteAllText(InDir("edit.sh"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & InDir("edited.txt") & vbLf)
+        Process.Start("chmod", "+x " & InDir("edit.sh")).WaitForExit()
+        File.WriteAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CALPRO.CFG"), _
+            "WorkDir = " & Dir & vbCrLf & "Editor = edit, " & InDir("edit.sh") & vbCrLf & "GRID_PATHNAME = " & vbCrLf & _
+            app & "_EXE = " & InDir(app.ToLower & ".exe") & vbCrLf & app & "_PARAM = " & InDir("params.txt") & vbCrLf)
+        AddHandler Ticker.Tick, AddressOf AnswerDialog
+        Form = make()
+        Form.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Waits (up to 10 s) for a file that another process writes.</summary>
+    Public Shared Sub WaitFor(ByVal file As String)
+        Dim until As Date = Now.AddSeconds(10)
+        While Not IO.File.Exists(file) AndAlso Now < until
+            Threading.Thread.Sleep(50)
+        End While
+    End Sub
+
+    Public Function InDir(ByVal name As String) As String
+        Return Path.Combine(Dir, name)
+    End Function
+
+    ''' <summary>The form's control (or menu item, or field) of that name.</summary>
+    Public Function Ctl(Of T)(ByVal name As String) As T
+        Dim p As PropertyInfo = Form.GetType().GetProperty(name, Flags)
+        If p IsNot Nothing Then Return CType(p.GetValue(Form, Nothing), T)
+        Return CType(Form.GetType().GetField(name, Flags).GetValue(Form), T)
+    End Function
+
+    Public Function Text(ByVal name As String) As String
+        Return Ctl(Of Control)(name).Text
+    End Function
+
+    Public Sub SetText(ByVal name As String, ByVal value As String)
+        Ctl(Of Control)(name).Text = value
+    End Sub
+
+    ''' <summary>Clicks a button or menu item, answering the dialogs it opens with the answers given.</summary>
+    Public Sub Click(ByVal name As String, ByVal ParamArray answers() As String)
+        Dim item As Object = Ctl(Of Object)(name)
+        Act(Sub()
+                If TypeOf item Is ToolStripItem Then
+                    CType(item, ToolStripItem).PerformClick()
+                Else
+                    CType(item, Button).PerformClick()
+                End If
+            End Sub, answers)
+    End Sub
+
+    ''' <summary>Runs an action, answering the dialogs it opens; fails when an answer is left unused.</summary>
+    Public Sub Act(ByVal action As Action, ByVal ParamArray answers() As String)
+        For Each a As String In answers
+            Me.Answers.Enqueue(a)
+        Next
+        Ticker.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            Ticker.Stop()
+        End Try
+        Assert.Empty(Me.Answers)
+        Assert.DoesNotContain(Shown, Function(s) s.StartsWith("UNEXPECTED"))
+    End Sub
+
+    Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If dialog Is Nothing Then Return
+        Dim owner As FieldInfo = dialog.GetType().GetField("owner", Flags)
+        Dim answer As String = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        If owner IsNot Nothing AndAlso TypeOf owner.GetValue(dialog) Is CommonDialog Then
+            Dim common As CommonDialog = owner.GetValue(dialog)
+            Shown.Add(If(answer Is Nothing, "UNEXPECTED: ", "") & dialog.Text)
+            If answer Is Nothing OrElse answer = "Cancel" Then
+                dialog.DialogResult = DialogResult.Cancel
+            ElseIf TypeOf common Is FolderBrowserDialog Then
+                CType(common, FolderBrowserDialog).SelectedPath = answer
+                dialog.DialogResult = DialogResult.OK
+            Else
+                Dim names() As String = answer.Split("|"c)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(common), ComboBox).Text = _
+                    If(names.Length > 1, String.Join(" ", names.Select(Function(n) """" & n & """")), answer)
+                Later(dialog, CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(common), Button))
+            End If
+        Else
+            Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", Flags)
+            Dim said As String = If(message IsNot Nothing, CStr(message.GetValue(dialog)), dialog.Text & ": " & _
+                String.Join(" ", AllControls(dialog).OfType(Of Label).Select(Function(l) l.Text)))
+            Dim button As Button = AllControls(dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
+            If button Is Nothing Then
+                Shown.Add("UNEXPECTED: " & said)
+                dialog.Close()
+            Else
+                Shown.Add(said)
+                Later(dialog, button)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>Clicks after this tick returns, so that the timer can answer a dialog the click opens.</summary>
+    Private Shared Sub Later(ByVal dialog As Form, ByVal button As Button)
+        dialog.BeginInvoke(New MethodInvoker(AddressOf button.PerformClick))
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(AllControls(k)))
+    End Function
+
+    ''' <summary>Closes the form without its save prompt and removes the working folder.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Dispose()
+        If Not Form.IsDisposed Then
+            Act(Sub() Form.Dispose())
+        End If
+        Directory.Delete(Dir, True)
+    End Sub
+End Class
