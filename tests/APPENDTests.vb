@@ -21,14 +21,10 @@ Public Class APPENDTests
         Using d = Start()
             Dim work As String = d.InDir("work")
             Directory.CreateDirectory(work)
-            d.Click("BrowseWorkDirButton", work)
-            Assert.Equal(work, d.Text("WorkingDirBox"))
-            d.Click("BrowseExeButton", d.InDir("append.exe"))
-            Assert.Equal(d.InDir("append.exe"), d.Text("ExeFileBox"))
-            d.Click("BrowseParamButton", d.InDir("params.txt"))
-            Assert.Equal(d.InDir("params.txt"), d.Text("ParamFileBox"))
-            d.Click("BrowseOutButton", d.InDir("edit.sh"))
-            Assert.Equal(d.InDir("edit.sh"), d.Text("OutputFileBox"))
+            d.Browse("BrowseWorkDirButton", "WorkingDirBox", work)
+            d.Browse("BrowseExeButton", "ExeFileBox", d.InDir("append.exe"))
+            d.Browse("BrowseParamButton", "ParamFileBox", d.InDir("params.txt"))
+            d.Browse("BrowseOutButton", "OutputFileBox", d.InDir("edit.sh"))
         End Using
     End Sub
 
@@ -53,9 +49,7 @@ Public Class APPENDTests
             Assert.Equal(String.Join(vbCrLf, {"2 - File type (1=conc/flux files, 2=RH/visibility files)", _
                 "2 - Number of input data files", d.InDir("b.con"), "0, 24", d.InDir("a.con"), "24, 48", _
                 d.InDir("out.con"), "Joined", "", "", ""}), File.ReadAllText(d.InDir("append.inp")))
-            Dim batch As String = File.ReadAllText(d.InDir("run_APPEND.bat"))
-            Assert.Contains("cd """ & d.Dir & "\""", batch)
-            Assert.Contains("""" & d.InDir("append.exe") & """", batch)
+            d.RunBatch("run_APPEND.bat", "append.exe")
         End Using
     End Sub
 

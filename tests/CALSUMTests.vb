@@ -109,14 +109,10 @@ Public Class CALSUMTests
         Using d = Start()
             Dim work As String = d.InDir("work")
             Directory.CreateDirectory(work)
-            d.Click("BrowseWorkDirButon", work)
-            Assert.Equal(work, d.Text("WorkingDirBox"))
-            d.Click("BrowseExeButton", d.InDir("calsum.exe"))
-            Assert.Equal(d.InDir("calsum.exe"), d.Text("ExeFileBox"))
-            d.Click("BrowseParamButton", d.InDir("params.txt"))
-            Assert.Equal(d.InDir("params.txt"), d.Text("ParamFileBox"))
-            d.Click("BrowseOutButton", d.InDir("edit.sh"))
-            Assert.Equal(d.InDir("edit.sh"), d.Text("OutputFileBox"))
+            d.Browse("BrowseWorkDirButon", "WorkingDirBox", work)
+            d.Browse("BrowseExeButton", "ExeFileBox", d.InDir("calsum.exe"))
+            d.Browse("BrowseParamButton", "ParamFileBox", d.InDir("params.txt"))
+            d.Browse("BrowseOutButton", "OutputFileBox", d.InDir("edit.sh"))
         End Using
     End Sub
 
@@ -127,9 +123,7 @@ Public Class CALSUMTests
             ' The batch file is started last; there is no Windows shell here to run it.
             Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", d.InDir("mine.inp")))
             Assert.Equal(File.ReadAllText(d.InDir("mine.inp")), File.ReadAllText(d.InDir("CALSUM.INP")))
-            Dim batch As String = File.ReadAllText(d.InDir("run_calsum.bat"))
-            Assert.Contains("cd """ & d.Dir & "\""", batch)
-            Assert.Contains("""" & d.InDir("calsum.exe") & """", batch)
+            d.RunBatch("run_calsum.bat", "calsum.exe")
         End Using
     End Sub
 

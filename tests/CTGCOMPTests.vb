@@ -22,15 +22,11 @@ Public Class CTGCOMPTests
         Using d = Start()
             Dim work As String = d.InDir("work")
             Directory.CreateDirectory(work)
-            d.Click("BrowseFolder", work)
-            Assert.Equal(work, d.Text("CurrentDirectory"))
+            d.Browse("BrowseFolder", "CurrentDirectory", work)
             Assert.Equal(work & "\ctgcomp.lst", d.Text("ListOutputFile"))
-            d.Click("BrowseExe", d.InDir("ctgcomp.exe"))
-            Assert.Equal(d.InDir("ctgcomp.exe"), d.Text("ExecutableFile"))
-            d.Click("BrowsePmt", d.InDir("params.txt"))
-            Assert.Equal(d.InDir("params.txt"), d.Text("ParameterFile"))
-            d.Click("BrowseInp", d.InDir("edit.sh"))
-            Assert.Equal(d.InDir("edit.sh"), d.Text("DataInputFileBox"))
+            d.Browse("BrowseExe", "ExecutableFile", d.InDir("ctgcomp.exe"))
+            d.Browse("BrowsePmt", "ParameterFile", d.InDir("params.txt"))
+            d.Browse("BrowseInp", "DataInputFileBox", d.InDir("edit.sh"))
         End Using
     End Sub
 
@@ -98,18 +94,14 @@ Public Class CTGCOMPTests
             ' The batch file is started last; there is no Windows shell here to run it.
             Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", d.InDir("ctgcomp.inp")))
             Assert.True(File.Exists(d.InDir("ctgcomp.inp")))
-            Dim batch As String = File.ReadAllText(d.InDir("run_ctgcomp.bat"))
-            Assert.Contains("cd """ & d.Dir & "\""", batch)
-            Assert.Contains("""" & d.InDir("ctgcomp.exe") & """ " & d.InDir("ctgcomp.inp"), batch)
+            Assert.Contains(d.InDir("ctgcomp.exe") & """ " & d.InDir("ctgcomp.inp"), d.RunBatch("run_ctgcomp.bat", "ctgcomp.exe"))
         End Using
     End Sub
 
     <Fact>
     Public Sub ViewFileOpensTheChosenFileInTheEditor()
         Using d = Start()
-            d.Click("ViewFileToolStripMenuItem", d.InDir("params.txt"))
-            Driver.WaitFor(d.InDir("edited.txt"))
-            Assert.Equal(d.InDir("params.txt"), File.ReadAllText(d.InDir("edited.txt")).Trim())
+            d.ViewsInTheEditor("ViewFileToolStripMenuItem")
         End Using
     End Sub
 

@@ -83,6 +83,27 @@ Public Class Driver
             End Sub, answers)
     End Sub
 
+    ''' <summary>Clicks a Browse button, answering its dialog with the path, and checks that the box shows it.</summary>
+    Public Sub Browse(ByVal button As String, ByVal box As String, ByVal answer As String)
+        Click(button, answer)
+        Assert.Equal(answer, Text(box))
+    End Sub
+
+    ''' <summary>View/Edit File: the file chosen in its dialog goes to the editor of CALPRO.CFG (edit.sh).</summary>
+    Public Sub ViewsInTheEditor(ByVal menuItem As String)
+        Click(menuItem, InDir("params.txt"))
+        WaitFor(InDir("edited.txt"))
+        Assert.Equal(InDir("params.txt"), File.ReadAllText(InDir("edited.txt")).Trim())
+    End Sub
+
+    ''' <summary>The batch file that Run wrote in Dir: it changes to Dir and calls the processor named in CALPRO.CFG.</summary>
+    Public Function RunBatch(ByVal name As String, ByVal exe As String) As String
+        Dim batch As String = File.ReadAllText(InDir(name))
+        Assert.Contains("cd """ & Dir & "\""", batch)
+        Assert.Contains("""" & InDir(exe) & """", batch)
+        Return batch
+    End Function
+
     ''' <summary>Runs an action, answering the dialogs it opens; fails when an answer is left unused.</summary>
     Public Sub Act(ByVal action As Action, ByVal ParamArray answers() As String)
         For Each a As String In answers

@@ -23,15 +23,11 @@ Public Class PXTRACTTests
         Using d = Start()
             Dim work As String = d.InDir("work")
             Directory.CreateDirectory(work)
-            d.Click("BrowseFolder", work)
-            Assert.Equal(work, d.Text("CurrentDirectory"))
+            d.Browse("BrowseFolder", "CurrentDirectory", work)
             Assert.Equal(work & "\pxtract.lst", d.Text("ListOutputFile"))
-            d.Click("BrowseExe", d.InDir("pxtract.exe"))
-            Assert.Equal(d.InDir("pxtract.exe"), d.Text("ExecutableFile"))
-            d.Click("BrowsePmt", d.InDir("params.txt"))
-            Assert.Equal(d.InDir("params.txt"), d.Text("ParameterFile"))
-            d.Click("BrowseInp", d.InDir("edit.sh"))
-            Assert.Equal(d.InDir("edit.sh"), d.Text("DataOutputFileBox"))
+            d.Browse("BrowseExe", "ExecutableFile", d.InDir("pxtract.exe"))
+            d.Browse("BrowsePmt", "ParameterFile", d.InDir("params.txt"))
+            d.Browse("BrowseInp", "DataOutputFileBox", d.InDir("edit.sh"))
         End Using
     End Sub
 
@@ -112,18 +108,14 @@ Public Class PXTRACTTests
             ' The batch file is started last; there is no Windows shell here to run it.
             Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", d.InDir("pxtract.inp")))
             Assert.True(File.Exists(d.InDir("pxtract.inp")))
-            Dim batch As String = File.ReadAllText(d.InDir("run_pxtract.bat"))
-            Assert.Contains("cd """ & d.Dir & "\""", batch)
-            Assert.Contains("""" & d.InDir("pxtract.exe") & """ " & d.InDir("pxtract.inp"), batch)
+            Assert.Contains(d.InDir("pxtract.exe") & """ " & d.InDir("pxtract.inp"), d.RunBatch("run_pxtract.bat", "pxtract.exe"))
         End Using
     End Sub
 
     <Fact>
     Public Sub ViewFileOpensTheChosenFileInTheEditor()
         Using d = Start()
-            d.Click("ViewFileToolStripMenuItem", d.InDir("params.txt"))
-            Driver.WaitFor(d.InDir("edited.txt"))
-            Assert.Equal(d.InDir("params.txt"), File.ReadAllText(d.InDir("edited.txt")).Trim())
+            d.ViewsInTheEditor("ViewFileToolStripMenuItem")
         End Using
     End Sub
 
