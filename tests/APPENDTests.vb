@@ -3,7 +3,7 @@ Imports System.IO
 Public Class APPENDTests
 
     Private Shared Function Start() As Driver
-        Return New Driver("APPEND", Function() New APPEND.MainForm())
+        Return New Driver("APPEND", Function(d) New APPEND.MainForm())
     End Function
 
     <Fact>

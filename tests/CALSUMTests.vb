@@ -3,7 +3,7 @@ Imports System.IO
 Public Class CALSUMTests
 
     Private Shared Function Start() As Driver
-        Return New Driver("CALSUM", Function() New CALSUM.MainForm())
+        Return New Driver("CALSUM", Function(d) New CALSUM.MainForm())
     End Function
 
     ''' <summary>Sets the species number and puts the given (existing) CALPUFF files in the grid through Insert Files.</summary>

@@ -3,7 +3,7 @@ Imports System.IO
 Public Class CTGCOMPTests
 
     Private Shared Function Start() As Driver
-        Return New Driver("CTGCOMP", Function() New CTGCOMP.frmMain())
+        Return New Driver("CTGCOMP", Function(d) New CTGCOMP.frmMain())
     End Function
 
     <Fact>

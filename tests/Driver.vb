@@ -11,11 +11,13 @@ Public Class Driver
     Implements IDisposable
 
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-    ' A button caption ("Yes", "No", "OK", "Cancel") for a message box or form, or a path for a
-    ' file or folder dialog ("a|b" for several files).
-    Private ReadOnly Answers As New Queue(Of String)
+    ' A button caption ("Yes", "No", "OK", "Cancel") for a message box or form, a path for a file
+    ' or folder dialog ("a|b" for several files), or a Func(Of Form, String) that fills the form
+    ' shown and gives the caption of the button to press.
+    Private ReadOnly Answers As New Queue(Of Object)
     Private ReadOnly Ticker As New Timer With {.Interval = 50}
-    Public ReadOnly Form As Form
+    Public Form As Form
+    Private ReadOnly Make As Func(Of Driver, Form)
     ''' <summary>The text of every dialog answered, in order; "UNEXPECTED: ..." when none was queued.</summary>
     Public ReadOnly Shown As New List(Of String)
     ''' <summary>A working folder of its own (lower case: the programs lower-case their paths).</summary>
@@ -26,7 +28,7 @@ Public Class Driver
     ''' editor is edit.sh in Dir, which writes the file it is given to edited.txt), then makes and
     ''' shows the form.
     ''' </summary>
-    Public Sub New(ByVal app As String, ByVal make As Func(Of Form))
+    Public Sub New(ByVal app As String, ByVal make As Func(Of Driver, Form))
         Dir = Path.Combine(Path.GetTempPath(), "suite" & Guid.NewGuid.ToString("N").Substring(0, 8))
         Directory.CreateDirectory(Dir)
         ' Mono's file dialogs start on the desktop folder when no initial folder is given.
@@ -36,10 +38,17 @@ Public Class Driver
         File.WriteAllText(InDir("edit.sh"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & InDir("edited.txt") & vbLf)
         Process.Start("chmod", "+x " & InDir("edit.sh")).WaitForExit()
         File.WriteAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CALPRO.CFG"), _
-            "WorkDir = " & Dir & vbCrLf & "Editor = edit, " & InDir("edit.sh") & vbCrLf & "GRID_PATHNAME = " & vbCrLf & _
+            "WorkDir = " & Dir & vbCrLf & "Editor = edit, " & InDir("edit.sh") & vbCrLf & "GRID_PATHNAME = " & InDir("grid.cmn") & vbCrLf & _
             app & "_EXE = " & InDir(app.ToLower & ".exe") & vbCrLf & app & "_PARAM = " & InDir("params.txt") & vbCrLf)
         AddHandler Ticker.Tick, AddressOf AnswerDialog
-        Form = make()
+        Me.Make = make
+        Restart()
+    End Sub
+
+    ''' <summary>Makes and shows a new form (the one before is closed without its save prompt), as a new start of the program.</summary>
+    Public Sub Restart()
+        If Form IsNot Nothing Then Act(Sub() Form.Dispose())
+        Form = Make(Me)
         Form.Show()
         Application.DoEvents()
     End Sub
@@ -72,7 +81,7 @@ Public Class Driver
     End Sub
 
     ''' <summary>Clicks a button or menu item, answering the dialogs it opens with the answers given.</summary>
-    Public Sub Click(ByVal name As String, ByVal ParamArray answers() As String)
+    Public Sub Click(ByVal name As String, ByVal ParamArray answers() As Object)
         Dim item As Object = Ctl(Of Object)(name)
         Act(Sub()
                 If TypeOf item Is ToolStripItem Then
@@ -81,6 +90,11 @@ Public Class Driver
                     CType(item, Button).PerformClick()
                 End If
             End Sub, answers)
+    End Sub
+
+    ''' <summary>Raises a control's LostFocus, as leaving it does.</summary>
+    Public Sub LoseFocus(ByVal name As String)
+        GetType(Control).GetMethod("OnLostFocus", Flags).Invoke(Ctl(Of Control)(name), {EventArgs.Empty})
     End Sub
 
     ''' <summary>Clicks a Browse button, answering its dialog with the path, and checks that the box shows it.</summary>
@@ -105,8 +119,8 @@ Public Class Driver
     End Function
 
     ''' <summary>Runs an action, answering the dialogs it opens; fails when an answer is left unused.</summary>
-    Public Sub Act(ByVal action As Action, ByVal ParamArray answers() As String)
-        For Each a As String In answers
+    Public Sub Act(ByVal action As Action, ByVal ParamArray answers() As Object)
+        For Each a As Object In answers
             Me.Answers.Enqueue(a)
         Next
         Ticker.Start()
@@ -124,7 +138,8 @@ Public Class Driver
         Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If dialog Is Nothing Then Return
         Dim owner As FieldInfo = dialog.GetType().GetField("owner", Flags)
-        Dim answer As String = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        Dim answer As Object = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        If TypeOf answer Is Func(Of Form, String) Then answer = CType(answer, Func(Of Form, String))(dialog)
         If owner IsNot Nothing AndAlso TypeOf owner.GetValue(dialog) Is CommonDialog Then
             Dim common As CommonDialog = owner.GetValue(dialog)
             Shown.Add(If(answer Is Nothing, "UNEXPECTED: ", "") & dialog.Text)
@@ -134,7 +149,7 @@ Public Class Driver
                 CType(common, FolderBrowserDialog).SelectedPath = answer
                 dialog.DialogResult = DialogResult.OK
             Else
-                Dim names() As String = answer.Split("|"c)
+                Dim names() As String = CStr(answer).Split("|"c)
                 CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(common), ComboBox).Text = _
                     If(names.Length > 1, String.Join(" ", names.Select(Function(n) """" & n & """")), answer)
                 Later(dialog, CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(common), Button))

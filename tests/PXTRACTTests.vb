@@ -3,7 +3,7 @@ Imports System.IO
 Public Class PXTRACTTests
 
     Private Shared Function Start() As Driver
-        Return New Driver("PXTRACT", Function() New PXTRACT.frmMain())
+        Return New Driver("PXTRACT", Function(d) New PXTRACT.frmMain())
     End Function
 
     <Fact>

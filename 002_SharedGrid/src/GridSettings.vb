@@ -25,6 +25,7 @@ Public Class GridSettings
     Public TTMRLon0 As Double
     Public TTMFEast As Double
     Public TTMFNorth As Double
+    Public TTMTMSCALE As Double
     Public PSRlat0 As Double
     Public PSRLon0 As Double
     Public PSRLat1 As Double
@@ -201,15 +202,19 @@ Public Class GridSettings
                 Me.LCCRLat1 = Utils.ConvLatStringToDbl(VarVal)
             Case "LCCRLAT2"
                 Me.LCCRLat2 = Utils.ConvLatStringToDbl(VarVal)
-            Case "LCCFEast"
+            Case "LCCFEAST"
                 Me.LCCFEast = VarVal
-            Case "LCCFNorth"
+            Case "LCCFNORTH"
                 Me.LCCFNorth = VarVal
-            Case "TTMFEast"
+            Case "TTMFEAST"
                 Me.TTMFEast = VarVal
-            Case "LCCFEast"
-                Me.LCCFEast = VarVal
-            Case "TTMFNorth"
+            Case "TTMRLAT0"
+                Me.TTMRlat0 = Utils.ConvLatStringToDbl(VarVal)
+            Case "TTMRLON0"
+                Me.TTMRLon0 = Utils.ConvLonStringToDbl(VarVal)
+            Case "TTMTMSCALE"
+                Me.TTMTMSCALE = VarVal
+            Case "TTMFNORTH"
                 Me.TTMFNorth = VarVal
             Case "PSRLAT0"
                 Me.PSRlat0 = Utils.ConvLatStringToDbl(VarVal)
@@ -221,14 +226,14 @@ Public Class GridSettings
                 Me.EMRLat0 = Utils.ConvLatStringToDbl(VarVal)
             Case "EMRLON0"
                 Me.EMRLon0 = Utils.ConvLonStringToDbl(VarVal)
-            Case "LAZAFEast"
+            Case "LAZAFEAST"
                 Me.LAZAFEast = VarVal
-            Case "LAZAFNorth"
+            Case "LAZAFNORTH"
                 Me.LAZAFNorth = VarVal
             Case "LZRLAT0"
-                Me.LZRLat0 = Utils.ConvLatStringToDbl(VarVal)
+                Me.LAZARLat0 = Utils.ConvLatStringToDbl(VarVal)
             Case "LZRLON0"
-                Me.LZRLon0 = Utils.ConvLonStringToDbl(VarVal)
+                Me.LAZARLon0 = Utils.ConvLonStringToDbl(VarVal)
             Case "DATUM"
                 DatumCode = Trim(VarVal)
             Case "XREFKM", "XORIGKM"
@@ -337,9 +342,8 @@ Public Class GridSettings
             Case "LCC"
                 AddLineTo(sCalmetinp, "* IUTMZN =               *")
                 AddLineTo(sCalmetinp, "* LSOHEM =               *")
-                ' For LCC, signed degrees are written as a magnitude with a hemisphere letter. For
-                ' example, -33.5 becomes 33.5S and -97 becomes 97W. The other projections write
-                ' their numbers unsigned and without a letter.
+                ' Signed degrees are written as a magnitude with a hemisphere letter, as for every
+                ' projection. For example, -33.5 becomes 33.5S and -97 becomes 97W.
                 If Me.LCCRLat0 < 0 Then
                     AddLineTo(sCalmetinp, "! LCCRLAT0 = " & -Me.LCCRLat0 & "S    !")
                 Else
@@ -375,8 +379,8 @@ Public Class GridSettings
                 AddLineTo(sCalmetinp, "* PSRLAT1 =              *")
                 AddLineTo(sCalmetinp, "* EMRLAT0 =              *")
                 AddLineTo(sCalmetinp, "* EMRLON0 =              *")
-                AddLineTo(sCalmetinp, "! LAZAFEast =0.0     *")
-                AddLineTo(sCalmetinp, "! LAZAFNorth =0.0     *")
+                AddLineTo(sCalmetinp, "* LAZAFEast =0.0     *")
+                AddLineTo(sCalmetinp, "* LAZAFNorth =0.0     *")
                 AddLineTo(sCalmetinp, "* LZRLAT0 =              *")
                 AddLineTo(sCalmetinp, "* LZRLON0 =              *")
             Case "TTM"
@@ -388,10 +392,11 @@ Public Class GridSettings
                 AddLineTo(sCalmetinp, "* LCCRLAT2 =              *")
                 AddLineTo(sCalmetinp, "* LCCFEast =     *")
                 AddLineTo(sCalmetinp, "* LCCFNorth =     *")
-                AddLineTo(sCalmetinp, "! TTMRLAT0 = " & Me.TTMRlat0 & "   !")
-                AddLineTo(sCalmetinp, "! TTMRLON0 = " & Me.TTMRLon0 & "   !")
+                AddLineTo(sCalmetinp, "! TTMRLAT0 = " & Utils.ConvLatDblToString(Me.TTMRlat0) & "   !")
+                AddLineTo(sCalmetinp, "! TTMRLON0 = " & Utils.ConvLonDblToString(Me.TTMRLon0) & "   !")
                 AddLineTo(sCalmetinp, "! TTMFEast = " & Me.TTMFEast & "   !")
                 AddLineTo(sCalmetinp, "! TTMFNorth = " & Me.TTMFNorth & "   !")
+                AddLineTo(sCalmetinp, "! TTMTMSCALE = " & Me.TTMTMSCALE & "   !")
                 AddLineTo(sCalmetinp, "* PSRLAT0 =              *")
                 AddLineTo(sCalmetinp, "* PSRLON0 =              *")
                 AddLineTo(sCalmetinp, "* PSRLAT1 =              *")
@@ -414,9 +419,9 @@ Public Class GridSettings
                 AddLineTo(sCalmetinp, "* TTMRLON0 =              *")
                 AddLineTo(sCalmetinp, "* TTMFEast =     *")
                 AddLineTo(sCalmetinp, "* TTMFNorth =     *")
-                AddLineTo(sCalmetinp, "! PSRLAT0 =  " & Me.PSRlat0 & "  !")
-                AddLineTo(sCalmetinp, "! PSRLON0 =  " & Me.PSRLon0 & " !")
-                AddLineTo(sCalmetinp, "! PSRLAT1 =  " & Me.PSRLat1 & " !")
+                AddLineTo(sCalmetinp, "! PSRLAT0 =  " & Utils.ConvLatDblToString(Me.PSRlat0) & "  !")
+                AddLineTo(sCalmetinp, "! PSRLON0 =  " & Utils.ConvLonDblToString(Me.PSRLon0) & " !")
+                AddLineTo(sCalmetinp, "! PSRLAT1 =  " & Utils.ConvLatDblToString(Me.PSRLat1) & " !")
                 AddLineTo(sCalmetinp, "* EMRLAT0 =              *")
                 AddLineTo(sCalmetinp, "* EMRLON0 =              *")
                 AddLineTo(sCalmetinp, "* LAZAFEast =0.0     *")
@@ -439,8 +444,8 @@ Public Class GridSettings
                 AddLineTo(sCalmetinp, "* PSRLAT0 =              *")
                 AddLineTo(sCalmetinp, "* PSRLON0 =              *")
                 AddLineTo(sCalmetinp, "* PSRLAT1 =              *")
-                AddLineTo(sCalmetinp, "! EMRLAT0 = " & Me.EMRLat0 & "  !")
-                AddLineTo(sCalmetinp, "! EMRLON0 = " & Me.EMRLon0 & "  !")
+                AddLineTo(sCalmetinp, "! EMRLAT0 = " & Utils.ConvLatDblToString(Me.EMRLat0) & "  !")
+                AddLineTo(sCalmetinp, "! EMRLON0 = " & Utils.ConvLonDblToString(Me.EMRLon0) & "  !")
                 AddLineTo(sCalmetinp, "* LAZAFEast =0.0     *")
                 AddLineTo(sCalmetinp, "* LAZAFNorth =0.0     *")
                 AddLineTo(sCalmetinp, "* LZRLAT0 =              *")
@@ -465,8 +470,8 @@ Public Class GridSettings
                 AddLineTo(sCalmetinp, "* EMRLON0 =              *")
                 AddLineTo(sCalmetinp, "! LAZAFEast = " & Me.LAZAFEast & " !")
                 AddLineTo(sCalmetinp, "! LAZAFNorth = " & Me.LAZAFNorth & " !")
-                AddLineTo(sCalmetinp, "! LZRLAT0 = " & Me.LAZARLat0 & "  !")
-                AddLineTo(sCalmetinp, "! LZRLON0 = " & Me.LAZARLon0 & "  !")
+                AddLineTo(sCalmetinp, "! LZRLAT0 = " & Utils.ConvLatDblToString(Me.LAZARLat0) & "  !")
+                AddLineTo(sCalmetinp, "! LZRLON0 = " & Utils.ConvLonDblToString(Me.LAZARLon0) & "  !")
         End Select
         ' Numbers are joined into the text with the current culture's number format.
         AddLineTo(sCalmetinp, "! DATUM = " & Me.DatumCode & "   !")

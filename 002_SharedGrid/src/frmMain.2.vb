@@ -372,6 +372,7 @@ Partial Public Class frmMain
                 ' Yes saves only when the checks pass and something differs from Grid.
                 If ParametersCorrect() Then
                     If FormChanged() Then
+                        CopyParamsToGrid(Grid)
                         SaveCmnFile(False)
                     End If
                 End If

@@ -359,9 +359,9 @@ Partial Public Class frmMain
 
     Private Sub NzBox_lostfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles NzBox.LostFocus
         If IsNumeric(NzBox.Text) Then
-            ' ReDim without Preserve discards any face heights already entered. The array has Nz +
-            ' 1 entries (indices 0 to Nz). For example, 10 layers give 11 faces.
-            ReDim Grid.ZFaces(CType(NzBox.Text, Integer))
+            ' Face heights already entered are kept. The array has Nz + 1 entries (indices 0 to
+            ' Nz). For example, 10 layers give 11 faces.
+            ReDim Preserve Grid.ZFaces(CType(NzBox.Text, Integer))
         End If
     End Sub
 End Class

@@ -313,10 +313,10 @@ Public Class AppParamsInfo
                 End If
             Case "LPREV"
                 PrevTerDatFileUsed = ConvStringToBool(Trim(VarVal))
-            ' The flag is inverted into an index: LINTXY = T gives ElevMethod 0 and F gives 1.
-            ' Save maps it back the same way.
+            ' The flag becomes an index: LINTXY = F (peaks) gives ElevMethod 0 and T
+            ' (interpolation) gives 1, as the discrete points form shows them. Save maps it back.
             Case "LINTXY"
-                If ConvStringToBool(Trim(VarVal)) Then
+                If Not ConvStringToBool(Trim(VarVal)) Then
                     ElevMethod = 0
                 Else
                     ElevMethod = 1
@@ -777,8 +777,8 @@ Public Class AppParamsInfo
         AddLineTo(FileContent, "   ")
         AddLineTo(FileContent, "   Interpolate elevations for discrete points?")
         AddLineTo(FileContent, "   (Used only if LXY=T)")
-        ' ElevMethod 0 means interpolation, written as LINTXY = T.
-        If ElevMethod = 0 Then
+        ' ElevMethod 1 means interpolation, written as LINTXY = T.
+        If ElevMethod = 1 Then
             AddLineTo(FileContent, "   (LINTXY)                   Default: F      ! LINTXY = T !")
         Else
             AddLineTo(FileContent, "   (LINTXY)                   Default: F      ! LINTXY = F !")
@@ -988,6 +988,7 @@ Public Class AppParamsInfo
         End Select
         AddLineTo(FileContent, "         (FEAST)                    Default=0.0     ! FEAST  = " & Easting & " !")
         AddLineTo(FileContent, "         (FNORTH)                   Default=0.0     ! FNORTH = " & Northing & " !")
+        AddLineTo(FileContent, "         (TMSCALE)                  Default=1.0     ! TMSCALE = " & Grid.TTMTMSCALE & " !")
         AddLineTo(FileContent, " ")
         AddLineTo(FileContent, "         UTM zone (1 to 60)")
         AddLineTo(FileContent, "                 (Used only if PMAP=UTM)")

@@ -550,7 +550,6 @@ Public Class frmMain
 
             ' If the user wants to save the changes, save them if the form has been changed
             If select1 = MsgBoxResult.Yes Then
-                If IsFormChanged Then
                     If ParametersCorrect() Then
                         CopyParametersTo(AppParamsInfoCopy)
 
@@ -573,7 +572,6 @@ Public Class frmMain
                         ' Don't allow the form to be closed since the syntax in the control file should be corrected
                         e.Cancel = True
                     End If
-                End If
             ElseIf select1 = MsgBoxResult.Cancel Then
                 ' Don't allow the form to be closed
                 e.Cancel = True
