@@ -12,8 +12,8 @@ Public Class Driver
 
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
     ' A button caption ("Yes", "No", "OK", "Cancel") for a message box or form, a path for a file
-    ' or folder dialog ("a|b" for several files), or a Func(Of Form, String) that fills the form
-    ' shown and gives the caption of the button to press.
+    ' or folder dialog ("a|b" for several files), or a function of the form shown that fills it
+    ' and gives the caption of the button to press.
     Private ReadOnly Answers As New Queue(Of Object)
     Private ReadOnly Ticker As New Timer With {.Interval = 50}
     Public Form As Form
@@ -26,9 +26,9 @@ Public Class Driver
     ''' <summary>
     ''' Writes CALPRO.CFG beside the programs (WorkDir and the app's processor files in Dir; the
     ''' editor is edit.sh in Dir, which writes the file it is given to edited.txt), then makes and
-    ''' shows the form.
+    ''' shows the form. GRID_PATHNAME names the given grid file in Dir.
     ''' </summary>
-    Public Sub New(ByVal app As String, ByVal make As Func(Of Driver, Form))
+    Public Sub New(ByVal app As String, ByVal make As Func(Of Driver, Form), Optional ByVal grid As String = Nothing)
         Dir = Path.Combine(Path.GetTempPath(), "suite" & Guid.NewGuid.ToString("N").Substring(0, 8))
         Directory.CreateDirectory(Dir)
         ' Mono's file dialogs start on the desktop folder when no initial folder is given.
@@ -38,7 +38,7 @@ Public Class Driver
         File.WriteAllText(InDir("edit.sh"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & InDir("edited.txt") & vbLf)
         Process.Start("chmod", "+x " & InDir("edit.sh")).WaitForExit()
         File.WriteAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CALPRO.CFG"), _
-            "WorkDir = " & Dir & vbCrLf & "Editor = edit, " & InDir("edit.sh") & vbCrLf & "GRID_PATHNAME = " & InDir("grid.cmn") & vbCrLf & _
+            "WorkDir = " & Dir & vbCrLf & "Editor = edit, " & InDir("edit.sh") & vbCrLf & "GRID_PATHNAME = " & If(grid Is Nothing, "", InDir(grid)) & vbCrLf & _
             app & "_EXE = " & InDir(app.ToLower & ".exe") & vbCrLf & app & "_PARAM = " & InDir("params.txt") & vbCrLf)
         AddHandler Ticker.Tick, AddressOf AnswerDialog
         Me.Make = make
@@ -47,7 +47,7 @@ Public Class Driver
 
     ''' <summary>Makes and shows a new form (the one before is closed without its save prompt), as a new start of the program.</summary>
     Public Sub Restart()
-        If Form IsNot Nothing Then Act(Sub() Form.Dispose())
+        If Form IsNot Nothing Then Form.Dispose()
         Form = Make(Me)
         Form.Show()
         Application.DoEvents()
@@ -60,6 +60,18 @@ Public Class Driver
             Threading.Thread.Sleep(50)
         End While
     End Sub
+
+    ''' <summary>The program's default instance of a form (My.Forms), the one its start and its other forms use.</summary>
+    Public Shared Function DefaultForm(ByVal formType As Type) As Form
+        Dim forms As Object = formType.Assembly.GetType(formType.Namespace & ".My.MyProject") _
+            .GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing, Nothing)
+        Return CType(forms.GetType().GetProperty(formType.Name, Flags).GetValue(forms, Nothing), Form)
+    End Function
+
+    ''' <summary>The dialog's control of that name (found among all its controls).</summary>
+    Public Shared Function Find(Of T As Control)(ByVal dialog As Form, ByVal name As String) As T
+        Return CType(dialog.Controls.Find(name, True).Single(), T)
+    End Function
 
     Public Function InDir(ByVal name As String) As String
         Return Path.Combine(Dir, name)
@@ -139,7 +151,7 @@ Public Class Driver
         If dialog Is Nothing Then Return
         Dim owner As FieldInfo = dialog.GetType().GetField("owner", Flags)
         Dim answer As Object = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
-        If TypeOf answer Is Func(Of Form, String) Then answer = CType(answer, Func(Of Form, String))(dialog)
+        If TypeOf answer Is [Delegate] Then answer = CType(answer, [Delegate]).DynamicInvoke(dialog)
         If owner IsNot Nothing AndAlso TypeOf owner.GetValue(dialog) Is CommonDialog Then
             Dim common As CommonDialog = owner.GetValue(dialog)
             Shown.Add(If(answer Is Nothing, "UNEXPECTED: ", "") & dialog.Text)
@@ -158,10 +170,11 @@ Public Class Driver
             Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", Flags)
             Dim said As String = If(message IsNot Nothing, CStr(message.GetValue(dialog)), dialog.Text & ": " & _
                 String.Join(" ", AllControls(dialog).OfType(Of Label).Select(Function(l) l.Text)))
-            Dim button As Button = AllControls(dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
+            Dim button As Button = AllControls(dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = answer)
             If button Is Nothing Then
-                Shown.Add("UNEXPECTED: " & said)
-                dialog.Close()
+                Shown.Add("UNEXPECTED: " & said & " (answer: " & CStr(answer) & ")")
+                ' Disposed rather than closed: its closing handler could open another dialog.
+                dialog.BeginInvoke(New MethodInvoker(AddressOf dialog.Dispose))
             Else
                 Shown.Add(said)
                 Later(dialog, button)
@@ -181,9 +194,7 @@ Public Class Driver
     ''' <summary>Closes the form without its save prompt and removes the working folder.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
-        If Not Form.IsDisposed Then
-            Act(Sub() Form.Dispose())
-        End If
+        Form.Dispose()
         Directory.Delete(Dir, True)
     End Sub
 End Class

@@ -13,7 +13,7 @@ Public Class SharedGridTests
         Return New Driver("SharedGrid", Function(d)
                                             If grid IsNot Nothing Then File.WriteAllText(d.InDir("grid.cmn"), grid)
                                             Return New SharedGrid.frmMain()
-                                        End Function)
+                                        End Function, "grid.cmn")
     End Function
 
     ''' <summary>Closes the form as the user does, answering its save question with No.</summary>

@@ -275,14 +275,15 @@ Public Module Utils
         ' This call binds to the kernel32 declaration below, not to this wrapper, because its
         ' argument list matches (String, StringBuilder, Integer). The enum value serves as both
         ' the buffer capacity and the size passed in characters.
-        length = GetShortPathName(strPath, objStringBuilder, enumDirectoryPathLength)
+        ' A path of Nothing is passed as "": both give an empty result (Mono cannot marshal Nothing here).
+        length = GetShortPathName(strPath & "", objStringBuilder, enumDirectoryPathLength)
         Return objStringBuilder.ToString
     End Function
 
     Public Function GetLongPathName(ByVal strPath As String, Optional ByVal enumDirectoryPathLength As DirectoryPathLength = DirectoryPathLength.WindowsXP) As String
         Dim objStringBuilder As New StringBuilder(enumDirectoryPathLength)
         Dim length As Integer
-        length = GetLongPathName(strPath, objStringBuilder, enumDirectoryPathLength)
+        length = GetLongPathName(strPath & "", objStringBuilder, enumDirectoryPathLength)
         Return objStringBuilder.ToString
     End Function
 
