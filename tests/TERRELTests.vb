@@ -235,6 +235,26 @@ Public Class TERRELTests
     End Sub
 
     <Fact>
+    Public Sub InputSequentialEndsAtProcessingOptionsWithoutCoastOrPoints()
+        Using d = Start()
+            d.Click("SequentialToolStripMenuItem", TTMGrid("Next"), "Next", "Done", Closing, Closing, Closing)
+            Assert.Equal("Sequential Mode Completed", d.Text("SeqButton"))
+            Assert.StartsWith("Processing options:", d.Shown(2))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewAsksToSaveEditsThenStartsFromCalproCfg()
+        Using d = Start()
+            d.SetText("DataOutputFile", "out.dat")
+            d.Click("MenuNewFile", "No")
+            Assert.Contains("have been changed", d.Shown(0))
+            Assert.Equal("terrel.dat", d.Text("DataOutputFile"))
+            Assert.Equal("Untitled - TERREL", d.Form.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExitWithYesSavesTheEditsOfTheDialogs()
         Using d = Start()
             d.Click("MenuSaveFile", d.InDir("terrel.inp"))
