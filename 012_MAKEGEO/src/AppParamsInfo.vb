@@ -1358,18 +1358,15 @@ Partial Public Class AppParamsInfo
         Utils.AddLineTo(TextForFile, "                  ID         ID        (%)")
         Utils.AddLineTo(TextForFile, "               --------   --------   --------")
         Utils.AddLineTo(TextForFile, "               ")
-        ' XSPLIT lines are written only when SnowGridProcessed is set, and only for cells above
-        ' zero. The split category comes from column 0 of the row; the receiving category comes
-        ' from row j of InputLUList.
-        If SnowGridProcessed Then
-            For i = 0 To SplitLUList.GetUpperBound(0)
-                For j = 0 To SplitLUList.GetUpperBound(1)
-                    If CDbl(SplitLUList(i, j)) > 0 Then
-                        Utils.AddLineTo(TextForFile, "! XSPLIT =    " & SplitLUList(i, 0) & ",        " & InputLUList(j, 0) & ",       " & SplitLUList(i, j) & "  !  !END!")
-                    End If
-                Next
+        ' XSPLIT lines are written for the cells above zero, as NSPLIT counts them. The split
+        ' category comes from column 0 of the row; column j receives for row j - 1 of InputLUList.
+        For i = 0 To SplitLUList.GetUpperBound(0)
+            For j = 1 To SplitLUList.GetUpperBound(1)
+                If CDbl(SplitLUList(i, j)) > 0 Then
+                    Utils.AddLineTo(TextForFile, "! XSPLIT =    " & SplitLUList(i, 0) & ",        " & InputLUList(j - 1, 0) & ",       " & SplitLUList(i, j) & "  !  !END!")
+                End If
             Next
-        End If
+        Next
         Utils.AddLineTo(TextForFile, "   ")
         Utils.AddLineTo(TextForFile, "-------------")
         Utils.AddLineTo(TextForFile, "     a")

@@ -290,7 +290,7 @@ Public Class frmMain
         Dim Form As frmGridSettings
         Dim Sequential As Boolean
         Sequential = True
-        Form = New frmGridSettings(AppParamsInfoCopy, Sequential)
+        Form = New frmGridSettings(Me, AppParamsInfoCopy, Sequential)
         Form.GetParametersFrom(AppParamsInfoCopy)
         ShowForm(Form)
     End Sub
@@ -306,7 +306,7 @@ Public Class frmMain
     Private Sub GridSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSettingsToolStripMenuItem.Click
         Dim Form As frmGridSettings
         Dim Sequential As Boolean = False
-        Form = New frmGridSettings(AppParamsInfoCopy, Sequential)
+        Form = New frmGridSettings(Me, AppParamsInfoCopy, Sequential)
         Form.GetParametersFrom(AppParamsInfoCopy)
         ShowForm(Form)
     End Sub
@@ -402,13 +402,13 @@ Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Starts over from the defaults in CALPRO.CFG. The user is asked only when ParamsEdited is
-    ''' set. On Yes with invalid fields nothing is reset, and the form keeps its values.
+    ''' Starts over from the defaults in CALPRO.CFG. The user is asked only when the form changed
+    ''' or ParamsEdited is set. On Yes with invalid fields nothing is reset, and the form keeps its values.
     ''' </summary>
     Private Sub MenuNewFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuNewFile.Click
         Dim FormChangedStatus As Boolean
         FormChangedStatus = FormChanged()
-        If AppParamsInfoCopy.ParamsEdited Then
+        If FormChangedStatus Then
             Dim MessageResult As MsgBoxResult
             MessageResult = MsgBox("The parameters in the " & AppParamsInfoCopy.ControlFile & " control file have been changed, do you want to save it?", MsgBoxStyle.YesNoCancel, "Save control file")
             If MessageResult = MsgBoxResult.Yes Then
@@ -462,7 +462,7 @@ Public Class frmMain
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim FileSaver As New SaveFileDialog, FormChangedStatus As Boolean
         FormChangedStatus = FormChanged()
-        If AppParamsInfoCopy.ParamsEdited Then
+        If FormChangedStatus Then
             Dim MessageResult As MsgBoxResult
             MessageResult = MsgBox("Do you want to save the changes before exiting?", MsgBoxStyle.YesNoCancel)
             If MessageResult = MsgBoxResult.Yes Then
