@@ -133,8 +133,7 @@ Public Class AppParamsInfo
         SkipLevelforMissingWindDir = False
         SkipLevelforMissingWindSpeed = False
 
-        ' AssignVar accepts only 1 or 2 for JDAT. Until a value is read or set, Save writes this 0
-        ' as JDAT.
+        ' Until a format is read or chosen, Save writes this 0 as JDAT.
         SoundingFileFormat = 0
         ' Pressure and height values are kept as text and written into the control file exactly as
         ' stored.
@@ -150,6 +149,47 @@ Public Class AppParamsInfo
         ExtrapolateDataToSurface = False
 
     End Sub
+
+    ''' <summary>
+    ''' Loads a control file over the defaults of Initialise. The period's year, month and day come
+    ''' as separate keys and become the dates once the whole file is read. It returns False when a
+    ''' key cannot be assigned; after more than 3 lines that cannot be parsed the user may stop.
+    ''' </summary>
+    Public Function Read(ByVal FileName As String) As Boolean
+        Dim Lines() As String
+        Dim i As Integer
+        Dim ErrorCount As Integer = 0
+        Dim VarName As String = ""
+        Dim VarVal As String = ""
+
+        Lines = File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr))
+        i = 0
+        Do While i < Lines.Length
+            If ParseInpData(Lines, i, VarName, VarVal, ",") Then
+                ' A key with a blank value keeps its default; values come back without the blanks
+                ' around them.
+                If Len(Trim(VarVal)) <> 0 Then
+                    If Not AssignVar(VarName, Trim(VarVal)) Then Return False
+                End If
+            Else
+                ErrorCount += 1
+            End If
+            i += 1
+            If ErrorCount > 3 Then
+                If MsgBox("There have been more than 3 errors in the Input File " & FileName & ".  Input file may not be a CALMET control file.  Do wish to continue reading the file?", MsgBoxStyle.YesNo, AppName()) = MsgBoxResult.Yes Then
+                    ErrorCount = 0
+                Else
+                    Exit Do
+                End If
+            End If
+        Loop
+
+        ProcPeriodStartDate = ConvYearMonthDayIntoDate(ProcPeriodStartYear, ProcPeriodStartMonth, ProcPeriodStartDay)
+        ProcPeriodEndDate = ConvYearMonthDayIntoDate(ProcPeriodEndYear, ProcPeriodEndMonth, ProcPeriodEndDay)
+        JulianDayStart = ProcPeriodStartDate.DayOfYear
+        JulianDayEnd = ProcPeriodEndDate.DayOfYear
+        Return True
+    End Function
 
     ''' <summary>
     ''' New Date throws ArgumentOutOfRangeException for a combination that does not exist, such as
@@ -201,8 +241,7 @@ Public Class AppParamsInfo
             Case "LCFILES"
                 ConvertFileNameToLowerCase = ConvStringToBool(VarVal)
             Case "IBYR"
-                ' These year, month and day parts do not feed ProcPeriodStartDate or
-                ' ProcPeriodEndDate, which are what Save writes.
+                ' Read builds ProcPeriodStartDate and ProcPeriodEndDate from these parts.
                 ProcPeriodStartYear = VarVal
             Case "IBMO"
                 ProcPeriodStartMonth = VarVal
@@ -231,9 +270,10 @@ Public Class AppParamsInfo
                 DataOutputFile = VarVal
             Case "JDAT"
                 ' The value is checked before it is assigned, so a rejected value leaves the
-                ' previous format in place. CInt rounds, so "2.4" passes as 2.
+                ' previous format in place; 0 is the format not chosen yet. CInt rounds, so "2.4"
+                ' passes as 2.
                 If IsNumeric(VarVal) Then
-                    If (CInt(VarVal) <> 1) And (CInt(VarVal) <> 2) Then
+                    If (CInt(VarVal) <> 0) And (CInt(VarVal) <> 1) And (CInt(VarVal) <> 2) Then
                         Return False
                     End If
                     SoundingFileFormat = VarVal
@@ -378,8 +418,7 @@ Public Class AppParamsInfo
         AddLineTo(s, " ")
         AddLineTo(s, "--- Processing Period ---")
         AddLineTo(s, "")
-        ' Date parts come from ProcPeriodStartDate, not from the IBYR, IBMO and IBDY values that
-        ' AssignVar stores.
+        ' Date parts come from ProcPeriodStartDate, which Read builds from IBYR, IBMO and IBDY.
         AddLineTo(s, "     Starting date:   Year (IBYR) -- No default       ! IBYR  = " & ProcPeriodStartDate.Year & "  !")
         AddLineTo(s, "                     Month (IBMO) -- No default       ! IBMO  = " & ProcPeriodStartDate.Month & "  !")
         AddLineTo(s, "                       Day (IBDY) -- No default       ! IBDY  = " & ProcPeriodStartDate.Day & "  !")
@@ -485,3 +524,11 @@ Public Class AppParamsInfo
     End Sub
 
 End Class
+
+''' <summary>
+''' Index in AppParamsInfo.ErrorCheckerEnabled of the sounding specifications form's checker (0 is
+''' processing options', 2 the sounding repair form's).
+''' </summary>
+Public Enum ErrorCheck
+    sounding_physics = 1
+End Enum

@@ -279,7 +279,7 @@ Public Class frmMain
     Private Sub SoundingOptionsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles StationInfoToolStripMenuItem.Click
         Dim SO As frmSoundingOptions
         Dim Flag As Boolean
-        Dim SiteInfo As SiteDataClass = Nothing
+        Dim SiteInfo As frmProcOptions = Nothing
         Flag = False
         SO = New frmSoundingOptions(SiteInfo, AppParamsInfoCopy, Flag)
         SO.GetParametersFrom(AppParamsInfoCopy)
@@ -289,7 +289,7 @@ Public Class frmMain
     Private Sub SoundingSubstituteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SoundingSubstituteToolStripMenuItem.Click
         Dim SS As frmSoundingSub
         Dim Flag As Boolean
-        Dim SiteInfo As SiteDataClass = Nothing
+        Dim SiteInfo As frmSoundingOptions = Nothing
         Flag = False
         SS = New frmSoundingSub(SiteInfo, AppParamsInfoCopy, Flag)
         SS.GetParametersFrom(AppParamsInfoCopy)
@@ -469,7 +469,7 @@ Public Class frmMain
                         ConfigFileCopy.Replace("READ62_EXE", AppParamsInfoCopy.ExecutableFile)
                         ConfigFileCopy.Replace("READ62_PARAM", AppParamsInfoCopy.ParameterFile)
                         ConfigFileCopy.Update()
-                        If (ConfigFileCopy.IsWriteOk) Then
+                        If (Not ConfigFileCopy.IsWriteOk) Then
                             MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
                         End If
                         SaveControlFile()
@@ -550,7 +550,7 @@ Public Class frmMain
             Dim CurrentDisk As String
             ' ShortPath must end in a backslash, because the batch path below is built as
             ' ShortPath + AppBatName.
-            If ((Right(AppParamsInfoCopy.WorkingDirectory, 1) <> "\")) Then
+            If ((Strings.Right(AppParamsInfoCopy.WorkingDirectory, 1) <> "\")) Then
                 ShortPath = Utils.GetShortPathName(AppParamsInfoCopy.WorkingDirectory, Utils.DirectoryPathLength.WindowsXP) + "\"
             Else
                 ShortPath = Utils.GetShortPathName(AppParamsInfoCopy.WorkingDirectory, Utils.DirectoryPathLength.WindowsXP)
@@ -558,7 +558,7 @@ Public Class frmMain
             ' The first two characters of the short path form a drive switch such as "C:". The cd
             ' line alone does not change drive, so without this line the batch could stay on
             ' another drive.
-            CurrentDisk = Left(ShortPath, 2) + vbNewLine
+            CurrentDisk = Strings.Left(ShortPath, 2) + vbNewLine
             Dim Line1 As String
             Line1 = "cd " + ControlChars.Quote + ShortPath + ControlChars.Quote + vbNewLine
             AppBatString = CurrentDisk + Line1
@@ -592,7 +592,7 @@ Public Class frmMain
         ' Nothing is moved until the text names an existing directory, so partial paths typed in
         ' between leave the output boxes alone.
         If (Directory.Exists(CurrentDirectory.Text)) Then
-            If (Right(Trim(CurrentDirectory.Text), 1) = "\") Then
+            If (Strings.Right(Trim(CurrentDirectory.Text), 1) = "\") Then
                 ' Output files follow the new directory and keep their names. For example,
                 ' "D:\runs" with "C:\old\out.lst" gives "D:\runs\out.lst".
                 DataOutputFileBox.Text = CurrentDirectory.Text & Path.GetFileName(DataOutputFileBox.Text)

@@ -201,13 +201,14 @@ Public Module Utils
         End If
     End Function
 
-    Public Sub ConvSecIntoMinAndSec(ByVal MinutesAndSeconds As Integer, ByVal Minutes As Integer, ByVal Seconds As Integer)
+    Public Sub ConvSecIntoMinAndSec(ByVal MinutesAndSeconds As Integer, ByRef Seconds As Integer, ByRef Minutes As Integer)
+        'split the seconds of an hour into minutes and seconds (3600 gives 59 minutes 60 seconds)
         Minutes = MinutesAndSeconds \ 60
+        Seconds = MinutesAndSeconds Mod 60
         If Minutes = 60 Then
             Minutes = 59
             Seconds = 60
         End If
-        Seconds = MinutesAndSeconds Mod 60
     End Sub
 
     'public routines call to private routine
