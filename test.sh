@@ -5,7 +5,7 @@ cd "$(dirname "$0")"
 dotnet build suite.slnx -nologo -v q
 cd tests/bin/Debug/net48
 set +e
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
+MONO_IOMAP=all timeout 40m xvfb-run -a -s "-screen 0 1280x1024x24" mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
     Tests.dll -parallel none -noshadow -xml results.xml "$@"
 status=$?
 # The closing line: counts from the runner's results.

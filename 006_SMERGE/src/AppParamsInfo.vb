@@ -31,7 +31,7 @@ Public Class AppParamsInfo
     Private ProcPeriodStartYear, ProcPeriodStartMonth, ProcPeriodStartDay As Integer
     Private ProcPeriodEndYear, ProcPeriodEndMonth, ProcPeriodEndDay As Integer
     ''' <summary>
-    ''' Station file index used by AssignVar; Initialise does not reset it.
+    ''' Station file and previous station indexes used by AssignVar; Read starts them at 0.
     ''' </summary>
     Private IndexStationFileName, IndexPrevStationName As Integer ' Increased during PRE.INP for CALPRO.PRG
     Public MetricUnitsUsed As Boolean ' 'IHUSWO' true if data read from the source are in metric format
@@ -137,8 +137,49 @@ Public Class AppParamsInfo
         End If
         UpdateCALPROConfig = True
     End Function
-    Private Function AssignVar(ByVal VarName As String, ByVal VarVal As Object) As Boolean
+    ''' <summary>
+    ''' Loads a control file over the defaults of Initialise. The period's year, month and day come
+    ''' as separate keys and become the dates once the whole file is read. It returns False when a
+    ''' key cannot be assigned; after more than 3 lines that cannot be parsed the user may stop.
+    ''' </summary>
+    Public Function Read(ByVal FileName As String) As Boolean
+        Dim Lines() As String
         Dim i As Integer
+        Dim ErrorCount As Integer = 0
+        Dim VarName As String = ""
+        Dim VarVal As String = ""
+
+        IndexStationFileName = 0
+        IndexPrevStationName = 0
+        Lines = IO.File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr))
+        i = 0
+        Do While i < Lines.Length
+            If ParseInpData(Lines, i, VarName, VarVal, ",") Then
+                ' A key with a blank value keeps its default; values come back without the blanks
+                ' around them.
+                If Len(Trim(VarVal)) <> 0 Then
+                    If Not AssignVar(VarName, Trim(VarVal)) Then Return False
+                End If
+            Else
+                ErrorCount += 1
+            End If
+            i += 1
+            If ErrorCount > 3 Then
+                If MsgBox("There have been more than 3 errors in the Input File " & FileName & ".  Input file may not be a CALMET control file.  Do wish to continue reading the file?", MsgBoxStyle.YesNo, AppName()) = MsgBoxResult.Yes Then
+                    ErrorCount = 0
+                Else
+                    Exit Do
+                End If
+            End If
+        Loop
+
+        ProcPeriodStartDate = ConvYearMonthDayIntoDate(ProcPeriodStartYear, ProcPeriodStartMonth, ProcPeriodStartDay)
+        ProcPeriodEndDate = ConvYearMonthDayIntoDate(ProcPeriodEndYear, ProcPeriodEndMonth, ProcPeriodEndDay)
+        JulianDayStart = ProcPeriodStartDate.DayOfYear
+        JulianDayEnd = ProcPeriodEndDate.DayOfYear
+        Return True
+    End Function
+    Private Function AssignVar(ByVal VarName As String, ByVal VarVal As Object) As Boolean
         Select Case Trim(VarName)
             Case "PREVDAT"
                 PrevSurfDatName = Trim(VarVal)
@@ -249,10 +290,10 @@ Public Class AppParamsInfo
                 If StationsFileType > 3 Then StationsFileType = StationsFileType - 1
 
             Case "IBSTN"
-                For i = 0 To PrevStationsName.Length - 1
-                    PrevStationsName(i) = VarVal
-                    PrevStationsSelected(i) = True ' Default to TRUE
-                Next i
+                ' Each IBSTN fills the next previous station, in file order.
+                PrevStationsName(IndexPrevStationName) = VarVal
+                PrevStationsSelected(IndexPrevStationName) = True ' Default to TRUE
+                IndexPrevStationName += 1
 
             ' These keys are accepted and return True so the read goes on, but no value is stored
             ' here.

@@ -127,7 +127,9 @@ Public Class frmMain
            Trim(ParameterFile.Text) <> AppParamsInfoCopy.ParameterFile Or _
            Trim(ListOutputFile.Text) <> AppParamsInfoCopy.ListOutputFile Or _
            Trim(DataOutputFile.Text) <> AppParamsInfoCopy.DataOutputFile Or _
-           ConvertToUpperCaseButtonNo.Checked <> AppParamsInfoCopy.ConvertFileNameToLowerCase Then
+           ConvertToUpperCaseButtonNo.Checked <> AppParamsInfoCopy.ConvertFileNameToLowerCase Or _
+           (FileFormattedBox.SelectedIndex = 0) <> AppParamsInfoCopy.IsFileFormatted Or _
+           (FilePackedBox.SelectedIndex = 1) <> AppParamsInfoCopy.IsFilePacked Then
             AppParamsInfoCopy.ParamsEdited = True
             Return True
         Else
@@ -209,6 +211,8 @@ Public Class frmMain
         p.ParameterFile = GetLongPathName(Trim(ParameterFile.Text), DirectoryPathLength.WindowsXP)
         p.ListOutputFile = Trim(ListOutputFile.Text)
         p.DataOutputFile = Trim(DataOutputFile.Text)
+        p.IsFileFormatted = (FileFormattedBox.SelectedIndex = 0)
+        p.IsFilePacked = (FilePackedBox.SelectedIndex = 1)
 
         'If the case of the INP file must be reserved then the input data correspond
         'to the data from the GUI, else the file names are converted to upper case
@@ -531,7 +535,7 @@ Public Class frmMain
                         ConfigFileCopy.Replace("SMERGE_EXE", AppParamsInfoCopy.ExecutableFile)
                         ConfigFileCopy.Replace("SMERGE_PARAM", AppParamsInfoCopy.ParameterFile)
                         ConfigFileCopy.Update()
-                        If ConfigFileCopy.IsWriteOk Then MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
+                        If Not ConfigFileCopy.IsWriteOk Then MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
                         SaveControlFile()
                     Else
                         ' Setting e.Cancel keeps the form open when validation fails.

@@ -354,7 +354,7 @@ Public Class frmStations
 
     ''' <summary>
     ''' Fills StationList with the station lines of a SURF.DAT file of version 2.0 or 2.1. ReadOK is
-    ''' set False on a bad header or version, and parse errors are shown in a message box.
+    ''' set False on a bad header or version, or on a parse error, which is shown in a message box.
     ''' </summary>
     Private Sub ReadSurfDatFile(ByVal filename As String, ByRef ReadOK As Boolean, ByRef StationList() As String)
 
@@ -432,6 +432,7 @@ Public Class frmStations
 
         Catch exeption As Exception
             MessageBox.Show(exeption.Message, AppName())
+            ReadOK = False
         End Try
 
     End Sub

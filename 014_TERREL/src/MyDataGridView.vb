@@ -244,6 +244,18 @@ Public Class MyDataGridView
          End If
      End Sub
 
+     Sub ReplaceFileName(ByVal rowIndex As Integer)
+
+         '   Replaces the file name (column 0) of a row with the file chosen in the dialog, which
+         '   opens in the folder of the name it replaces
+
+         Dim shStationFile As New System.Windows.Forms.OpenFileDialog
+         shStationFile.InitialDirectory = System.IO.Path.GetDirectoryName(Me.Item(0, rowIndex).Value)
+         If shStationFile.ShowDialog = Windows.Forms.DialogResult.OK Then
+             Me.Item(0, rowIndex).Value = shStationFile.FileName
+         End If
+     End Sub
+
      Sub UpdateHeaderRowsIndex()
 
          '   This function is to re index the rows after modify tables 
@@ -305,7 +317,7 @@ Public Class MyDataGridView
 
  Public Structure StationInfo
      Dim FileName As String
-     Dim Number, TimeZone As String
+     Dim Number, TimeZone, Elevation As String
  End Structure
 
  Public Structure DatumInfo
