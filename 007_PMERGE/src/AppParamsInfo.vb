@@ -102,6 +102,7 @@ Public Class AppParamsInfo
         IsFileFormatted = True
         IsFilePacked = False
         TimeZoneIndex = -1
+        MaxHoursAccepted = "6"
         TextEditor = configFile.TxtEditor
         '-----------------------------
         ProcPeriodStartDate = Date.Now
@@ -154,8 +155,49 @@ Public Class AppParamsInfo
         UpdateCALPROConfig = result
     End Function
     '-----------------------------------------------------
+    ''' <summary>
+    ''' Loads a control file over the defaults of Initialise. The period's year, month and day come
+    ''' as separate keys and become the dates once the whole file is read. It returns False when a
+    ''' key cannot be assigned; after more than 3 lines that cannot be parsed the user may stop.
+    ''' </summary>
+    Public Function Read(ByVal FileName As String) As Boolean
+        Dim Lines() As String
+        Dim i As Integer
+        Dim ErrorCount As Integer = 0
+        Dim VarName As String = ""
+        Dim VarVal As String = ""
+
+        IndexStationFileName = 0
+        IndexPrevStationName = 0
+        Lines = File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr))
+        i = 0
+        Do While i < Lines.Length
+            If ParseInpData(Lines, i, VarName, VarVal, ",") Then
+                ' A key with a blank value keeps its default; values come back without the blanks
+                ' around them.
+                If Len(Trim(VarVal)) <> 0 Then
+                    If Not AssignVar(VarName, Trim(VarVal)) Then Return False
+                End If
+            Else
+                ErrorCount += 1
+            End If
+            i += 1
+            If ErrorCount > 3 Then
+                If MsgBox("There have been more than 3 errors in the Input File " & FileName & ".  Input file may not be a CALMET control file.  Do wish to continue reading the file?", MsgBoxStyle.YesNo, AppName()) = MsgBoxResult.Yes Then
+                    ErrorCount = 0
+                Else
+                    Exit Do
+                End If
+            End If
+        Loop
+
+        ProcPeriodStartDate = ConvYearMonthDayIntoDate(ProcPeriodStartYear, ProcPeriodStartMonth, ProcPeriodStartDay)
+        ProcPeriodEndDate = ConvYearMonthDayIntoDate(ProcPeriodEndYear, ProcPeriodEndMonth, ProcPeriodEndDay)
+        JulianDayStart = ProcPeriodStartDate.DayOfYear
+        JulianDayEnd = ProcPeriodEndDate.DayOfYear
+        Return True
+    End Function
     Private Function AssignVar(ByVal VarName As String, ByVal VarVal As Object) As Boolean
-        Dim X As Integer
         Select Case Trim(VarName)
             Case Is = "PREVDAT"
                 PrevDatName = Trim(VarVal)
@@ -248,11 +290,11 @@ Public Class AppParamsInfo
             Case Is = "JDAT" 'precip file format 'Note: IFORMA should appear before JDAT (in cal-pro code)
                 ' The stored type is zero-based: JDAT = 1 gives 0.
                 StationsFileType = CInt(VarVal) - 1
-            Case Is = "NBSTN"
-                For X = 0 To PrevStationsName.Length - 1
-                    PrevStationsName(X) = CStr(VarVal)
-                    PrevStationsSelected(X) = True
-                Next
+            Case Is = "IBSTN"
+                ' Each IBSTN fills the next previous station, in file order.
+                PrevStationsName(IndexPrevStationName) = CStr(VarVal)
+                PrevStationsSelected(IndexPrevStationName) = True
+                IndexPrevStationName += 1
                 '--------------------------------------------------------
             Case Is = "IHUSWO"
                 'var not been set in CALRUN.RUN
