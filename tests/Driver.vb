@@ -11,7 +11,7 @@ Public Class Driver
     Implements IDisposable
 
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-    ' A button caption ("Yes", "No", "OK", "Cancel") for a message box or form, a path for a file
+    ' A button caption ("Yes", "No", "OK", "Cancel") or name for a message box or form, a path for a file
     ' or folder dialog ("a|b" for several files), or a function of the form shown that fills it
     ' and gives the caption of the button to press.
     Private ReadOnly Answers As New Queue(Of Object)
@@ -170,7 +170,7 @@ Public Class Driver
             Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", Flags)
             Dim said As String = If(message IsNot Nothing, CStr(message.GetValue(dialog)), dialog.Text & ": " & _
                 String.Join(" ", AllControls(dialog).OfType(Of Label).Select(Function(l) l.Text)))
-            Dim button As Button = AllControls(dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = answer)
+            Dim button As Button = AllControls(dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Visible AndAlso (b.Text.Replace("&", "") = answer OrElse b.Name = answer))
             If button Is Nothing Then
                 Shown.Add("UNEXPECTED: " & said & " (answer: " & CStr(answer) & ")")
                 ' Disposed rather than closed: its closing handler could open another dialog.

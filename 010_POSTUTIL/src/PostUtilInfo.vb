@@ -260,14 +260,54 @@ Public Class PostUtilInfo
         End If
         Return True
     End Function
+
+    ''' <summary>
+    ''' Reads a control file in the layout Save writes: the three title lines, then every keyword
+    ''' through AssignPostUtilVar, from the defaults of Initialise (the executable, parameter file
+    ''' and editor are kept). Save writes the start hour plus one, so one hour is taken off, and
+    ''' the end is NPER hours after the start. Returns False when a value can't be used.
+    ''' </summary>
+    Public Function Read(ByVal FileName As String) As Boolean
+        Dim Lines() As String
+        Dim i As Integer
+        Dim VarName As String = ""
+        Dim VarVal As String = ""
+        Dim Exe As String = ExecutableFile, Param As String = ParameterFile, Editor As String = TextEditor
+        Dim StartTime As Date
+
+        Initialise(ConfigFileCopy)
+        ExecutableFile = Exe : ParameterFile = Param : TextEditor = Editor
+        MetType = 0 : IndexCount = 0 : IndexRelHumCount = 0 : IndexTempCount = 0 : IndexAirCount = 0
+        IndexCalpuffFilesCount = 0 : IndexInputSpeciesCount = 0 : IndexWrittenOutSpeciesCount = 0
+        IndexComputedSpeciesCount = 0 : IndexScaledFile = 0
+        Lines = File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr))
+        For i = 0 To 2
+            ProjectTitle(i) = Lines(i)
+        Next i
+        i = 3
+        Do While i < Lines.Length
+            ' Lines with no "!" keyword give an empty value; a blank value keeps its default.
+            If ParseInpData(Lines, i, VarName, VarVal, ",") AndAlso Len(Trim(VarVal)) <> 0 Then
+                If Not AssignPostUtilVar(VarName, Trim(VarVal)) Then Return False
+            End If
+            i += 1
+        Loop
+        StartTime = New Date(StartYear, StartMonth, StartDay).AddHours(ProcStartHour - 1)
+        ProcStartDate = StartTime.Date
+        ProcStartHour = StartTime.Hour
+        StartTime = StartTime.AddHours(ProcPeriodLength)
+        ProcEndDate = StartTime.Date
+        ProcEndHour = StartTime.Hour
+        Return True
+    End Function
 #End Region
 
 #Region "Private Methods"
     ''' <summary>
     ''' Stores one keyword and its value from a control file. Returns False after showing a message
     ''' when a value can't be used. Returns True otherwise, including for keywords that only show a
-    ''' notice. The private Index counters start at zero only in a new instance, and Initialise
-    ''' leaves them unchanged.
+    ''' notice. The private Index counters start at zero in a new instance and in Read, and
+    ''' Initialise leaves them unchanged.
     ''' </summary>
     Private Function AssignPostUtilVar(ByVal PostUtilVarName As String, ByVal PostUtilVarVal As Object) As Boolean
         Dim i As Integer
@@ -1124,13 +1164,15 @@ Public Class PostUtilInfo
         ElseIf Me.TotalNH3Selected = False Then
             ' Values are appended to Txt directly rather than through AddLineTo. Indexes 0 to 10
             ' are each followed by a comma, then index 11 closes the list. When month 0 holds -999
-            ' the values are left out.
+            ' the single default -999 is written in their place.
             Txt = Txt & "      ! BCKNH3 = "
             If Me.MonthlyGaseousNH3(0) <> -999 Then
                 For i = 0 To 10
                     Txt = Txt & Me.MonthlyGaseousNH3(i).ToString & ","
                 Next i
                 Txt = Txt & Me.MonthlyGaseousNH3(11).ToString & "  !"
+            Else
+                Txt = Txt & "-999  !"
             End If
         End If
         AddLineTo(Txt, " ")
@@ -1144,6 +1186,8 @@ Public Class PostUtilInfo
                     Txt = Txt & Me.MonthlyTotalNH3(i).ToString & ","
                 Next i
                 Txt = Txt & Me.MonthlyTotalNH3(11).ToString & "  !"
+            Else
+                Txt = Txt & "-999  !"
             End If
 
         End If

@@ -291,7 +291,7 @@ Public Class frmXtraOptionsPOSTUTIL
                 Return False
             End If
             For jm = 0 To 11
-                If MonthlyNH3Table.Item(jm, 0).Value < 0.0 Then
+                If MonthlyNH3Table.Rows(0).Visible AndAlso MonthlyNH3Table.Item(jm, 0).Value < 0.0 Then
                     MsgBox("NH3 concentrations must be non-negative", MsgBoxStyle.Exclamation)
                     Return False
                 End If
