@@ -88,7 +88,7 @@ Public Class PrtmetInfo
 
     ''' <summary>
     ''' Row cursor into SelectedLayers that keeps its value between calls to AssignPrtmetVar.
-    ''' Successive "X" rows therefore land in successive slots. Initialise does not reset it, and
+    ''' Successive "X" rows therefore land in successive slots. Read resets it, Initialise does not, and
     ''' the local of the same name in Save shadows it.
     ''' </summary>
     Private LayerInc As Integer
@@ -346,6 +346,33 @@ Public Class PrtmetInfo
     End Sub
 
     ''' <summary>
+    ''' Reads a control file in the layout Save writes, keyword by keyword through AssignPrtmetVar,
+    ''' onto the state that Initialise left. Returns False when a layer row can't be used.
+    ''' </summary>
+    Public Function Read(ByVal FileName As String) As Boolean
+        Dim Lines() As String
+        Dim i As Integer
+        Dim VarName As String = ""
+        Dim VarVal As String = ""
+
+        LayerInc = 0
+        Lines = IO.File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr))
+        i = 0
+        Do While i < Lines.Length
+            ' Lines with no "!" keyword give an empty value; a blank value keeps its default.
+            If ParseInpData(Lines, i, VarName, VarVal, ",") AndAlso Len(Trim(VarVal)) <> 0 Then
+                If Not AssignPrtmetVar(VarName, Trim(VarVal)) Then Return False
+            End If
+            i += 1
+        Loop
+        ProcPeriodStartDate = ConvYearMonthDayIntoDate(ProcPeriodStartYear, ProcPeriodStartMonth, ProcPeriodStartDay)
+        ProcPeriodEndDate = ConvYearMonthDayIntoDate(ProcPeriodEndYear, ProcPeriodEndMonth, ProcPeriodEndDay)
+        JulianDayStart = ProcPeriodStartDate.DayOfYear
+        JulianDayEnd = ProcPeriodEndDate.DayOfYear
+        Return True
+    End Function
+
+    ''' <summary>
     ''' The Date constructor throws ArgumentOutOfRangeException for impossible parts, e.g. month 0
     ''' or day 31 in February.
     ''' </summary>
@@ -417,7 +444,7 @@ Public Class PrtmetInfo
 
                 Me.ListOutputFile = Trim(CStr(PrtmetVarVal))
 
-            Case "LCFILES "
+            Case "LCFILES"
 
                 Me.ConvertFileNameToLowerCase = ConvStringToBool(CStr(PrtmetVarVal))
 
@@ -1002,13 +1029,13 @@ Public Class PrtmetInfo
         AddLineTo(prtmetFileContent, "                     Month (IBMO) -- No default       ! IBMO  = " & CStr(Me.ProcPeriodStartDate.Month) & "  !")
         AddLineTo(prtmetFileContent, "                       Day (IBDY) -- No default       ! IBDY  = " & CStr(Me.ProcPeriodStartDate.Day) & "  !")
         AddLineTo(prtmetFileContent, "                      Hour (IBHR) -- No default       ! IBHR  = " & CStr(Me.ProcPeriodStartTime.Hour) & "  !")
-        AddLineTo(prtmetFileContent, "                   Second (IBSEC) -- No default       ! IBSEC = " & CStr(Me.ProcPeriodStartTime.sec) & "  !")
+        AddLineTo(prtmetFileContent, "                   Second (IBSEC) -- No default       ! IBSEC = " & CStr(Me.ProcPeriodStartTime.Min * 60 + Me.ProcPeriodStartTime.sec) & "  !")
         AddLineTo(prtmetFileContent, "")
         AddLineTo(prtmetFileContent, "     Ending date:     Year (IEYR) -- No default       ! IEYR  = " & CStr(Me.ProcPeriodEndDate.Year) & "  !")
         AddLineTo(prtmetFileContent, "                     Month (IEMO) -- No default       ! IEMO  = " & CStr(Me.ProcPeriodEndDate.Month) & "  !")
         AddLineTo(prtmetFileContent, "                       Day (IEDY) -- No default       ! IEDY  = " & CStr(Me.ProcPeriodEndDate.Day) & "  !")
         AddLineTo(prtmetFileContent, "                      Hour (IEHR) -- No default       ! IEHR  = " & CStr(Me.ProcPeriodEndTime.Hour) & "  !")
-        AddLineTo(prtmetFileContent, "                   Second (IESEC) -- No default       ! IESEC = " & CStr(Me.ProcPeriodEndTime.sec) & "  !")
+        AddLineTo(prtmetFileContent, "                   Second (IESEC) -- No default       ! IESEC = " & CStr(Me.ProcPeriodEndTime.Min * 60 + Me.ProcPeriodEndTime.sec) & "  !")
         AddLineTo(prtmetFileContent, "")
         AddLineTo(prtmetFileContent, " ---------------")
         AddLineTo(prtmetFileContent, "     NOTE:  The date/time is in the base time zone of the CALMET run.")

@@ -46,6 +46,9 @@ Public Class frmMainPRTMET
             End If
             If PrtmetParamCopy.MetInfo.Read(CType(sender, TextBox).Text, MetFileFormat) Then
                 PrtmetParamCopy.MetFileImported = True
+                PrtmetParamCopy.NumberOfLayers = PrtmetParamCopy.MetInfo.NLayers
+                ' The stored met file, shown again after Open, keeps the period and cells read with it.
+                If CType(sender, TextBox).Text <> PrtmetParamCopy.MetFile Then
                 PrtmetParamCopy.ProcPeriodStartDate = PrtmetParamCopy.MetInfo.StartDateTime
                 PrtmetParamCopy.ProcPeriodEndDate = PrtmetParamCopy.MetInfo.EndDateTime
                 PrtmetParamCopy.ProcPeriodStartTime.CTime(PrtmetParamCopy.MetInfo.StartDateTime.Hour, PrtmetParamCopy.MetInfo.StartDateTime.Minute, PrtmetParamCopy.MetInfo.StartDateTime.Second)
@@ -54,11 +57,11 @@ Public Class frmMainPRTMET
                 ' December of a leap year gives 366.
                 PrtmetParamCopy.JulianDayStart = PrtmetParamCopy.ProcPeriodStartDate.DayOfYear
                 PrtmetParamCopy.JulianDayEnd = PrtmetParamCopy.ProcPeriodEndDate.DayOfYear
-                PrtmetParamCopy.NumberOfLayers = PrtmetParamCopy.MetInfo.NLayers
                 PrtmetParamCopy.MetGridBeginCell(0) = 0
                 PrtmetParamCopy.MetGridBeginCell(1) = 0
                 PrtmetParamCopy.MetGridEndCell(0) = 0
-                PrtmetParamCopy.MetGridEndCell(0) = 0
+                PrtmetParamCopy.MetGridEndCell(1) = 0
+                End If
                 ' Items(1) and Items(2) are the Input and Run menus, by the order given to
                 ' MenuMain.Items.AddRange. Reordering the top menu changes what these indices
                 ' enable. Both menus start disabled.

@@ -127,13 +127,13 @@ Public Class frmPRTMETProc
 
         Correct = True
 
-        If (CInt(BeginCellxBox.Text) < 0) Or (CInt(BeginCellyBox.Text) < 0) Or (CInt(EndCellxBox.Text) < 0) Or (CInt(EndCellyBox.Text) < 0) Then
-            MsgBox("Cell coordinnates i or j must be non negative", MsgBoxStyle.Exclamation)
+        If Not (IsNumeric(BeginCellxBox.Text)) Or Not (IsNumeric(BeginCellyBox.Text)) Or Not (IsNumeric(EndCellxBox.Text)) Or Not (IsNumeric(EndCellyBox.Text)) Then
+            MsgBox("Cell coordinnates i or j must be integer", MsgBoxStyle.Exclamation)
             Return False
         End If
 
-        If Not (IsNumeric(BeginCellxBox.Text)) Or Not (IsNumeric(BeginCellxBox.Text)) Or Not (IsNumeric(BeginCellxBox.Text)) Or Not (IsNumeric(BeginCellxBox.Text)) Then
-            MsgBox("Cell coordinnates i or j must be integer", MsgBoxStyle.Exclamation)
+        If (CInt(BeginCellxBox.Text) < 0) Or (CInt(BeginCellyBox.Text) < 0) Or (CInt(EndCellxBox.Text) < 0) Or (CInt(EndCellyBox.Text) < 0) Then
+            MsgBox("Cell coordinnates i or j must be non negative", MsgBoxStyle.Exclamation)
             Return False
         End If
 
