@@ -13,7 +13,7 @@ Public Class Driver
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
     ' A button caption ("Yes", "No", "OK", "Cancel") or name for a message box or form, a path for a file
     ' or folder dialog ("a|b" for several files), or a function of the form shown that fills it
-    ' and gives the caption of the button to press.
+    ' and gives the caption of the button to press (Nothing when it closed the form itself).
     Private ReadOnly Answers As New Queue(Of Object)
     Private ReadOnly Ticker As New Timer With {.Interval = 50}
     Public Form As Form
@@ -151,7 +151,8 @@ Public Class Driver
         If dialog Is Nothing Then Return
         Dim owner As FieldInfo = dialog.GetType().GetField("owner", Flags)
         Dim answer As Object = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
-        If TypeOf answer Is [Delegate] Then answer = CType(answer, [Delegate]).DynamicInvoke(dialog)
+        Dim acted As Boolean = TypeOf answer Is [Delegate]
+        If acted Then answer = CType(answer, [Delegate]).DynamicInvoke(dialog)
         If owner IsNot Nothing AndAlso TypeOf owner.GetValue(dialog) Is CommonDialog Then
             Dim common As CommonDialog = owner.GetValue(dialog)
             Shown.Add(If(answer Is Nothing, "UNEXPECTED: ", "") & dialog.Text)
@@ -170,6 +171,11 @@ Public Class Driver
             Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", Flags)
             Dim said As String = If(message IsNot Nothing, CStr(message.GetValue(dialog)), dialog.Text & ": " & _
                 String.Join(" ", AllControls(dialog).OfType(Of Label).Select(Function(l) l.Text)))
+            ' A function that closed the dialog itself gives back no caption.
+            If acted AndAlso answer Is Nothing Then
+                Shown.Add(said)
+                Return
+            End If
             Dim button As Button = AllControls(dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Visible AndAlso (b.Text.Replace("&", "") = answer OrElse b.Name = answer))
             If button Is Nothing Then
                 Shown.Add("UNEXPECTED: " & said & " (answer: " & CStr(answer) & ")")

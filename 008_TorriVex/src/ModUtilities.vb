@@ -1,6 +1,8 @@
 Module ModUtilities
 
     Public Declare Function GetTickCount Lib "kernel32" () As UInteger
+    ''' <summary>True once the main window is up, so the splash screen shown again by About opens no second one.</summary>
+    Public bLoaded As Boolean
 
     ''' <summary>
     ''' Busy-waits WaitTime milliseconds, pumping messages with DoEvents so clicks and repaints are

@@ -50,6 +50,7 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        bLoaded = True
         bInitial = True
         CurrentPath = "C:\"
 
@@ -60,7 +61,7 @@ Public Class frmMain
         bNewALVATRO_File1 = True
         bNewALVATRO_File2 = True
         PlotMultiALVATROFile()
-        ' Selecting by Text fires TextChanged, which replots. The sample files must list at least
+        ' Selecting by Text fires SelectedIndexChanged, which replots. The sample files must list at least
         ' two and three variables.
         cboXY1Variable.Text = cboXY1Variable.Items(1)
         cboYY2Variable.Text = cboYY2Variable.Items(2)
@@ -146,7 +147,7 @@ Public Class frmMain
         PlotMethod_Timeseries2 = Pesgo_ALVATROPlot.PePlot.MethodII
         lblXY1.Text = "  X:"
         lblYY2.Text = "  Y:"
-        ' Setting an index fires TextChanged, which already replots, so the explicit replot is
+        ' Setting an index fires SelectedIndexChanged, which already replots, so the explicit replot is
         ' needed only for an existing selection.
         If cboYY2Variable.SelectedIndex = -1 Then
             cboYY2Variable.SelectedIndex = 0
@@ -158,7 +159,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub cboYY2Variable_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboYY2Variable.TextChanged
+    Private Sub cboYY2Variable_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboYY2Variable.SelectedIndexChanged
         If cboYY2Variable.SelectedIndex <> -1 Then
             ' The index must be stored before the reread, since ProcessALVATRO reads only that column.
             iVarYY2_File2 = cboYY2Variable.SelectedIndex
@@ -167,7 +168,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub cboXY1Variable_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboXY1Variable.TextChanged
+    Private Sub cboXY1Variable_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboXY1Variable.SelectedIndexChanged
         If cboXY1Variable.SelectedIndex <> -1 Then
             If optTimeSeries.Checked = True Then
                 PlotMethod_Timeseries1 = Pesgo_ALVATROPlot.PePlot.Method

@@ -30,7 +30,7 @@ Public Class frmSplashScreen
 
     End Sub
 
-    Private Sub lblWebLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lblWebLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblWebLink.LinkClicked
 
         Call System.Diagnostics.Process.Start(Me.lblWebLink.Text)
 
