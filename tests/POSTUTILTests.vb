@@ -294,6 +294,24 @@ Public Class POSTUTILTests
     End Sub
 
     <Fact>
+    Public Sub BackgroundFileSavesAndOpensBack()
+        Using d = Start()
+            File.WriteAllText(d.InDir("bck.dat"), "")
+            ProcessAmmonia(d)
+            d.Click("XtraOptionsToolStripMenuItem", Function(f)
+                                                        Driver.Find(Of CheckBox)(f, "ErrorCheckerBox3").Checked = False
+                                                        Driver.Find(Of RadioButton)(f, "BackgroundandConcentratiofileButton").Checked = True
+                                                        Return "BrowseBackgroundFileButton"
+                                                    End Function, d.InDir("bck.dat"), "OK")
+            SaveAndOpenBack(d)
+            Assert.Equal(d.InDir("bck.dat"), d.Text("BackgroundFileLabel"))
+            Dim shown As New List(Of String)
+            d.Click("XtraOptionsToolStripMenuItem", Read(shown, "Cancel", "BackgroundandConcentratiofileButton", "BackgroundFileTextBox"))
+            Assert.Equal({"True", d.InDir("bck.dat").ToUpper}, shown)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExtraOptionsLeaveTheHiddenMonthlyValuesUncheckedForNoBackground()
         Using d = Start()
             File.WriteAllText(d.InDir("met.dat"), "")
