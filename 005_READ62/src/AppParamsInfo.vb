@@ -156,33 +156,7 @@ Public Class AppParamsInfo
     ''' key cannot be assigned; after more than 3 lines that cannot be parsed the user may stop.
     ''' </summary>
     Public Function Read(ByVal FileName As String) As Boolean
-        Dim Lines() As String
-        Dim i As Integer
-        Dim ErrorCount As Integer = 0
-        Dim VarName As String = ""
-        Dim VarVal As String = ""
-
-        Lines = File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr))
-        i = 0
-        Do While i < Lines.Length
-            If ParseInpData(Lines, i, VarName, VarVal, ",") Then
-                ' A key with a blank value keeps its default; values come back without the blanks
-                ' around them.
-                If Len(Trim(VarVal)) <> 0 Then
-                    If Not AssignVar(VarName, Trim(VarVal)) Then Return False
-                End If
-            Else
-                ErrorCount += 1
-            End If
-            i += 1
-            If ErrorCount > 3 Then
-                If MsgBox("There have been more than 3 errors in the Input File " & FileName & ".  Input file may not be a CALMET control file.  Do wish to continue reading the file?", MsgBoxStyle.YesNo, AppName()) = MsgBoxResult.Yes Then
-                    ErrorCount = 0
-                Else
-                    Exit Do
-                End If
-            End If
-        Loop
+        If Not ReadKeywords(File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr)), 0, FileName, AddressOf AssignVar, True) Then Return False
 
         ProcPeriodStartDate = ConvYearMonthDayIntoDate(ProcPeriodStartYear, ProcPeriodStartMonth, ProcPeriodStartDay)
         ProcPeriodEndDate = ConvYearMonthDayIntoDate(ProcPeriodEndYear, ProcPeriodEndMonth, ProcPeriodEndDay)

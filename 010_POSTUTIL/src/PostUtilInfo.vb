@@ -270,8 +270,6 @@ Public Class PostUtilInfo
     Public Function Read(ByVal FileName As String) As Boolean
         Dim Lines() As String
         Dim i As Integer
-        Dim VarName As String = ""
-        Dim VarVal As String = ""
         Dim Exe As String = ExecutableFile, Param As String = ParameterFile, Editor As String = TextEditor
         Dim StartTime As Date
 
@@ -284,14 +282,7 @@ Public Class PostUtilInfo
         For i = 0 To 2
             ProjectTitle(i) = Lines(i)
         Next i
-        i = 3
-        Do While i < Lines.Length
-            ' Lines with no "!" keyword give an empty value; a blank value keeps its default.
-            If ParseInpData(Lines, i, VarName, VarVal, ",") AndAlso Len(Trim(VarVal)) <> 0 Then
-                If Not AssignPostUtilVar(VarName, Trim(VarVal)) Then Return False
-            End If
-            i += 1
-        Loop
+        If Not ReadKeywords(Lines, 3, FileName, AddressOf AssignPostUtilVar, False) Then Return False
         StartTime = New Date(StartYear, StartMonth, StartDay).AddHours(ProcStartHour - 1)
         ProcStartDate = StartTime.Date
         ProcStartHour = StartTime.Hour

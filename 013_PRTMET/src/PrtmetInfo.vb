@@ -350,21 +350,8 @@ Public Class PrtmetInfo
     ''' onto the state that Initialise left. Returns False when a layer row can't be used.
     ''' </summary>
     Public Function Read(ByVal FileName As String) As Boolean
-        Dim Lines() As String
-        Dim i As Integer
-        Dim VarName As String = ""
-        Dim VarVal As String = ""
-
         LayerInc = 0
-        Lines = IO.File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr))
-        i = 0
-        Do While i < Lines.Length
-            ' Lines with no "!" keyword give an empty value; a blank value keeps its default.
-            If ParseInpData(Lines, i, VarName, VarVal, ",") AndAlso Len(Trim(VarVal)) <> 0 Then
-                If Not AssignPrtmetVar(VarName, Trim(VarVal)) Then Return False
-            End If
-            i += 1
-        Loop
+        If Not ReadKeywords(IO.File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr)), 0, FileName, AddressOf AssignPrtmetVar, False) Then Return False
         ProcPeriodStartDate = ConvYearMonthDayIntoDate(ProcPeriodStartYear, ProcPeriodStartMonth, ProcPeriodStartDay)
         ProcPeriodEndDate = ConvYearMonthDayIntoDate(ProcPeriodEndYear, ProcPeriodEndMonth, ProcPeriodEndDay)
         JulianDayStart = ProcPeriodStartDate.DayOfYear

@@ -171,6 +171,37 @@ Public Module Utils
         Return True
     End Function
 
+    ''' <summary>
+    ''' Reads the keywords of a control file's lines from FirstLine on, through ParseInpData, and
+    ''' hands each one whose value is not blank to Assign, trimmed (a blank value keeps its default).
+    ''' Returns False as soon as Assign does. With AskOnErrors, more than 3 lines that cannot be
+    ''' parsed ask whether to go on; No ends the reading.
+    ''' </summary>
+    Public Function ReadKeywords(ByVal Lines() As String, ByVal FirstLine As Integer, ByVal FileName As String, _
+                                 ByVal Assign As Func(Of String, String, Boolean), ByVal AskOnErrors As Boolean) As Boolean
+        Dim i As Integer = FirstLine
+        Dim ErrorCount As Integer = 0
+        Dim VarName As String = ""
+        Dim VarVal As String = ""
+
+        Do While i < Lines.Length
+            If ParseInpData(Lines, i, VarName, VarVal, ",") Then
+                If Len(Trim(VarVal)) <> 0 AndAlso Not Assign(VarName, Trim(VarVal)) Then Return False
+            Else
+                ErrorCount += 1
+            End If
+            i += 1
+            If AskOnErrors AndAlso ErrorCount > 3 Then
+                If MsgBox("There have been more than 3 errors in the Input File " & FileName & ".  Input file may not be a CALMET control file.  Do wish to continue reading the file?", MsgBoxStyle.YesNo, AppName()) = MsgBoxResult.Yes Then
+                    ErrorCount = 0
+                Else
+                    Exit Do
+                End If
+            End If
+        Loop
+        Return True
+    End Function
+
     Public Function ConvStringToBool(ByVal s As String) As Boolean
         ' Only "T" or "F" after trimming is accepted, and the test is case-sensitive. Anything
         ' else throws ApplicationException, so callers must catch it.
