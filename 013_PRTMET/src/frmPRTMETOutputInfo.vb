@@ -26,18 +26,6 @@ Public Class frmPRTMETOutputInfo
 
     End Sub
 
-    ''' <summary>
-    ''' The ten format boxes in the order of FormatsOf: not printed, exponential or decimal, that is
-    ''' TFormatLF Undef, Exp and Dec at indexes 0 to 2.
-    ''' </summary>
-    Private Function FormatBoxes() As ComboBox()
-        Return {LeafAreaIndexBox, LandUseBox, TerrainBox, RoughnessBox, PGStabilityBox, UStarBox, MoninObukhovBox, WStarBox, MixingHeightBox, PrecipRateBox}
-    End Function
-
-    Private Function FormatsOf(ByVal p As PrtmetInfo) As TOutputOption()
-        Return {p.LeafAreaIndex, p.LandUse, p.Terrain, p.Roughness, p.PGStability, p.UStar, p.MoninObukhov, p.WStar, p.MixingHeight, p.PrecipRate}
-    End Function
-
     Public Sub GetParametersFrom(ByVal p As PrtmetInfo)
         Dim i As Integer
 
@@ -48,8 +36,12 @@ Public Class frmPRTMETOutputInfo
         PrecipitationBox.Checked = p.Precipitation.LF
         NearestSurfStationBox.Checked = p.NearestSurfStation.LF
         File3DDatBox.Checked = p.File3DDat.LF
-        For i = 0 To FormatBoxes.Length - 1
-            FormatBoxes(i).SelectedIndex = FormatsOf(p)(i).FormatLF + 1
+        ' Each format box takes not printed, exponential or decimal, that is TFormatLF Undef, Exp and
+        ' Dec at indexes 0 to 2.
+        Dim Boxes() As ComboBox = {LeafAreaIndexBox, LandUseBox, TerrainBox, RoughnessBox, PGStabilityBox, UStarBox, MoninObukhovBox, WStarBox, MixingHeightBox, PrecipRateBox}
+        Dim Formats() As TOutputOption = {p.LeafAreaIndex, p.LandUse, p.Terrain, p.Roughness, p.PGStability, p.UStar, p.MoninObukhov, p.WStar, p.MixingHeight, p.PrecipRate}
+        For i = 0 To Boxes.Length - 1
+            Boxes(i).SelectedIndex = Formats(i).FormatLF + 1
         Next i
         WindSpeedDirOrUVBox.SelectedIndex = p.WindSpeedDirOrUV
 
