@@ -22,15 +22,6 @@ Public Class CTGPROCTests
         End If
     End Sub
 
-    ''' <summary>An answer that reads the given controls (text, or Checked for a radio button) and presses the button.</summary>
-    Private Shared Function Read(ByVal into As List(Of String), ByVal button As String, ByVal ParamArray names() As String) As Func(Of Form, String)
-        Return Function(f)
-                   into.AddRange(names.Select(Function(n) f.Controls.Find(n, True).Single()) _
-                       .Select(Function(c) If(TypeOf c Is RadioButton, CStr(CType(c, RadioButton).Checked), c.Text)))
-                   Return button
-               End Function
-    End Function
-
     <Fact>
     Public Sub StartShowsCalproCfgAndDefaults()
         Using d = Start()
@@ -92,7 +83,7 @@ Public Class CTGPROCTests
                                                       End Function, Closing)
             SaveAndOpenBack(d)
             Dim shown As New List(Of String)
-            d.Click("GridSettingsToolStripMenuItem", Read(shown, "Cancel", "DatumCodeBox", "LCCLat0Box", "LCCLon0Box", "LCCLon0EWBox", "NxBox"), Closing)
+            d.Click("GridSettingsToolStripMenuItem", Driver.Read(shown, "Cancel", "DatumCodeBox", "LCCLat0Box", "LCCLon0Box", "LCCLon0EWBox", "NxBox"), Closing)
             Assert.Equal({"NAR-C", "40", "97", "W", "25"}, shown)
         End Using
     End Sub
@@ -149,7 +140,7 @@ Public Class CTGPROCTests
                                                            End Function, Closing)
             SaveAndOpenBack(d)
             Dim shown As New List(Of String)
-            d.Click("ProcessingOptionsToolStripMenuItem", Read(shown, "Cancel", "YesButton", "PrevContFileBox", "USGS_CTGBox", "USGS_GlobalBox", _
+            d.Click("ProcessingOptionsToolStripMenuItem", Driver.Read(shown, "Cancel", "YesButton", "PrevContFileBox", "USGS_CTGBox", "USGS_GlobalBox", _
                                                                 "CreateCoordsPlotFileYes", "DataPercentageThresholdBox", "SnowGridYesButton"), Closing)
             Assert.Equal({"True", d.InDir("prev.dat").ToUpper, "2", "3", "True", "60", "True"}, shown.Select(Function(v, i) If(i = 1, v.ToUpper, v)))
         End Using
@@ -174,7 +165,7 @@ Public Class CTGPROCTests
                                                                 End Function, Closing)
             SaveAndOpenBack(d)
             Dim shown As New List(Of String)
-            d.Click("CoastProcessingOptionsToolStripMenuItem", Read(shown, "Cancel", "BLNDataButton", "BLNFileBox", "ReplaceLandUseYes", "FillMarineCellsYes", "MarineLandUseValueBox"), Closing)
+            d.Click("CoastProcessingOptionsToolStripMenuItem", Driver.Read(shown, "Cancel", "BLNDataButton", "BLNFileBox", "ReplaceLandUseYes", "FillMarineCellsYes", "MarineLandUseValueBox"), Closing)
             Assert.Equal({"True", d.InDir("coast.bln").ToUpper, "True", "False", "50"}, shown.Select(Function(v, i) If(i = 1, v.ToUpper, v)))
         End Using
     End Sub

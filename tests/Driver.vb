@@ -73,6 +73,26 @@ Public Class Driver
         Return CType(dialog.Controls.Find(name, True).Single(), T)
     End Function
 
+    ''' <summary>A grid column's values as text, joined by commas: file names without their folder, in lower case.</summary>
+    Public Shared Function Cells(ByVal table As DataGridView, ByVal col As Integer) As String
+        Return String.Join(",", table.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow) _
+            .Select(Function(r) Path.GetFileName(CStr(r.Cells(col).Value)).ToLower))
+    End Function
+
+    ''' <summary>
+    ''' An answer that reads the named controls of the dialog (Checked for a check box or radio
+    ''' button, Cells of column 0 for a grid, else the text) and presses the button.
+    ''' </summary>
+    Public Shared Function Read(ByVal into As List(Of String), ByVal button As String, ByVal ParamArray names() As String) As Func(Of Form, String)
+        Return Function(f)
+                   For Each c As Control In names.Select(Function(n) f.Controls.Find(n, True).Single())
+                       into.Add(If(TypeOf c Is CheckBox, CStr(CType(c, CheckBox).Checked), If(TypeOf c Is RadioButton, CStr(CType(c, RadioButton).Checked), _
+                                If(TypeOf c Is DataGridView, Cells(CType(c, DataGridView), 0), c.Text))))
+                   Next
+                   Return button
+               End Function
+    End Function
+
     Public Function InDir(ByVal name As String) As String
         Return Path.Combine(Dir, name)
     End Function

@@ -14,12 +14,6 @@ Public Class POSTUTILTests
         d.Click("MenuOpenFile", d.InDir("postutil.inp"))
     End Sub
 
-    ''' <summary>A cell's value as text, file names without their folder.</summary>
-    Private Shared Function Cells(ByVal table As DataGridView, ByVal col As Integer) As String
-        Return String.Join(",", table.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow) _
-            .Select(Function(r) Path.GetFileName(CStr(r.Cells(col).Value)).ToLower))
-    End Function
-
     ''' <summary>Inputs: title, period, two CALPUFF files (multi-select Browse) all scaled, outputs and options.</summary>
     Private Shared Function Inputs(ByVal d As Driver, ByVal button As String) As Object()
         Return {Function(f)
@@ -98,17 +92,6 @@ Public Class POSTUTILTests
         Next
     End Sub
 
-    ''' <summary>An answer that reads the named controls (text, Checked, a grid's column 0) and presses the button.</summary>
-    Private Shared Function Read(ByVal into As List(Of String), ByVal button As String, ByVal ParamArray names() As String) As Func(Of Form, String)
-        Return Function(f)
-                   For Each n In names
-                       Dim c As Control = f.Controls.Find(n, True).Single()
-                       into.Add(If(TypeOf c Is RadioButton, CStr(CType(c, RadioButton).Checked), If(TypeOf c Is DataGridView, Cells(c, 0), c.Text)))
-                   Next
-                   Return button
-               End Function
-    End Function
-
     <Fact>
     Public Sub StartShowsTheSummaryFromCalproCfg()
         Using d = Start()
@@ -136,7 +119,7 @@ Public Class POSTUTILTests
                 Assert.Equal({"2009", "1", "2", "5", "50", "SO2, NO3", "SUM", "SO2, SUM", d.InDir("out.dat")}, _
                     {"StartYearLabel", "StartMonthLabel", "StartDayLabel", "StartHourLabel", "PeriodLengthLabel", "SpeciesProcessedLabel", "SpeciesComputedLabel", "SpeciesWrittenOutLabel", "DataFileLabel"}.Select(Function(n) d.Text(n)))
                 Dim shown As New List(Of String)
-                d.Click("IinputsToolStripMenuItem", Read(shown, "Cancel", "ProjectTitleBox", "StartDateBox", "StartHourBox", "EndDateBox", "EndHourBox", "PeriodLengthBox", "CalpuffFilesTable", _
+                d.Click("IinputsToolStripMenuItem", Driver.Read(shown, "Cancel", "ProjectTitleBox", "StartDateBox", "StartHourBox", "EndDateBox", "EndHourBox", "PeriodLengthBox", "CalpuffFilesTable", _
                     "YesLowerCaseButton", "YesStopRunIfDuplicatesButton", "YesAmoniaProcessButton", "cboGasPartPhaseModel", "ModelLayerBox", "SelectButton"))
                 Assert.Equal({"Run one" & vbCrLf & "second line" & vbCrLf & "third line", "02 January 2009", "5", "04 January 2009", "7", "50", "b.con,a.con", _
                     "True", "True", "True", "ISORROPIA", "2", "Ignore All"}, shown)
@@ -145,7 +128,7 @@ Public Class POSTUTILTests
                 d.Click("SpeciesInfoToolStripMenuItem", Function(f)
                                                              For Each n In {"SpeciesToBeProcessedTable", "SpeciesToBeWrittenOutTable", "SpeciesToBecomputedTable", "FileToBeScaledTable"}
                                                                  Dim t = Driver.Find(Of DataGridView)(f, n)
-                                                                 grids.AddRange(Enumerable.Range(0, t.ColumnCount).Select(Function(c) Cells(t, c)))
+                                                                 grids.AddRange(Enumerable.Range(0, t.ColumnCount).Select(Function(c) Driver.Cells(t, c)))
                                                              Next
                                                              Return "Cancel"
                                                          End Function)
@@ -154,7 +137,7 @@ Public Class POSTUTILTests
                 d.Click("XtraOptionsToolStripMenuItem", Function(f)
                                                              Dim monthly = Driver.Find(Of DataGridView)(f, "MonthlyNH3Table")
                                                              shown.AddRange(Enumerable.Range(0, 12).Select(Function(m) CStr(monthly(m, 0).Value)))
-                                                             Return Read(shown, "Cancel", "CalmetFilesTable", "OneSourceGroupButton", "MonthlyaveragedAndFileConcentrationButton", "TNH3Button")(f)
+                                                             Return Driver.Read(shown, "Cancel", "CalmetFilesTable", "OneSourceGroupButton", "MonthlyaveragedAndFileConcentrationButton", "TNH3Button")(f)
                                                          End Function)
                 Assert.Equal(Enumerable.Range(1, 12).Select(Function(m) CStr(m)).Concat({"met.dat", "True", "True", "True"}), shown)
             Next
@@ -260,12 +243,12 @@ Public Class POSTUTILTests
                                                                                         Driver.Find(Of TextBox)(f, "Met1dFileTexBox").Text = ""
                                                                                         Return "Browse2dMetfilesButton"
                                                                                     End Function
-            d.Click("XtraOptionsToolStripMenuItem", Read(shown, "Cancel", "Met1dFileTexBox"))
+            d.Click("XtraOptionsToolStripMenuItem", Driver.Read(shown, "Cancel", "Met1dFileTexBox"))
             d.Click("XtraOptionsToolStripMenuItem", Browse2d(0), d.InDir("rh.dat"), Browse2d(1), d.InDir("t.dat"), Browse2d(2), d.InDir("rho.dat"), "OK")
             SaveAndOpenBack(d)
             d.Click("XtraOptionsToolStripMenuItem", Function(f)
                                                         Dim t = Driver.Find(Of DataGridView)(f, "Met2dFilesTable")
-                                                        shown.AddRange(Enumerable.Range(0, 3).Select(Function(c) Cells(t, c)))
+                                                        shown.AddRange(Enumerable.Range(0, 3).Select(Function(c) Driver.Cells(t, c)))
                                                         Return "Cancel"
                                                     End Function)
             Assert.Equal({d.InDir("met1d.dat").ToUpper, "rh.dat", "t.dat", "rho.dat"}, shown)
@@ -287,7 +270,7 @@ Public Class POSTUTILTests
             Dim shown As New List(Of String)
             d.Click("XtraOptionsToolStripMenuItem", Function(f)
                                                         shown.Add(CStr(Driver.Find(Of DataGridView)(f, "MonthlyNH3Table")(11, 0).Value))
-                                                        Return Read(shown, "Cancel", "MonthlyAverageConcentrationAloneButton", "NH3Button")(f)
+                                                        Return Driver.Read(shown, "Cancel", "MonthlyAverageConcentrationAloneButton", "NH3Button")(f)
                                                     End Function)
             Assert.Equal({"-999", "True", "True"}, shown)
         End Using
@@ -306,7 +289,7 @@ Public Class POSTUTILTests
             SaveAndOpenBack(d)
             Assert.Equal(d.InDir("bck.dat"), d.Text("BackgroundFileLabel"))
             Dim shown As New List(Of String)
-            d.Click("XtraOptionsToolStripMenuItem", Read(shown, "Cancel", "BackgroundandConcentratiofileButton", "BackgroundFileTextBox"))
+            d.Click("XtraOptionsToolStripMenuItem", Driver.Read(shown, "Cancel", "BackgroundandConcentratiofileButton", "BackgroundFileTextBox"))
             Assert.Equal({"True", d.InDir("bck.dat").ToUpper}, shown)
         End Using
     End Sub

@@ -41,14 +41,6 @@ Public Class TERRELTests
                End Function
     End Function
 
-    ''' <summary>An answer that reads the given controls' text into a list, then presses the button.</summary>
-    Private Shared Function Read(ByVal into As List(Of String), ByVal button As String, ByVal ParamArray names() As String) As Func(Of Form, String)
-        Return Function(f)
-                   into.AddRange(names.Select(Function(n) f.Controls.Find(n, True).Single().Text))
-                   Return button
-               End Function
-    End Function
-
     <Fact>
     Public Sub StartShowsCalproCfgAndDefaults()
         Using d = Start()
@@ -91,7 +83,7 @@ Public Class TERRELTests
             d.Click("GridSettingsToolStripMenuItem", TTMGrid("OK"), Closing)
             SaveAndOpenBack(d)
             Dim shown As New List(Of String)
-            d.Click("GridSettingsToolStripMenuItem", Read(shown, "Cancel", "DatumCodeBox", "TTMLat0Box", "TTMLat0NSBox", "TTMLon0Box", "TTMLon0EWBox", "TTMScalingFactorBox", "NxBox"), Closing)
+            d.Click("GridSettingsToolStripMenuItem", Driver.Read(shown, "Cancel", "DatumCodeBox", "TTMLat0Box", "TTMLat0NSBox", "TTMLon0Box", "TTMLon0EWBox", "TTMScalingFactorBox", "NxBox"), Closing)
             Assert.Equal({"WGS-84", "45", "S", "100", "W", "0.9996", "10"}, shown)
         End Using
     End Sub
@@ -103,7 +95,7 @@ Public Class TERRELTests
                 "! IUTMZN = 33 !" & vbCrLf & "! DATUM = EUR-M !" & vbCrLf & "! NX = 44 !" & vbCrLf)
             Dim shown As New List(Of String)
             d.Click("GridSettingsToolStripMenuItem", "Load parameters from an existing grid", d.InDir("old.cmn"), "OK", Closing)
-            d.Click("GridSettingsToolStripMenuItem", Read(shown, "Cancel", "UTMZoneBox", "DatumCodeBox", "NxBox"), Closing)
+            d.Click("GridSettingsToolStripMenuItem", Driver.Read(shown, "Cancel", "UTMZoneBox", "DatumCodeBox", "NxBox"), Closing)
             Assert.Equal({"33", "EUR-M", "44"}, shown)
         End Using
     End Sub
