@@ -43,12 +43,12 @@ Public Class APPENDTests
             grid(1, 1).Value = "24" : grid(2, 1).Value = "48"
             d.Ctl(Of RadioButton)("VisFileOptionBox").Checked = True
             d.SetText("OutputFileBox", d.InDir("out.con"))
-            d.SetText("ProjectTitleBox", "Joined")
+            d.SetText("ProjectTitleBox", "Joined" & vbLf & "two")
             ' The batch file is started last; there is no Windows shell here to run it.
             Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton"))
             Assert.Equal(String.Join(vbCrLf, {"2 - File type (1=conc/flux files, 2=RH/visibility files)", _
                 "2 - Number of input data files", d.InDir("b.con"), "0, 24", d.InDir("a.con"), "24, 48", _
-                d.InDir("out.con"), "Joined", "", "", ""}), File.ReadAllText(d.InDir("append.inp")))
+                d.InDir("out.con"), "Joined", "two", "", ""}), File.ReadAllText(d.InDir("append.inp")))
             d.RunBatch("run_APPEND.bat", "append.exe")
         End Using
     End Sub

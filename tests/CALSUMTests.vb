@@ -62,7 +62,7 @@ Public Class CALSUMTests
             grid(2, 0).Value = "0.5"
             d.SetText("OutputFileBox", d.InDir("sum-out.con"))
             d.Ctl(Of RadioButton)("CompressionFileYes").Checked = True
-            d.SetText("ProjectTitleBox", "Title one")
+            d.SetText("ProjectTitleBox", "Title one" & vbLf & "two" & vbLf & "three")
             d.Click("SaveToolStripMenuItem", d.InDir("calsum.inp"))
             Assert.Equal("calsum.inp - CALSUM", d.Form.Text)
 
@@ -72,7 +72,7 @@ Public Class CALSUMTests
             Assert.Equal({d.InDir("run-1.con") & " -2.5 0.5"}, Lines(grid))
             Assert.Equal(d.InDir("sum-out.con"), d.Text("OutputFileBox"))
             Assert.True(d.Ctl(Of RadioButton)("CompressionFileYes").Checked)
-            Assert.StartsWith("Title one", d.Text("ProjectTitleBox"))
+            Assert.StartsWith("Title one" & vbCrLf & "two" & vbCrLf & "three" & vbCrLf, d.Text("ProjectTitleBox"))
 
             ' Files inserted after an Open sit beside the coefficients read from the file.
             grid.CurrentCell = grid(0, 1)

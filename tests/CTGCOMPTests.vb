@@ -44,9 +44,8 @@ Public Class CTGCOMPTests
             d.SetText("DataInputFileBox", "")
             Assert.Equal("ctgout.dat", d.Text("DataOutputFileBox"))
             d.Click("MenuOpenFile", d.InDir("ctgcomp.inp"))
-            ' The control file's reader upper-cases every value, as the processor reads it.
-            Assert.Equal(d.InDir("edit.sh").ToUpper, d.Text("DataInputFileBox"))
-            Assert.Equal(d.InDir("out.dat").ToUpper, d.Text("DataOutputFileBox"))
+            Assert.Equal(d.InDir("edit.sh"), d.Text("DataInputFileBox"))
+            Assert.Equal(d.InDir("out.dat"), d.Text("DataOutputFileBox"))
             Assert.True(d.Ctl(Of RadioButton)("ConvertToUpperCaseButtonYes").Checked)
         End Using
     End Sub

@@ -52,7 +52,7 @@ Public Class CTGPROCTests
             d.Ctl(Of RadioButton)("FinalFormatNoButton").Checked = True
             SaveAndOpenBack(d)
             Assert.EndsWith("ctgproc.inp - CTGPROC", d.Form.Text)
-            Assert.Equal({"LANDUSE.DAT", "RUN.LST"}, {d.Text("DataOutputFile").ToUpper, d.Text("ListOutputFile").ToUpper})
+            Assert.Equal({"landuse.dat", "run.lst"}, {d.Text("DataOutputFile"), d.Text("ListOutputFile")})
             Assert.True(d.Ctl(Of RadioButton)("ProcessCoastLineYesButton").Checked)
             Assert.True(d.Ctl(Of RadioButton)("FinalFormatNoButton").Checked)
         End Using
@@ -142,7 +142,7 @@ Public Class CTGPROCTests
             Dim shown As New List(Of String)
             d.Click("ProcessingOptionsToolStripMenuItem", Driver.Read(shown, "Cancel", "YesButton", "PrevContFileBox", "USGS_CTGBox", "USGS_GlobalBox", _
                                                                 "CreateCoordsPlotFileYes", "DataPercentageThresholdBox", "SnowGridYesButton"), Closing)
-            Assert.Equal({"True", d.InDir("prev.dat").ToUpper, "2", "3", "True", "60", "True"}, shown.Select(Function(v, i) If(i = 1, v.ToUpper, v)))
+            Assert.Equal({"True", d.InDir("prev.dat"), "2", "3", "True", "60", "True"}, shown)
         End Using
     End Sub
 
@@ -166,7 +166,7 @@ Public Class CTGPROCTests
             SaveAndOpenBack(d)
             Dim shown As New List(Of String)
             d.Click("CoastProcessingOptionsToolStripMenuItem", Driver.Read(shown, "Cancel", "BLNDataButton", "BLNFileBox", "ReplaceLandUseYes", "FillMarineCellsYes", "MarineLandUseValueBox"), Closing)
-            Assert.Equal({"True", d.InDir("coast.bln").ToUpper, "True", "False", "50"}, shown.Select(Function(v, i) If(i = 1, v.ToUpper, v)))
+            Assert.Equal({"True", d.InDir("coast.bln"), "True", "False", "50"}, shown)
         End Using
     End Sub
 
@@ -187,6 +187,7 @@ Public Class CTGPROCTests
             Assert.Equal("Processing options", steps(2))
             Assert.Equal(4, steps.Count)
             Assert.True(d.Form.Visible)
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 

@@ -65,7 +65,7 @@ Public Class MAKEGEOTests
             SaveAndOpenBack(d)
             Assert.True(File.Exists(d.InDir("ProjectGrid.cmn")))
             Assert.EndsWith("makegeo.inp - MAKEGEO", d.Form.Text)
-            Assert.Equal({"GEO1KM.DAT", d.InDir("snow.dat").ToUpper}, {d.Text("DataOutputFileBox").ToUpper, d.Text("SnowFileBox").ToUpper})
+            Assert.Equal({"geo1km.dat", d.InDir("snow.dat")}, {d.Text("DataOutputFileBox"), d.Text("SnowFileBox")})
             Assert.True(d.Ctl(Of RadioButton)("SnowGridYesButton").Checked)
         End Using
     End Sub
@@ -114,8 +114,8 @@ Public Class MAKEGEOTests
             SaveAndOpenBack(d)
             Dim shown As String() = Nothing
             Edit(d, "ProcessingOptionsToolStripMenuItem", Sub(f) shown = {CStr(Driver.Find(Of RadioButton)(f, "YesLu2Button").Checked), _
-                Driver.Find(Of TextBox)(f, "Lu2FileBox").Text.ToUpper, Driver.Find(Of TextBox)(f, "ICellBox").Text, Driver.Find(Of TextBox)(f, "JCellBox").Text}, "Cancel")
-            Assert.Equal({"True", d.InDir("lu2.dat").ToUpper, "4", "7"}, shown)
+                Driver.Find(Of TextBox)(f, "Lu2FileBox").Text, Driver.Find(Of TextBox)(f, "ICellBox").Text, Driver.Find(Of TextBox)(f, "JCellBox").Text}, "Cancel")
+            Assert.Equal({"True", d.InDir("lu2.dat"), "4", "7"}, shown)
         End Using
     End Sub
 
@@ -191,6 +191,7 @@ Public Class MAKEGEOTests
                                                                              End Function)
             d.Click("SequentialToolStripMenuItem", [next]("Next"), [next]("Next"), [next]("Next"), [next]("Done"), Closing, Closing, Closing, Closing)
             Assert.Equal({"frmGridSettings", "frmProcOptions", "frmLandUseOptions", "frmSnowOptions"}, steps)
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 

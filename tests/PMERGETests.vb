@@ -58,7 +58,7 @@ Public Class PMERGETests
             SaveAndOpenBack(d)
             Assert.Contains("! MAXAP = 6 !", File.ReadAllText(d.InDir("pmerge.inp")))
             Assert.EndsWith("pmerge.inp - PMERGE", d.Form.Text)
-            Assert.Equal({"PRECIP1.DAT", "Unformatted", "Packed"}, {d.Text("DataOutputFile").ToUpper, d.Text("FileFormattedBox"), d.Text("FilePackedBox")})
+            Assert.Equal({"precip1.dat", "Unformatted", "Packed"}, {d.Text("DataOutputFile"), d.Text("FileFormattedBox"), d.Text("FilePackedBox")})
         End Using
     End Sub
 
@@ -133,13 +133,13 @@ Public Class PMERGETests
             SaveAndOpenBack(d)
             Dim shown As New List(Of String)
             d.Click("StationInfoToolStripMenuItem", Function(f)
-                                                         shown.Add(Driver.Find(Of TextBox)(f, "PrevSurfFileBox").Text.ToUpper)
+                                                         shown.Add(Driver.Find(Of TextBox)(f, "PrevSurfFileBox").Text)
                                                          shown.AddRange(Driver.Find(Of CheckedListBox)(f, "PrevStationsListBox").CheckedItems.Cast(Of Object).Select(Function(o) CStr(o)))
                                                          shown.AddRange(Driver.Find(Of DataGridView)(f, "StationListBox").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow) _
                                                              .Select(Function(r) Path.GetFileName(CStr(r.Cells(0).Value)).ToLower & " " & CStr(r.Cells(1).Value) & " " & CStr(r.Cells(2).Value)))
                                                          Return "Cancel"
                                                      End Function, Closing)
-            Assert.Equal({d.InDir("prev.dat").ToUpper, "14735", "94725", "a.dat 412798 UTC-0500"}, shown)
+            Assert.Equal({d.InDir("prev.dat"), "14735", "94725", "a.dat 412798 UTC-0500"}, shown)
         End Using
     End Sub
 
@@ -156,6 +156,7 @@ Public Class PMERGETests
                                                                       Return "Terminate"
                                                                   End Function, Closing, Closing)
             Assert.Equal("Precipitation Stations", steps(1))
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 

@@ -17,7 +17,7 @@ Public Class POSTUTILTests
     ''' <summary>Inputs: title, period, two CALPUFF files (multi-select Browse) all scaled, outputs and options.</summary>
     Private Shared Function Inputs(ByVal d As Driver, ByVal button As String) As Object()
         Return {Function(f)
-                    Driver.Find(Of TextBox)(f, "ProjectTitleBox").Text = "Run one" & vbCrLf & "second line" & vbCrLf & "third line"
+                    Driver.Find(Of TextBox)(f, "ProjectTitleBox").Text = "Run one" & vbLf & "second line" & vbLf & "third line"
                     Driver.Find(Of DateTimePicker)(f, "StartDateBox").Value = New Date(2009, 1, 2)
                     Driver.Find(Of NumericUpDown)(f, "StartHourBox").Value = 5
                     Driver.Find(Of DateTimePicker)(f, "EndDateBox").Value = New Date(2009, 1, 4)
@@ -162,6 +162,7 @@ Public Class POSTUTILTests
             Dim saved As String = File.ReadAllText(d.InDir("postutil.inp"))
             Assert.Contains("! NH3TYP = 1  !", saved)
             Assert.Contains("! BCKTNH3 = 1,2,3,4,5,6,7,8,9,10,11,12  !", saved)
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 
@@ -188,6 +189,7 @@ Public Class POSTUTILTests
             Assert.Equal({"ButtonPrevious", "ButtonTerminate"}, buttons)
             Assert.Equal("3", d.Text("PeriodLengthLabel"))
             Assert.False(d.Ctl(Of ToolStripMenuItem)("XtraOptionsToolStripMenuItem").Enabled)
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 
@@ -251,7 +253,7 @@ Public Class POSTUTILTests
                                                         shown.AddRange(Enumerable.Range(0, 3).Select(Function(c) Driver.Cells(t, c)))
                                                         Return "Cancel"
                                                     End Function)
-            Assert.Equal({d.InDir("met1d.dat").ToUpper, "rh.dat", "t.dat", "rho.dat"}, shown)
+            Assert.Equal({d.InDir("met1d.dat"), "rh.dat", "t.dat", "rho.dat"}, shown)
             Assert.Contains("! METFM   = 2 !", File.ReadAllText(d.InDir("postutil.inp")))
         End Using
     End Sub
@@ -290,7 +292,7 @@ Public Class POSTUTILTests
             Assert.Equal(d.InDir("bck.dat"), d.Text("BackgroundFileLabel"))
             Dim shown As New List(Of String)
             d.Click("XtraOptionsToolStripMenuItem", Driver.Read(shown, "Cancel", "BackgroundandConcentratiofileButton", "BackgroundFileTextBox"))
-            Assert.Equal({"True", d.InDir("bck.dat").ToUpper}, shown)
+            Assert.Equal({"True", d.InDir("bck.dat")}, shown)
         End Using
     End Sub
 

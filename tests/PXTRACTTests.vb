@@ -42,6 +42,8 @@ Public Class PXTRACTTests
             grid.Rows.Add("412798")
             d.Ctl(Of DateTimePicker)("StartDateBox").Value = New Date(2020, 1, 5)
             d.Ctl(Of DateTimePicker)("EndDateBox").Value = New Date(2020, 2, 10)
+            File.WriteAllText(d.InDir("td3240.dat"), "")
+            d.SetText("DataOutputFileBox", d.InDir("td3240.dat"))
             d.Click("MenuSaveFile", d.InDir("pxtract.inp"))
             Dim saved As String = File.ReadAllText(d.InDir("pxtract.inp"))
             Assert.Contains("! NSTA = 2  !", saved)
@@ -56,6 +58,9 @@ Public Class PXTRACTTests
             Assert.Equal(New Date(2020, 1, 5), d.Ctl(Of DateTimePicker)("StartDateBox").Value.Date)
             Assert.Equal(New Date(2020, 2, 10), d.Ctl(Of DateTimePicker)("EndDateBox").Value.Date)
             Assert.Equal("41", d.Text("JulianDayEnd"))
+            ' File names come back as they were written, so the next Save writes them again.
+            d.Click("MenuSaveAsFile", d.InDir("again.inp"))
+            Assert.Contains("! PRECDAT = " & d.InDir("td3240.dat") & " !", File.ReadAllText(d.InDir("again.inp")))
         End Using
     End Sub
 

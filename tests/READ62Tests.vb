@@ -129,9 +129,9 @@ Public Class READ62Tests
             Dim shown As String() = Nothing
             Edit(d, "StationInfoToolStripMenuItem", Sub(f)
                                                          shown = Shows(f, "SoundingFileBox", "TopPressureBox", "HeightYes", "TemperatureYes", "WindDirectionYes", "WindSpeedYes")
-                                                         shown(0) = shown(0).ToUpper & "|" & Driver.Find(Of ComboBox)(f, "SoundingFileFormat").SelectedIndex
+                                                         shown(0) = shown(0) & "|" & Driver.Find(Of ComboBox)(f, "SoundingFileFormat").SelectedIndex
                                                      End Sub, "Cancel")
-            Assert.Equal({d.InDir("sounding.dat").ToUpper & "|2", "700", "True", "False", "False", "True"}, shown)
+            Assert.Equal({d.InDir("sounding.dat") & "|2", "700", "True", "False", "False", "True"}, shown)
         End Using
     End Sub
 
@@ -154,9 +154,9 @@ Public Class READ62Tests
             Dim shown As String() = Nothing
             Edit(d, "SoundingSubstituteToolStripMenuItem", Sub(f)
                                                                 shown = Shows(f, "AltSoundingFileBox", "ExtrapolateToTopPressureYes", "PressureLevelBox", "ExtrapolateToSurfaceYes", "HeightBox")
-                                                                shown(0) = shown(0).ToUpper & "|" & Driver.Find(Of ComboBox)(f, "AltSoundingFileFormat").SelectedIndex
+                                                                shown(0) = shown(0) & "|" & Driver.Find(Of ComboBox)(f, "AltSoundingFileFormat").SelectedIndex
                                                             End Sub, "Cancel")
-            Assert.Equal({d.InDir("sub.dat").ToUpper & "|2", "True", "700", "True", "150"}, shown)
+            Assert.Equal({d.InDir("sub.dat") & "|2", "True", "700", "True", "150"}, shown)
         End Using
     End Sub
 
@@ -175,6 +175,7 @@ Public Class READ62Tests
                                                                              End Function)
             d.Click("SequentialToolStripMenuItem", [next]("Next"), [next]("Next"), [next]("Done"), Closing, Closing, Closing)
             Assert.Equal({"Sounding file and processing specifications", "Sounding repair and substitution"}, steps.Skip(1))
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 

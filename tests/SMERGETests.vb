@@ -54,7 +54,7 @@ Public Class SMERGETests
             Assert.Contains("! IOFORM = 1 ", saved)
             Assert.Contains("! IOPACK = 1 ", saved)
             Assert.EndsWith("smerge.inp - SMERGE", d.Form.Text)
-            Assert.Equal({"SURF1.DAT", "Unformatted", "Packed"}, {d.Text("DataOutputFile").ToUpper, d.Text("FileFormattedBox"), d.Text("FilePackedBox")})
+            Assert.Equal({"SURF1.DAT", "Unformatted", "Packed"}, {d.Text("DataOutputFile"), d.Text("FileFormattedBox"), d.Text("FilePackedBox")})
             Assert.True(d.Ctl(Of RadioButton)("ConvertToUpperCaseButtonYes").Checked)
         End Using
     End Sub
@@ -128,14 +128,14 @@ Public Class SMERGETests
             Dim shown As New List(Of String)
             d.Click("StationInfoToolStripMenuItem", Function(f)
                                                          Dim prev = Driver.Find(Of CheckedListBox)(f, "PrevStationsListBox")
-                                                         shown.Add(Driver.Find(Of TextBox)(f, "PrevSurfFileBox").Text.ToUpper)
+                                                         shown.Add(Driver.Find(Of TextBox)(f, "PrevSurfFileBox").Text)
                                                          shown.AddRange(prev.CheckedItems.Cast(Of Object).Select(Function(o) CStr(o)))
                                                          shown.Add(CStr(Driver.Find(Of ComboBox)(f, "MetFileFormatBox").SelectedIndex))
                                                          shown.AddRange(Driver.Find(Of DataGridView)(f, "StationListBox").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow) _
                                                              .Select(Function(r) Path.GetFileName(CStr(r.Cells(0).Value)).ToLower & " " & CStr(r.Cells(1).Value) & " " & CStr(r.Cells(2).Value) & " " & CStr(r.Cells(3).Value)))
                                                          Return "Cancel"
                                                      End Function, Closing)
-            Assert.Equal({d.InDir("prev.dat").ToUpper, "14735", "94725", "4", "c.dat 14735 UTC-0500 100", "a.dat 14736 UTC-0500 101"}, shown)
+            Assert.Equal({d.InDir("prev.dat"), "14735", "94725", "4", "c.dat 14735 UTC-0500 100", "a.dat 14736 UTC-0500 101"}, shown)
         End Using
     End Sub
 
@@ -176,6 +176,7 @@ Public Class SMERGETests
                                                                              End Function)
             d.Click("SequentialToolStripMenuItem", [next]("Next"), [next]("Done"), Closing, Closing)
             Assert.Equal({"frmProcOptions", "frmStations"}, steps)
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 

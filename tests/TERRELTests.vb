@@ -71,7 +71,7 @@ Public Class TERRELTests
             SaveAndOpenBack(d)
             Assert.EndsWith("terrel.inp - TERREL", d.Form.Text)
             Assert.True(File.Exists(d.InDir("ProjectGrid.cmn")))
-            Assert.Equal({"OUT.DAT", "PLOT.GRD"}, {d.Text("DataOutputFile").ToUpper, d.Text("GriddedPlotFileBox").ToUpper})
+            Assert.Equal({"out.dat", "plot.grd"}, {d.Text("DataOutputFile"), d.Text("GriddedPlotFileBox")})
             Assert.True(d.Ctl(Of RadioButton)("ProcessCoastLineYesButton").Checked)
             Assert.True(d.Ctl(Of RadioButton)("DiscretePtsYesButton").Checked)
         End Using
@@ -118,10 +118,10 @@ Public Class TERRELTests
             Dim rows As New List(Of String)
             d.Click("InputDataFilesToolStripMenuItem", Function(f)
                                                             rows.AddRange(Driver.Find(Of DataGridView)(f, "DataFilesTable").Rows.Cast(Of DataGridViewRow) _
-                                                                .Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value) & "|" & CStr(r.Cells(1).Value).ToUpper))
+                                                                .Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value) & "|" & CStr(r.Cells(1).Value)))
                                                             Return "Cancel"
                                                         End Function, Closing)
-            Assert.Equal({types(7) & "|" & d.InDir("a.dem").ToUpper, types(7) & "|" & d.InDir("b.dem").ToUpper}, rows.OrderBy(Function(r) r))
+            Assert.Equal({types(7) & "|" & d.InDir("a.dem"), types(7) & "|" & d.InDir("b.dem")}, rows.OrderBy(Function(r) r))
         End Using
     End Sub
 
@@ -223,6 +223,7 @@ Public Class TERRELTests
             Assert.True(d.Form.Visible)
             Assert.False(d.Ctl(Of Button)("SeqButton").Enabled)
             Assert.Equal("Sequential Mode Completed", d.Text("SeqButton"))
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 
@@ -232,6 +233,7 @@ Public Class TERRELTests
             d.Click("SequentialToolStripMenuItem", TTMGrid("Next"), "Next", "Done", Closing, Closing, Closing)
             Assert.Equal("Sequential Mode Completed", d.Text("SeqButton"))
             Assert.StartsWith("Processing options:", d.Shown(2))
+            Assert.True(d.Form.Enabled)
         End Using
     End Sub
 

@@ -61,8 +61,21 @@ Public Class TorriVexTests
     Public Sub StartShowsTheSplashThenThePlotOfTheSamples()
         ' A new start of the program: no main window is up yet.
         GetType(TorriVex.frmMain).Assembly.GetType("TorriVex.ModUtilities").GetField("bLoaded").SetValue(Nothing, False)
-        Using d = New Driver("TorriVex", Function(x) Driver.DefaultForm(GetType(TorriVex.frmSplashScreen)))
-            ' The splash waits three seconds, then opens the main window and closes.
+        Dim splash As Form = Driver.DefaultForm(GetType(TorriVex.frmSplashScreen))
+        ' Whether the splash's window is on the X display (Mono's own record of it) while it waits.
+        Dim seen As New List(Of Boolean)
+        Dim ticker As New Timer With {.Interval = 100}
+        AddHandler ticker.Tick, Sub()
+                                    If splash.IsDisposed OrElse Not splash.IsHandleCreated Then Return
+                                    Dim window As Object = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").GetMethod("ObjectFromHandle").Invoke(Nothing, {splash.Handle})
+                                    seen.Add(CBool(window.GetType().GetProperty("Mapped").GetValue(window, Nothing)))
+                                End Sub
+        ticker.Start()
+        Using d = New Driver("TorriVex", Function(x) splash)
+            ticker.Dispose()
+            ' The splash is on screen for its three seconds, then opens the main window and closes.
+            Assert.NotEmpty(seen)
+            Assert.DoesNotContain(False, seen)
             Dim main As Form = Driver.DefaultForm(GetType(TorriVex.frmMain))
             Try
                 Assert.True(d.Form.IsDisposed)

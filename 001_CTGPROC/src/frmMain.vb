@@ -290,6 +290,8 @@ Public Class frmMain
         F = New frmGridSettings(Me, AppParamsInfoCopy, True)
         F.GetParametersFrom(AppParamsInfoCopy)
         ShowForm(F)
+        ' Under Mono the last step's closing leaves this form disabled.
+        Me.Enabled = True
     End Sub
 
     ' Show processing options child form
@@ -703,6 +705,8 @@ Public Class frmMain
                 NextFormCopy.GetParametersFrom(AppParamsInfoCopy)
                 NextFormCopy.ShowDialog(Me)
                 NextFormCopy.Dispose()
+                ' Under Mono the last step's closing leaves this form disabled.
+                Me.Enabled = True
                 ' The last step's Done ends the sequence and brings this form back.
                 Me.Show()
             End If

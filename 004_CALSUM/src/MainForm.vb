@@ -481,7 +481,7 @@ Public Class MainForm
 
         ' Project title
         Dim ProjectTitlePart() As String
-        ProjectTitlePart = Split(ProjectTitleBox.Text, vbCrLf)
+        ProjectTitlePart = Split(Replace(ProjectTitleBox.Text, vbCr, ""), vbLf)
         ' It must be a maximum of 3 lines
         If ProjectTitlePart.GetUpperBound(0) < 2 Then
             ' Pads the title to four entries when it has fewer than three lines, so the loop below

@@ -265,6 +265,8 @@ Public Class frmMain
         frmProcOptions1 = New frmProcOptions(AppParamsInfoCopy, Flag)
         frmProcOptions1.GetParametersFrom(AppParamsInfoCopy)
         ShowForm(frmProcOptions1)
+        ' Under Mono the last step's closing leaves this form disabled.
+        Me.Enabled = True
     End Sub
 
     Private Sub ProcessingOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessingOptionsToolStripMenuItem.Click

@@ -307,6 +307,8 @@ Public Class frmMain
         OptionsForm = New frmProcOptions(AppParamsInfoCopy, sStep)
         OptionsForm.GetParametersFrom(AppParamsInfoCopy)
         ShowForm(OptionsForm)
+        ' Under Mono the last step's closing leaves this form disabled.
+        Me.Enabled = True
     End Sub
 
     Private Sub ProcessingOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessingOptionsToolStripMenuItem.Click

@@ -9,8 +9,11 @@ Public Class frmSplashScreen
         lblVersion.Text = "v1.8"
         lblLevel.Text = "October 27, 2010"
 
-        ' Load runs before the form appears; show it now so it is visible during the wait.
-        Me.Show()
+    End Sub
+
+    ' The wait runs once the splash is on screen: a form appears only after its Load has returned.
+    Private Sub frmSplashScreen_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+
         If Not bLoaded Then
             WAIT(3000)
             ' A click during the wait already opened the main window.

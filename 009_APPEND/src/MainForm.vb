@@ -265,7 +265,7 @@ Public Class MainForm
         Utils.AddLineTo(ControlString, OutputFileBox.Text)
 
         'Add the description
-        LineSeparater = Split(ProjectTitleBox.Text, vbCrLf)
+        LineSeparater = Split(Replace(ProjectTitleBox.Text, vbCr, ""), vbLf)
         ' Pads the title to four entries so three title lines are always written; added entries
         ' are Nothing. Example: the title "Run A" splits into one entry, is grown to four, and
         ' writes "Run A" and then two blank lines.

@@ -136,6 +136,8 @@ Public Class frmGeneralInfoPOSTUTIL
         NewChildForm = New frmInputsPOSTUTIL(PostUtilParamCopy, Seq, Me)
         NewChildForm.GetParametersFrom(PostUtilParamCopy)
         ShowForm(NewChildForm)
+        ' Under Mono the last step's closing leaves this form disabled.
+        Me.Enabled = True
     End Sub
 
     Private Sub InputsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IinputsToolStripMenuItem.Click

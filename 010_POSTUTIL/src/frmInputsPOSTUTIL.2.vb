@@ -108,7 +108,7 @@ Partial Public Class frmInputsPOSTUTIL
         Dim NumberOfScaledFiles As Integer = 0
         ' Only the first three title lines are stored, one per ProjectTitle entry; any further
         ' lines are dropped.
-        Dim Title() As String = Microsoft.VisualBasic.Split(ProjectTitleBox.Text(), Microsoft.VisualBasic.vbCrLf)
+        Dim Title() As String = Microsoft.VisualBasic.Split(Replace(ProjectTitleBox.Text(), vbCr, ""), Microsoft.VisualBasic.vbLf)
         For i = 0 To Title.Length - 1
             If i > 2 Then Exit For
             PostUtilParam.ProjectTitle(i) = Title(i)
@@ -269,7 +269,7 @@ Partial Public Class frmInputsPOSTUTIL
             If CalpuffFilesTable.Item(1, i).Value <> PostUtilParamCopy.CalpuffFilesToBeScaledList(i) Then Return True
         Next
         'If The Title have been updated
-        Dim Title() As String = Microsoft.VisualBasic.Split(ProjectTitleBox.Text, Microsoft.VisualBasic.vbCrLf)
+        Dim Title() As String = Microsoft.VisualBasic.Split(Replace(ProjectTitleBox.Text, vbCr, ""), Microsoft.VisualBasic.vbLf)
         For ElemCounter As Integer = 0 To Title.Length - 1
             If Title(ElemCounter) <> PostUtilParamCopy.ProjectTitle(ElemCounter) Then Return True
         Next

@@ -293,6 +293,8 @@ Public Class frmMain
         Form = New frmGridSettings(Me, AppParamsInfoCopy, Sequential)
         Form.GetParametersFrom(AppParamsInfoCopy)
         ShowForm(Form)
+        ' Under Mono the last step's closing leaves this form disabled.
+        Me.Enabled = True
     End Sub
 
     Private Sub ProcessingOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessingOptionsToolStripMenuItem.Click

@@ -381,6 +381,8 @@ Public Class frmMainPRTMET
 
         frmPRTMETprocForm.GetParametersFrom(PrtmetParamCopy)
         ShowForm(frmPRTMETprocForm)
+        ' Under Mono the last step's closing leaves this form disabled.
+        Me.Enabled = True
     End Sub
     Private Sub ProcessingOptionsToolStripMenuItem_Click(ByVal sender As System.Object, _
                                                  ByVal e As System.EventArgs) _

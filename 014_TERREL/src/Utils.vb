@@ -101,9 +101,9 @@ Public Module Utils
 
         sVar = ""
         sNum = ""
-        ' Only the first line is upper-cased. The "END" test and the "A" To "Z" case rely on
-        ' upper-case text.
-        slTmp = UCase(sLineInp(index))
+        ' The name and the "END" test are upper-cased; the value keeps its letters as they stand
+        ' (file names are case-sensitive outside Windows).
+        slTmp = sLineInp(index)
         ll = Len(slTmp)
         FirstExclam = InStr(slTmp, "!")
         If FirstExclam = 0 Then
@@ -122,7 +122,7 @@ Public Module Utils
         Loop
         EqualSign = InStr(FirstExclam + 1, slTmp, "=")
         If EqualSign = 0 Then
-            If InStr(slTmp, "END") > 0 And InStr(slTmp, "!") > 0 Then
+            If InStr(UCase(slTmp), "END") > 0 And InStr(slTmp, "!") > 0 Then
                 'this is the End of the Variable list area in the input file
                 Return True
             End If
@@ -134,7 +134,7 @@ Public Module Utils
         ' and trimmed to "NX".
         compnum = EqualSign - FirstExclam - 1
         sVar = Mid(slTmp, FirstExclam + 1, compnum)
-        sVar = LTrim(RTrim(sVar))
+        sVar = UCase(LTrim(RTrim(sVar)))
         'check the variable name
         If sVar = "" Then
             sComp = "There are NO variables in the input line: " & slTmp
@@ -150,7 +150,7 @@ Public Module Utils
                 Exit For
             End If
             sComp = Mid(slTmp, x, 1)
-            Select Case sComp
+            Select Case UCase(sComp)
                 Case "!"
                 Case " ", ":", "\", "/", "_", "^", "$", "~", "#", "%", "&", "{", "}", "(", ")", "@", "`", "'"
                     'these are characters seen in character values

@@ -298,6 +298,8 @@ Public Class frmMain
         F = New frmGridSettings(Me, AppParamsInfoCopy, True)
         F.GetParametersFrom(AppParamsInfoCopy)
         ShowForm(F)
+        ' Under Mono the last step's closing leaves this form disabled.
+        Me.Enabled = True
     End Sub
 
     ' Show processing options child form
@@ -732,6 +734,8 @@ Public Class frmMain
                 NextFormCopy.GetParametersFrom(AppParamsInfoCopy)
                 NextFormCopy.ShowDialog(Me)
                 NextFormCopy.Dispose()
+                ' Under Mono the last step's closing leaves this form disabled.
+                Me.Enabled = True
             End If
         End If
     End Sub
