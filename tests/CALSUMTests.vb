@@ -44,6 +44,26 @@ Public Class CALSUMTests
     End Sub
 
     <Fact>
+    Public Sub AFileTypedIntoTheGridSavesAnywayThenTakesMoreSpecies()
+        Using d = Start()
+            d.SetText("SpeciesNumberBox", "1")
+            Dim grid = d.Ctl(Of DataGridView)("CalpuffFilesTable")
+            File.WriteAllText(d.InDir("a.con"), "")
+            grid.CurrentCell = grid(0, 0)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = d.InDir("a.con")
+            grid.NotifyCurrentCellDirty(True)
+            grid.EndEdit()
+            d.Click("SaveToolStripMenuItem", "OK", "OK", d.InDir("calsum.inp"))
+            Assert.Contains("is missing", d.Shown(0))
+            Assert.Contains(d.InDir("a.con") & " - INPUT file name", File.ReadAllText(d.InDir("calsum.inp")))
+            d.SetText("SpeciesNumberBox", "2")
+            grid.DrawToBitmap(New Bitmap(grid.Width, grid.Height), New Rectangle(0, 0, grid.Width, grid.Height))
+            Assert.Equal({d.InDir("a.con") & " 1 0 1 0"}, Lines(grid))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub InsertFilesAddsEachNewFileWithUnitCoefficients()
         Using d = Start()
             Dim grid = WithFiles(d, "1", "a.con", "b.con")
@@ -57,10 +77,10 @@ Public Class CALSUMTests
     <Fact>
     Public Sub SaveAndOpenBackPathsWithDashesAndNegativeCoefficients()
         Using d = Start()
-            Dim grid = WithFiles(d, "1", "run-1.con")
+            Dim grid = WithFiles(d, "1", "run - 1.con")
             grid(1, 0).Value = "-2.5"
             grid(2, 0).Value = "0.5"
-            d.SetText("OutputFileBox", d.InDir("sum-out.con"))
+            d.SetText("OutputFileBox", d.InDir("sum - out.con"))
             d.Ctl(Of RadioButton)("CompressionFileYes").Checked = True
             d.SetText("ProjectTitleBox", "Title one" & vbLf & "two" & vbLf & "three")
             d.Click("SaveToolStripMenuItem", d.InDir("calsum.inp"))
@@ -69,8 +89,8 @@ Public Class CALSUMTests
             grid(1, 0).Value = "7"
             d.SetText("OutputFileBox", "")
             d.Click("OpenToolStripMenuItem", "No", d.InDir("calsum.inp"))
-            Assert.Equal({d.InDir("run-1.con") & " -2.5 0.5"}, Lines(grid))
-            Assert.Equal(d.InDir("sum-out.con"), d.Text("OutputFileBox"))
+            Assert.Equal({d.InDir("run - 1.con") & " -2.5 0.5"}, Lines(grid))
+            Assert.Equal(d.InDir("sum - out.con"), d.Text("OutputFileBox"))
             Assert.True(d.Ctl(Of RadioButton)("CompressionFileYes").Checked)
             Assert.StartsWith("Title one" & vbCrLf & "two" & vbCrLf & "three" & vbCrLf, d.Text("ProjectTitleBox"))
 
@@ -78,7 +98,7 @@ Public Class CALSUMTests
             grid.CurrentCell = grid(0, 1)
             File.WriteAllText(d.InDir("c.con"), "")
             d.Click("InsertFileButton", d.InDir("c.con"))
-            Assert.Equal({d.InDir("run-1.con") & " -2.5 0.5", d.InDir("c.con") & " 1 0"}, Lines(grid))
+            Assert.Equal({d.InDir("run - 1.con") & " -2.5 0.5", d.InDir("c.con") & " 1 0"}, Lines(grid))
         End Using
     End Sub
 

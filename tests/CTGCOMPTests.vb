@@ -98,6 +98,18 @@ Public Class CTGCOMPTests
     End Sub
 
     <Fact>
+    Public Sub RunCreatesAMissingWorkingFolderAndWorksThere()
+        Using d = Start()
+            Dim work As String = d.InDir("new")
+            d.SetText("CurrentDirectory", work)
+            d.SetText("DataInputFileBox", d.InDir("edit.sh"))
+            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", "Yes", Path.Combine(work, "ctgcomp.inp")))
+            Assert.True(File.Exists(Path.Combine(work, "run_ctgcomp.bat")))
+            Assert.Contains("WorkDir = " & work & vbCrLf, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CALPRO.CFG")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ViewFileOpensTheChosenFileInTheEditor()
         Using d = Start()
             d.ViewsInTheEditor("ViewFileToolStripMenuItem")

@@ -95,6 +95,12 @@ Public Class CTGPROCTests
                 File.WriteAllText(d.InDir(f), "")
             Next
             Dim types As New List(Of String)
+            ' Browse with no cell selected asks for a format first, as with an empty format cell.
+            d.Click("InputDataFilesToolStripMenuItem", Function(f)
+                                                            Driver.Find(Of DataGridView)(f, "DataFilesTable").ClearSelection()
+                                                            Return "Browse"
+                                                        End Function, "OK", "Cancel", Closing)
+            Assert.Contains("file format first", d.Shown(1))
             d.Click("InputDataFilesToolStripMenuItem", Function(f)
                                                             Dim table = Driver.Find(Of DataGridView)(f, "DataFilesTable")
                                                             types.AddRange(CType(table.Columns(0), DataGridViewComboBoxColumn).Items.Cast(Of String))

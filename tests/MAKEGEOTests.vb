@@ -153,6 +153,33 @@ Public Class MAKEGEOTests
     End Sub
 
     <Fact>
+    Public Sub OnlyTheFileColumnRefusesAValueAlreadyInTheList()
+        Using d = Start()
+            Dim shown As New List(Of String)
+            ' The cells are edited as the user types into them, after the dialog's first tick, so
+            ' that the refusal's message box is answered; then Cancel closes the dialog.
+            d.Click("LandUseOptionsToolStripMenuItem", Function(f)
+                                                            f.BeginInvoke(New MethodInvoker(Sub()
+                                                                                                Dim table = Driver.Find(Of DataGridView)(f, "InputLUTable")
+                                                                                                For Each col In {7, 0}
+                                                                                                    table.CurrentCell = table(col, 0)
+                                                                                                    table.BeginEdit(True)
+                                                                                                    table.EditingControl.Text = CStr(table(0, 1).Value)
+                                                                                                    table.EndEdit()
+                                                                                                    table.CancelEdit()
+                                                                                                Next
+                                                                                                shown.AddRange(Cells(f, "InputLUTable", 0, 1, 7, 0, 0, 0))
+                                                                                                Driver.Find(Of Button)(f, "ButtonCancel").PerformClick()
+                                                                                            End Sub))
+                                                            Return Nothing
+                                                        End Function, "OK", Closing)
+            Assert.Equal(shown(0), shown(1))
+            Assert.NotEqual(shown(0), shown(2))
+            Assert.Contains("is already in the list", d.Shown(1))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SnowOptionsSaveAndOpenBack()
         Using d = Start()
             File.WriteAllText(d.InDir("snow.dat"), "")

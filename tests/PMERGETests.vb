@@ -191,6 +191,7 @@ Public Class PMERGETests
             Assert.Contains("can not be found", d.Shown(1))
             d.Click("AboutMenuItem", "OK")
             Assert.Contains("PMERGE", d.Shown(2))
+            Assert.Contains("Version 1.4, Level March 23, 2011", d.Shown(2))
         End Using
     End Sub
 End Class

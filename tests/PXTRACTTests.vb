@@ -118,6 +118,18 @@ Public Class PXTRACTTests
     End Sub
 
     <Fact>
+    Public Sub RunCreatesAMissingWorkingFolderAndWorksThere()
+        Using d = Start()
+            Dim work As String = d.InDir("new")
+            d.SetText("CurrentDirectory", work)
+            d.Ctl(Of RadioButton)("ExtractAllStationsInFileButton").Checked = True
+            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", "Yes", Path.Combine(work, "pxtract.inp")))
+            Assert.True(File.Exists(Path.Combine(work, "run_pxtract.bat")))
+            Assert.Equal(work & "\pxtract.lst", d.Text("ListOutputFile"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ViewFileOpensTheChosenFileInTheEditor()
         Using d = Start()
             d.ViewsInTheEditor("ViewFileToolStripMenuItem")

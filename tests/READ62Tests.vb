@@ -216,6 +216,7 @@ Public Class READ62Tests
             Assert.Contains("READ62Help.chm can not be found", d.Shown(0))
             d.Click("AboutMenuItem", "OK")
             Assert.Contains("READ62", d.Shown(1))
+            Assert.Contains("Version 1.4, Level March 23, 2011", d.Shown(1))
         End Using
     End Sub
 End Class

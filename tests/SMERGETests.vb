@@ -112,6 +112,8 @@ Public Class SMERGETests
                         prev.SetItemChecked(0, True)
                         prev.SetItemChecked(1, True)
                         Driver.Find(Of ComboBox)(f, "MetFileFormatBox").SelectedIndex = 4
+                        Driver.Find(Of RadioButton)(f, "MetricUnitsButton").Checked = True
+                        Driver.Find(Of RadioButton)(f, "YesStationPressureButton").Checked = True
                         Dim grid = Driver.Find(Of DataGridView)(f, "StationListBox")
                         grid.CurrentCell = grid(0, 0)
                         Return "Insert file(s)..."
@@ -131,11 +133,13 @@ Public Class SMERGETests
                                                          shown.Add(Driver.Find(Of TextBox)(f, "PrevSurfFileBox").Text)
                                                          shown.AddRange(prev.CheckedItems.Cast(Of Object).Select(Function(o) CStr(o)))
                                                          shown.Add(CStr(Driver.Find(Of ComboBox)(f, "MetFileFormatBox").SelectedIndex))
+                                                         shown.Add(CStr(Driver.Find(Of RadioButton)(f, "MetricUnitsButton").Checked))
+                                                         shown.Add(CStr(Driver.Find(Of RadioButton)(f, "YesStationPressureButton").Checked))
                                                          shown.AddRange(Driver.Find(Of DataGridView)(f, "StationListBox").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow) _
                                                              .Select(Function(r) Path.GetFileName(CStr(r.Cells(0).Value)).ToLower & " " & CStr(r.Cells(1).Value) & " " & CStr(r.Cells(2).Value) & " " & CStr(r.Cells(3).Value)))
                                                          Return "Cancel"
                                                      End Function, Closing)
-            Assert.Equal({d.InDir("prev.dat"), "14735", "94725", "4", "c.dat 14735 UTC-0500 100", "a.dat 14736 UTC-0500 101"}, shown)
+            Assert.Equal({d.InDir("prev.dat"), "14735", "94725", "4", "True", "True", "c.dat 14735 UTC-0500 100", "a.dat 14736 UTC-0500 101"}, shown)
         End Using
     End Sub
 

@@ -105,6 +105,12 @@ Public Class TERRELTests
             File.WriteAllText(d.InDir("a.dem"), "")
             File.WriteAllText(d.InDir("b.dem"), "")
             Dim types As New List(Of String)
+            ' Browse with no cell selected asks for a format first, as with an empty format cell.
+            d.Click("InputDataFilesToolStripMenuItem", Function(f)
+                                                            Driver.Find(Of DataGridView)(f, "DataFilesTable").ClearSelection()
+                                                            Return "Browse"
+                                                        End Function, "OK", "Cancel", Closing)
+            Assert.Contains("file format first", d.Shown(1))
             d.Click("InputDataFilesToolStripMenuItem", Function(f)
                                                             Dim table = Driver.Find(Of DataGridView)(f, "DataFilesTable")
                                                             types.AddRange(CType(table.Columns(0), DataGridViewComboBoxColumn).Items.Cast(Of String))
@@ -198,6 +204,13 @@ Public Class TERRELTests
                                                    Return "Cancel"
                                                End Function, Closing)
             Assert.Equal({"True", "2.5"}, shown)
+            ' An emptied point list opens again with no rows.
+            d.Click("DiscrToolStripMenuItem", Function(f)
+                                                   Driver.Find(Of DataGridView)(f, "DataXYTable").Rows.Clear()
+                                                   Return "OK"
+                                               End Function, Closing)
+            d.Click("DiscrToolStripMenuItem", Driver.Read(shown, "Cancel", "DataXYTable"), Closing)
+            Assert.Equal("", shown(2))
         End Using
     End Sub
 
@@ -259,6 +272,11 @@ Public Class TERRELTests
             d.Click("MenuExitFile", "Yes")
             Assert.True(d.Form.IsDisposed)
             Assert.Contains("! ITHRES = 55 !", File.ReadAllText(d.InDir("terrel.inp")))
+            d.Restart()
+            d.Click("MenuSaveFile", d.InDir("grid.inp"))
+            d.Click("GridSettingsToolStripMenuItem", TTMGrid("OK"), Closing)
+            d.Click("MenuExitFile", "Yes")
+            Assert.Contains("! NX = 10 !", File.ReadAllText(d.InDir("grid.inp")))
         End Using
     End Sub
 

@@ -169,8 +169,8 @@ Public Class frmInputDataFiles
 
     Private Sub BrowseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
         ' A format must be chosen before browsing, because it is passed to ImportFileList.
-        ' SelectedCells(0) requires that a cell is selected.
-        If IsNothing(Me.DataFilesTable.Item(0, Me.DataFilesTable.SelectedCells(0).RowIndex).Value) Then
+        ' No selected cell (Mono selects none when the dialog opens) counts as no format.
+        If Me.DataFilesTable.SelectedCells.Count = 0 OrElse IsNothing(Me.DataFilesTable.Item(0, Me.DataFilesTable.SelectedCells(0).RowIndex).Value) Then
             MessageBox.Show("Please enter a file format first", AppName(), MessageBoxButtons.OK)
             Exit Sub
         End If

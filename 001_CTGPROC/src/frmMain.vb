@@ -154,7 +154,10 @@ Public Class frmMain
                         Return False
                     End If
                     ' Update CurrentDirectory text box
+                    ' The handler writes the new folder to the config file; it is called here too, since
+                    ' the same text raises no TextChanged.
                     CurrentDirectory.Text = newDir.FullName
+                    CurrentDirectory_TextChanged(CurrentDirectory, EventArgs.Empty)
                 Else
                     ' If the user does not want to create the directory don't change the directory name
                     Return False

@@ -221,9 +221,10 @@ Public Class frmMain
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                     Return False
                 Else
-                    ' Assigning the full name fires CurrentDirectory_TextChanged, which moves both
-                    ' output boxes into the new folder.
+                    ' The handler moves the output boxes into the new folder and writes it to the config
+                    ' file; it is called here too, since the same text raises no TextChanged.
                     CurrentDirectory.Text = NewDirectory.FullName
+                    CurrentDirectory_TextChanged(CurrentDirectory, EventArgs.Empty)
                 End If
 
             Else
@@ -702,8 +703,6 @@ Public Class frmMain
             Dim Save As MsgBoxResult = MsgBox("Do you want to save the changes before exiting?", MsgBoxStyle.YesNoCancel)
             If Save = MsgBoxResult.Yes Then
                 If ParametersCorrect() Then
-                    ' This writes WorkingDirectory as WorkDir, while UpdateCALPROConfig takes it
-                    ' from the text box.
                     ConfigFileCopy.WorkDir = WorkingDirectory
                     ConfigFileCopy.Replace("PXTRACT_EXE", ExecutableFile.Text)
                     ConfigFileCopy.Replace("PXTRACT_PARAM", ParameterFile.Text)

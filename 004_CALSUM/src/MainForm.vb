@@ -146,6 +146,8 @@ Public Class MainForm
             ParamsEdited = True
 
             ' The first column is for the input names
+            ' With no current cell, Mono gives the new row the added columns too.
+            CalpuffFilesTable.CurrentCell = Nothing
             CalpuffFilesTable.ColumnCount = SpeciesNumberBox.Text * 2 + 1
 
             Dim i As Integer = 1
@@ -473,7 +475,7 @@ Public Class MainForm
         For i = 0 To CalpuffFilesTable.RowCount - 2
             CurrentLine = ""
             For j = 1 To CalpuffFilesTable.ColumnCount - 1
-                CurrentLine = CurrentLine & CalpuffFilesTable.Item(j, i).Value.ToString & " "
+                CurrentLine = CurrentLine & CStr(CalpuffFilesTable.Item(j, i).Value) & " "
             Next j
             CurrentLine = CurrentLine & " - Scaling factors (aX+b) for each species and file"
             AddLineTo(Contents, CurrentLine)
@@ -560,15 +562,15 @@ Public Class MainForm
         'Changes in the number of files
         CalpuffFilesTable.RowCount = NumberValue + 1
 
-        ' Record file names
+        ' Record file names: a name may hold " - " itself, so it ends at the last one on the line
         CurrentLineIndex = CurrentLineIndex + 1
         For i = 0 To CalpuffFilesTable.RowCount - 2
-            CalpuffFilesTable.Item(0, i).Value = Trim(Split(ContentArray(CurrentLineIndex + i), " - ")(0))
+            CalpuffFilesTable.Item(0, i).Value = Trim(Strings.Left(ContentArray(CurrentLineIndex + i), InStrRev(ContentArray(CurrentLineIndex + i), " - ") - 1))
         Next i
         CurrentLineIndex = CurrentLineIndex + CalpuffFilesTable.RowCount - 1
 
         ' Output file name
-        OutputFileBox.Text = Trim(Split(ContentArray(CurrentLineIndex), " - ")(0))
+        OutputFileBox.Text = Trim(Strings.Left(ContentArray(CurrentLineIndex), InStrRev(ContentArray(CurrentLineIndex), " - ") - 1))
         CurrentLineIndex = CurrentLineIndex + 1
 
         ' find compression flag for OUTPUT file (T, F)

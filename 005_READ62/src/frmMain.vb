@@ -147,10 +147,10 @@ Public Class frmMain
                               + "please specify a valid directory name", vbExclamation)
                     Return False
                 Else
-                    ' The full name replaces the typed text. This fires
-                    ' CurrentDirectory_TextChanged, which moves the output boxes into the new
-                    ' folder.
+                    ' The handler moves the output boxes into the new folder and writes it to the config
+                    ' file; it is called here too, since the same text raises no TextChanged.
                     CurrentDirectory.Text = NewDirectory.FullName
+                    CurrentDirectory_TextChanged(CurrentDirectory, EventArgs.Empty)
                 End If
             Else
                 Return False

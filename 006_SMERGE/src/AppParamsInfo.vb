@@ -269,11 +269,12 @@ Public Class AppParamsInfo
                 PrevStationsSelected(IndexPrevStationName) = True ' Default to TRUE
                 IndexPrevStationName += 1
 
-            ' These keys are accepted and return True so the read goes on, but no value is stored
-            ' here.
-            Case "LPCALC" 'Nothing to do (handle in PRE_CALPRO_Summary)
+            Case "LPCALC"
+                StationPressureCalculated = ConvStringToBool(VarVal)
 
-            Case "IHUSWO" 'Nothing to do (handle in PRE_CALPRO_Summary)
+            ' Save writes metric units as 2 and English units as 1.
+            Case "IHUSWO"
+                MetricUnitsUsed = (CInt(VarVal) = 2)
 
             ' An unknown key returns False. A known key with a value that cannot convert raises an
             ' exception instead of returning False.

@@ -164,9 +164,10 @@ Public Class frmMain
                                "please specify a valid directory name", MsgBoxStyle.Exclamation)
                         Return False
                     Else
-                        ' Writing the box fires CurrentDirectory_TextChanged, which moves both
-                        ' output files into this folder and writes it to the configuration file.
+                        ' The handler moves the output boxes into the new folder and writes it to the config
+                        ' file; it is called here too, since the same text raises no TextChanged.
                         CurrentDirectory.Text = DirInfo.FullName
+                        CurrentDirectory_TextChanged(CurrentDirectory, EventArgs.Empty)
                     End If
                 Else
                     Return False

@@ -155,9 +155,10 @@ Public Class frmMain
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", vbExclamation)
                     Return (False)
                 Else
-                    ' Replacing the text with the full name raises TextChanged, which rebases the
-                    ' output boxes and writes the config file.
+                    ' The handler moves the output boxes into the new folder and writes it to the config
+                    ' file; it is called here too, since the same text raises no TextChanged.
                     CurrentDirectory.Text = NewDir.FullName
+                    CurrentDirectory_TextChanged(CurrentDirectory, EventArgs.Empty)
                 End If
             Else
                 Return (False)

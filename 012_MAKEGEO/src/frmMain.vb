@@ -457,9 +457,9 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Closing prompts only when ParamsEdited is set, and on Yes saves only if FormChanged also
-    ''' reports a difference. Failed validation cancels the close so the fields can be corrected; No
-    ''' closes without saving.
+    ''' Closing prompts when FormChanged reports an edit (a main field, or ParamsEdited set by a
+    ''' dialog), and on Yes saves. Failed validation cancels the close so the fields can be
+    ''' corrected; No closes without saving.
     ''' </summary>
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim FileSaver As New SaveFileDialog, FormChangedStatus As Boolean

@@ -248,8 +248,8 @@ Public Class PrtmetInfo
 
         TimeSerieOutputFile = "PRTTIME.DAT"
 
-        ' Only the year, month and day of these dates are written. Hour and seconds come from the
-        ' Time fields. Example: started on 31 Dec, the period runs to 1 Jan of the next year 00:00
+        ' Only the year, month and day of these dates are written. The hour comes from the Time
+        ' fields, and the seconds (IBSEC, IESEC) are their minutes * 60 plus their seconds. Example: started on 31 Dec, the period runs to 1 Jan of the next year 00:00
         ' and JulianDayEnd is 1.
         ProcPeriodStartDate = Date.Now
         ProcPeriodEndDate = ProcPeriodStartDate.AddDays(1)
@@ -685,6 +685,10 @@ Public Class PrtmetInfo
                 ' Copied into each three-field row whose wind flag is 1. MVECT must be assigned
                 ' before the Subgroup 3b rows, which Save writes after it.
                 Me.AllLayersWindFormatPF = CInt(PrtmetVarVal)
+
+            Case "NSNAP"
+
+                Me.NumberOfSnapShots = CInt(PrtmetVarVal)
 
             Case "LSNAPTXT"
 

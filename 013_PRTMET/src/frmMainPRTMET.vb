@@ -192,9 +192,10 @@ Public Class frmMainPRTMET
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                     Return False
                 Else
-                    ' The box takes the full name of the created folder, which raises
-                    ' CurrentDirectory_TextChanged.
+                    ' The handler writes the new folder to the config file; it is called here too, since
+                    ' the same text raises no TextChanged.
                     CurrentDirectory.Text = NewDir.FullName
+                    CurrentDirectory_TextChanged(CurrentDirectory, EventArgs.Empty)
                 End If
             Else
                 Return False

@@ -688,7 +688,6 @@ Partial Class frmPRTMETOutputInfo
         '
         Me.LayerColumn.HeaderText = "Layer"
         Me.LayerColumn.Name = "LayerColumn"
-        Me.LayerColumn.ReadOnly = True
         Me.LayerColumn.Width = 45
         '
         'ListWindColumn

@@ -301,10 +301,16 @@ Public Class MyDataGridView
          '   Here this function will return an output if the file is in the table already 
 
          Dim rowIndex As Integer
-         ' Duplicates are always looked up in the file name column, whichever column is being
-         ' edited: column 1 where a file format list comes first, else column 0.
-         rowIndex = IsDuplicate(e.FormattedValue, Me, If(TypeOf Columns(0) Is DataGridViewComboBoxColumn, 1, 0))
-         If Me.Item(e.ColumnIndex, e.RowIndex).IsInEditMode Then
+         Dim FileColumn As Integer
+         ' Duplicates are looked up in the file name column (column 1 where a file format list
+         ' comes first, else column 0), and only an edit of that column is checked.
+         If TypeOf Columns(0) Is DataGridViewComboBoxColumn Then
+             FileColumn = 1
+         Else
+             FileColumn = 0
+         End If
+         rowIndex = IsDuplicate(e.FormattedValue, Me, FileColumn)
+         If Me.Item(e.ColumnIndex, e.RowIndex).IsInEditMode And e.ColumnIndex = FileColumn Then
              ' An empty value passes, and so does a value that only matches its own row. This
              ' lets a cell keep its existing file.
              If (Len(e.FormattedValue) <> 0) And (rowIndex <> e.RowIndex) And (rowIndex <> -1) Then

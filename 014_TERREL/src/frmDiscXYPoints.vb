@@ -165,7 +165,7 @@ Public Class frmDiscXYPoints
         If Not IsNothing(p.RecList) Then
             'if RecList was already set, offset the upper bound by one
 
-            Me.DataXYTable.Rows.Add(p.RecList.GetUpperBound(0) + 1)
+            If p.RecList.GetUpperBound(0) >= 0 Then Me.DataXYTable.Rows.Add(p.RecList.GetUpperBound(0) + 1)
 
             Dim r As Integer, c As Integer
             For r = 0 To p.RecList.GetUpperBound(0)
@@ -335,7 +335,7 @@ Public Class frmDiscXYPoints
         Me.DataXYTable.Rows.Clear()
 
         'one row a receptor, so offset the upper bound by one (the new-row placeholder stays empty)
-        Me.DataXYTable.Rows.Add(AppParamsInfoCopy.RecList.GetUpperBound(0) + 1)
+        If AppParamsInfoCopy.RecList.GetUpperBound(0) >= 0 Then Me.DataXYTable.Rows.Add(AppParamsInfoCopy.RecList.GetUpperBound(0) + 1)
 
         For r = 0 To AppParamsInfoCopy.RecList.GetUpperBound(0)
             For c = 0 To AppParamsInfoCopy.RecList.GetUpperBound(1)

@@ -211,6 +211,8 @@ Partial Public Class frmGridSettings
       ' Marks the grid as loaded so GetParametersFrom will not reread a .cmn file over these
       ' values.
       p.IsGridLoaded = True
+      ' It is only called when the form has changed, so the main form asks to save.
+      p.ParamsEdited = True
    End Sub
 
    Private Sub CopyParamsToGrid(ByRef g As GridSettings)

@@ -167,7 +167,8 @@ Public Class frmInputDataFiles
         End If
     End Sub
     Private Sub BrowseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
-        If IsNothing(DataFilesTable.Item(0, DataFilesTable.SelectedCells(0).RowIndex).Value) Then
+        ' No selected cell (Mono selects none when the dialog opens) counts as no format.
+        If DataFilesTable.SelectedCells.Count = 0 OrElse IsNothing(DataFilesTable.Item(0, DataFilesTable.SelectedCells(0).RowIndex).Value) Then
             MessageBox.Show("Please enter a file format first", Utils.AppName(), MessageBoxButtons.OK)
             Exit Sub
         End If

@@ -159,7 +159,10 @@ Public Class frmMain
                         Return False
                     End If
                     ' Update CurrentDirectory text box
+                    ' The handler writes the new folder to the config file; it is called here too, since
+                    ' the same text raises no TextChanged.
                     CurrentDirectory.Text = newDir.FullName
+                    CurrentDirectory_TextChanged(CurrentDirectory, EventArgs.Empty)
                 Else
                     ' If the user does not want to create the directory don't change the directory name
                     Return False
@@ -550,7 +553,7 @@ Public Class frmMain
         If AppParamsInfoCopy.ParamsEdited Then
             select1 = MsgBox("Do you want to save the changes before exiting?", MsgBoxStyle.YesNoCancel)
 
-            ' If the user wants to save the changes, save them if the form has been changed
+            ' If the user wants to save the changes, save them once the fields are correct
             If select1 = MsgBoxResult.Yes Then
                     If ParametersCorrect() Then
                         CopyParametersTo(AppParamsInfoCopy)
