@@ -56,7 +56,6 @@ Partial Class frmMain
         Me.UtilitiesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EditFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ViewMapsCALVIEWToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpManualToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
@@ -424,7 +423,7 @@ Partial Class frmMain
         '
         'UtilitiesToolStripMenuItem
         '
-        Me.UtilitiesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewFileToolStripMenuItem, Me.EditFileToolStripMenuItem, Me.ViewMapsCALVIEWToolStripMenuItem})
+        Me.UtilitiesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewFileToolStripMenuItem, Me.EditFileToolStripMenuItem})
         Me.UtilitiesToolStripMenuItem.Name = "UtilitiesToolStripMenuItem"
         Me.UtilitiesToolStripMenuItem.Size = New System.Drawing.Size(53, 20)
         Me.UtilitiesToolStripMenuItem.Text = "Utilities"
@@ -441,12 +440,6 @@ Partial Class frmMain
         Me.EditFileToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F5
         Me.EditFileToolStripMenuItem.Size = New System.Drawing.Size(247, 22)
         Me.EditFileToolStripMenuItem.Text = "Edit File..."
-        '
-        'ViewMapsCALVIEWToolStripMenuItem
-        '
-        Me.ViewMapsCALVIEWToolStripMenuItem.Name = "ViewMapsCALVIEWToolStripMenuItem"
-        Me.ViewMapsCALVIEWToolStripMenuItem.Size = New System.Drawing.Size(247, 22)
-        Me.ViewMapsCALVIEWToolStripMenuItem.Text = "View Maps (CALVIEW)"
         '
         '
         '
@@ -668,7 +661,6 @@ Partial Class frmMain
     Friend WithEvents RunAppToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UtilitiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EditFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMapsCALVIEWToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator

@@ -213,7 +213,11 @@ Public Class frmMain
         p.DataOutputFile = Trim(DataOutputFile.Text)
 
         p.CoastLineProcessed = ProcessCoastLineYesButton.Checked
-        p.OutputFileType = If(FinalFormatYesButton.Checked, 0, 1)
+        If FinalFormatYesButton.Checked Then
+            p.OutputFileType = 0
+        Else
+            p.OutputFileType = 1
+        End If
 
         ' Only these four fields are replaced by the raw text box contents, upper-cased when lower
         ' case is off. The data output name keeps the trimmed value set above.
@@ -387,34 +391,6 @@ Public Class frmMain
                     End If
                 End If
             End If
-        End If
-    End Sub
-
-    ' Run CALVIEW to view maps
-    Private Sub ViewMapsCALVIEWToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewMapsCALVIEWToolStripMenuItem.Click
-        ' CALVIEW is expected in a sibling folder of the application folder. With the application
-        ' in "C:\X\App", the path is "C:\X\Calview\".
-        Dim CALVIEW_path As String = System.IO.Directory.GetParent(My.Application.Info.DirectoryPath).FullName & "\Calview\"
-        Dim ViewEdit As System.Diagnostics.Process = New System.Diagnostics.Process
-        Dim CALVIEWConfigFileInfo As ConfigFileInfo
-        If System.IO.Directory.Exists(CALVIEW_path) Then
-            Try
-                CALVIEWConfigFileInfo = New ConfigFileInfo(CALVIEW_path & "CALVIEW.CFG")
-                ' CALVIEW's configuration gets this project's folder before launch so that it
-                ' opens there.
-                CALVIEWConfigFileInfo.WorkDir = GuessBrowsingFolder(CurrentDirectory.Text)
-                CALVIEWConfigFileInfo.Update()
-                ViewEdit.StartInfo.FileName = CALVIEW_path & "CALVIEW.EXE"
-                If System.IO.File.Exists(ViewEdit.StartInfo.FileName) Then
-                    ViewEdit.Start()
-                Else
-                    MsgBox("Unable to find" & ViewEdit.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
-                End If
-            Catch ex As System.IO.IOException
-                MsgBox(ex.Message)
-            End Try
-        Else
-            MsgBox("Unable to find folder " & CALVIEW_path)
         End If
     End Sub
 

@@ -270,14 +270,28 @@ Public Class PostUtilInfo
     Public Function Read(ByVal FileName As String) As Boolean
         Dim Lines() As String
         Dim i As Integer
-        Dim Exe As String = ExecutableFile, Param As String = ParameterFile, Editor As String = TextEditor
+        Dim Exe As String
+        Dim Param As String
+        Dim Editor As String
         Dim StartTime As Date
 
+        Exe = ExecutableFile
+        Param = ParameterFile
+        Editor = TextEditor
         Initialise(ConfigFileCopy)
-        ExecutableFile = Exe : ParameterFile = Param : TextEditor = Editor
-        MetType = 0 : IndexCount = 0 : IndexRelHumCount = 0 : IndexTempCount = 0 : IndexAirCount = 0
-        IndexCalpuffFilesCount = 0 : IndexInputSpeciesCount = 0 : IndexWrittenOutSpeciesCount = 0
-        IndexComputedSpeciesCount = 0 : IndexScaledFile = 0
+        ExecutableFile = Exe
+        ParameterFile = Param
+        TextEditor = Editor
+        MetType = 0
+        IndexCount = 0
+        IndexRelHumCount = 0
+        IndexTempCount = 0
+        IndexAirCount = 0
+        IndexCalpuffFilesCount = 0
+        IndexInputSpeciesCount = 0
+        IndexWrittenOutSpeciesCount = 0
+        IndexComputedSpeciesCount = 0
+        IndexScaledFile = 0
         Lines = File.ReadAllText(FileName).Replace(vbLf, "").Split(CChar(vbCr))
         For i = 0 To 2
             ProjectTitle(i) = Lines(i)

@@ -688,6 +688,7 @@ Partial Class frmPRTMETOutputInfo
         '
         Me.LayerColumn.HeaderText = "Layer"
         Me.LayerColumn.Name = "LayerColumn"
+        Me.LayerColumn.ValueType = GetType(Integer)
         Me.LayerColumn.Width = 45
         '
         'ListWindColumn

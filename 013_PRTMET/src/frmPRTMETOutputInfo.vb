@@ -6,8 +6,6 @@
 Public Class frmPRTMETOutputInfo
     Private PrevFormCopy As frmPRTMETProc
     Public PrtmetParamCopy As PrtmetInfo
-    ''' <summary>The controls' values as GetParametersFrom left them, to tell an edit.</summary>
-    Private ShownValues As String
 
     Public Sub New(ByVal PrevForm As frmPRTMETProc, ByVal p As PrtmetInfo, ByVal SequentialMode As Boolean)
         InitializeComponent()
@@ -69,8 +67,6 @@ Public Class frmPRTMETOutputInfo
             LayersTable(4, i).Value = p.SelectedLayers(i).HorizontalWind.FormatPF <> TFormatPF.Undef
             LayersTable(5, i).Value = p.SelectedLayers(i).Temperature.PF
         Next i
-
-        ShownValues = FormValues()
     End Sub
 
     Private Sub CopyParametersTo(ByVal p As PrtmetInfo)
@@ -111,10 +107,18 @@ Public Class frmPRTMETOutputInfo
         ReDim Preserve p.SelectedLayers(0 To Math.Max(LayersTable.RowCount, 1) - 1)
         For i = 0 To LayersTable.RowCount - 1
             p.SelectedLayers(i).LayerIndex = CInt(LayersTable(0, i).Value)
-            p.SelectedLayers(i).HorizontalWind.FormatLF = If(CBool(LayersTable(1, i).Value), p.AllLayersWindFormatLF, TFormatLF.Undef)
+            If CBool(LayersTable(1, i).Value) Then
+                p.SelectedLayers(i).HorizontalWind.FormatLF = p.AllLayersWindFormatLF
+            Else
+                p.SelectedLayers(i).HorizontalWind.FormatLF = TFormatLF.Undef
+            End If
             p.SelectedLayers(i).VerticalWind.LF = CBool(LayersTable(2, i).Value)
             p.SelectedLayers(i).Temperature.LF = CBool(LayersTable(3, i).Value)
-            p.SelectedLayers(i).HorizontalWind.FormatPF = If(CBool(LayersTable(4, i).Value), p.AllLayersWindFormatPF, TFormatPF.Undef)
+            If CBool(LayersTable(4, i).Value) Then
+                p.SelectedLayers(i).HorizontalWind.FormatPF = p.AllLayersWindFormatPF
+            Else
+                p.SelectedLayers(i).HorizontalWind.FormatPF = TFormatPF.Undef
+            End If
             p.SelectedLayers(i).Temperature.PF = CBool(LayersTable(5, i).Value)
         Next i
 
@@ -126,40 +130,62 @@ Public Class frmPRTMETOutputInfo
     End Sub
 
     ''' <summary>
-    ''' Every box, check box and layer cell of the form, in one string.
+    ''' Compares the form with PrtmetParamCopy field by field. Any difference also sets
+    ''' ParamsEdited.
     ''' </summary>
-    Private Function FormValues() As String
-        Dim Values As New List(Of String)
-        Dim Pending As New Queue(Of Control)({Me})
-        Do While Pending.Count > 0
-            Dim c As Control = Pending.Dequeue()
-            For Each Child As Control In c.Controls
-                Pending.Enqueue(Child)
-            Next
-            If TypeOf c Is CheckBox Then Values.Add(CStr(CType(c, CheckBox).Checked))
-            If TypeOf c Is ComboBox Then Values.Add(CStr(CType(c, ComboBox).SelectedIndex))
-            If TypeOf c Is NumericUpDown Then Values.Add(CStr(CType(c, NumericUpDown).Value))
-        Loop
-        For Each Row As DataGridViewRow In LayersTable.Rows
-            For Each Cell As DataGridViewCell In Row.Cells
-                Values.Add(CStr(Cell.Value))
-            Next
-        Next
-        Return String.Join("|", Values)
+    Private Function FormChanged() As Boolean
+        Dim i As Integer
+        Dim p As PrtmetInfo = PrtmetParamCopy
+
+        FormChanged = False
+        If HeaderVarBox.Checked <> p.HeaderVar.LF _
+        Or ControlFileImageBox.Checked <> p.ControlFileImage.LF _
+        Or SurfaceBox.Checked <> p.Surface.LF _
+        Or UpperAirBox.Checked <> p.UpperAir.LF _
+        Or PrecipitationBox.Checked <> p.Precipitation.LF _
+        Or NearestSurfStationBox.Checked <> p.NearestSurfStation.LF _
+        Or File3DDatBox.Checked <> p.File3DDat.LF _
+        Or LeafAreaIndexBox.SelectedIndex <> p.LeafAreaIndex.FormatLF + 1 _
+        Or LandUseBox.SelectedIndex <> p.LandUse.FormatLF + 1 _
+        Or TerrainBox.SelectedIndex <> p.Terrain.FormatLF + 1 _
+        Or RoughnessBox.SelectedIndex <> p.Roughness.FormatLF + 1 _
+        Or PGStabilityBox.SelectedIndex <> p.PGStability.FormatLF + 1 _
+        Or UStarBox.SelectedIndex <> p.UStar.FormatLF + 1 _
+        Or MoninObukhovBox.SelectedIndex <> p.MoninObukhov.FormatLF + 1 _
+        Or WStarBox.SelectedIndex <> p.WStar.FormatLF + 1 _
+        Or MixingHeightBox.SelectedIndex <> p.MixingHeight.FormatLF + 1 _
+        Or PrecipRateBox.SelectedIndex <> p.PrecipRate.FormatLF + 1 _
+        Or WindSpeedDirOrUVBox.SelectedIndex <> p.WindSpeedDirOrUV _
+        Or CompatPlotBox.SelectedIndex <> CInt(p.CompatPlotIndex) - 1 _
+        Or AllTextBox.Checked <> p.IsOutputFormatAllText _
+        Or PlotPrecipRateBox.Checked <> p.PrecipRate.PF _
+        Or PlotMixingHeightBox.Checked <> p.MixingHeight.PF _
+        Or PlotPGStabilityBox.Checked <> p.PGStability.PF _
+        Or PlotWindFormatBox.SelectedIndex <> Math.Max(CInt(p.AllLayersWindFormatPF), 0) _
+        Or SteppingIntervalBox.Value <> CInt(p.SteppingIntervalIndex) _
+        Or SnapShotsBox.Value <> p.NumberOfSnapShots _
+        Or ListLayersBox.Value <> p.NumberOfLayersSelectedListFile _
+        Or PlotLayersBox.Value <> p.NumberOfLayersSelectedPlotFile _
+        Or ListWindFormatBox.SelectedIndex <> Math.Max(CInt(p.AllLayersWindFormatLF), 0) _
+        Or LayersTable.RowCount - 1 > p.SelectedLayers.GetUpperBound(0) Then
+            FormChanged = True
+        Else
+            For i = 0 To LayersTable.RowCount - 1
+                If CInt(LayersTable(0, i).Value) <> p.SelectedLayers(i).LayerIndex _
+                Or CBool(LayersTable(1, i).Value) <> (p.SelectedLayers(i).HorizontalWind.FormatLF <> TFormatLF.Undef) _
+                Or CBool(LayersTable(2, i).Value) <> p.SelectedLayers(i).VerticalWind.LF _
+                Or CBool(LayersTable(3, i).Value) <> p.SelectedLayers(i).Temperature.LF _
+                Or CBool(LayersTable(4, i).Value) <> (p.SelectedLayers(i).HorizontalWind.FormatPF <> TFormatPF.Undef) _
+                Or CBool(LayersTable(5, i).Value) <> p.SelectedLayers(i).Temperature.PF Then
+                    FormChanged = True
+                End If
+            Next i
+        End If
+        If FormChanged Then PrtmetParamCopy.ParamsEdited = True
     End Function
 
-    ''' <summary>
-    ''' Copies the form into PrtmetParamCopy and sets ParamsEdited when anything was changed.
-    ''' </summary>
-    Private Sub CopyIfChanged()
-        If FormValues() <> ShownValues Then
-            PrtmetParamCopy.ParamsEdited = True
-            CopyParametersTo(PrtmetParamCopy)
-        End If
-    End Sub
-
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click, ButtonDone.Click
-        CopyIfChanged()
+        If FormChanged() Then CopyParametersTo(PrtmetParamCopy)
         DialogResult = DialogResult.OK
     End Sub
 
@@ -172,7 +198,7 @@ Public Class frmPRTMETOutputInfo
     ''' themselves behind this step.
     ''' </summary>
     Private Sub ButtonPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrevious.Click
-        CopyIfChanged()
+        If FormChanged() Then CopyParametersTo(PrtmetParamCopy)
         DialogResult = DialogResult.Cancel
         PrevFormCopy.Show()
     End Sub
@@ -186,7 +212,11 @@ Public Class frmPRTMETOutputInfo
 
         LayersTable.RowCount = CInt(Math.Max(ListLayersBox.Value, PlotLayersBox.Value))
         For i = First To LayersTable.RowCount - 1
-            LayersTable(0, i).Value = If(i = 0, 1, CInt(LayersTable(0, i - 1).Value) + 1)
+            If i = 0 Then
+                LayersTable(0, i).Value = 1
+            Else
+                LayersTable(0, i).Value = CInt(LayersTable(0, i - 1).Value) + 1
+            End If
         Next i
     End Sub
 End Class
