@@ -106,7 +106,7 @@ Public Class CTGPROCTests
                                                             types.AddRange(CType(table.Columns(0), DataGridViewComboBoxColumn).Items.Cast(Of String))
                                                             table.Rows.Add()
                                                             table(0, 0).Value = types(0)
-                                                            table.CurrentCell = table(1, 0)
+                                                            table.CurrentCell = table(0, 0)
                                                             Return "Browse"
                                                         End Function, d.InDir("a.ctg") & "|" & d.InDir("b.ctg") & "|" & d.InDir("c.ctg"), _
                                                         Function(f)

@@ -116,7 +116,7 @@ Public Class TERRELTests
                                                             types.AddRange(CType(table.Columns(0), DataGridViewComboBoxColumn).Items.Cast(Of String))
                                                             table.Rows.Add()
                                                             table(0, 0).Value = types(7)
-                                                            table.CurrentCell = table(1, 0)
+                                                            table.CurrentCell = table(0, 0)
                                                             Return "Browse"
                                                         End Function, d.InDir("a.dem") & "|" & d.InDir("b.dem"), "OK", Closing)
             Assert.Equal(13, types.Count)
@@ -211,6 +211,28 @@ Public Class TERRELTests
                                                End Function, Closing)
             d.Click("DiscrToolStripMenuItem", Driver.Read(shown, "Cancel", "DataXYTable"), Closing)
             Assert.Equal("", shown(2))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DiscretePointsAddedToAReopenedListAreSaved()
+        Using d = Start()
+            d.Ctl(Of RadioButton)("DiscretePtsYesButton").Checked = True
+            d.Click("DiscrToolStripMenuItem", Function(f)
+                                                   Dim table = Driver.Find(Of DataGridView)(f, "DataXYTable")
+                                                   table.Rows.Add(1, 500, 4100)
+                                                   table.Rows.Add(2, 501, 4101)
+                                                   Return "OK"
+                                               End Function, Closing)
+            SaveAndOpenBack(d)
+            d.Click("DiscrToolStripMenuItem", Function(f)
+                                                   Driver.Find(Of DataGridView)(f, "DataXYTable").Rows.Add(3, 502, 4102)
+                                                   Return "OK"
+                                               End Function, Closing)
+            SaveAndOpenBack(d)
+            Dim shown As New List(Of String)
+            d.Click("DiscrToolStripMenuItem", Driver.Read(shown, "Cancel", "DataXYTable"), Closing)
+            Assert.Equal("1,2,3", shown(0))
         End Using
     End Sub
 

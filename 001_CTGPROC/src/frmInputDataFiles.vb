@@ -174,8 +174,11 @@ Public Class frmInputDataFiles
             MessageBox.Show("Please enter a file format first", AppName(), MessageBoxButtons.OK)
             Exit Sub
         End If
-        ' When the format cell is selected, selection moves to the file-name cell of the same row.
-        If Me.DataFilesTable.SelectedCells(0).ColumnIndex = 0 Then Me.DataFilesTable.Item(1, Me.DataFilesTable.SelectedCells(0).RowIndex).Selected = True
+        ' When the format cell is selected, selection moves from it to the file-name cell of the same row.
+        If Me.DataFilesTable.SelectedCells(0).ColumnIndex = 0 Then
+            Me.DataFilesTable.Item(1, Me.DataFilesTable.SelectedCells(0).RowIndex).Selected = True
+            Me.DataFilesTable.Item(0, Me.DataFilesTable.SelectedCells(0).RowIndex).Selected = False
+        End If
         Me.DataFilesTable.ImportFileList("Land use data All (*.*)|*.*", True, "Choose one or more land use data File", AppParamsInfoCopy.WorkingDirectory, Me.DataFilesTable.Item(0, Me.DataFilesTable.SelectedCells(0).RowIndex).Value)
     End Sub
 

@@ -596,37 +596,37 @@ Public Class frmMainPRTMET
     End Sub
 
     ''' <summary>
-    ''' Cancel keeps the window open. On Yes, invalid parameters also cancel the close. When
-    ''' ParamsEdited is set but the boxes match the stored values, nothing is saved. The CALPRO.CFG
+    ''' Cancel keeps the window open. On Yes, invalid parameters also cancel the close; otherwise the
+    ''' control file is saved, as New and Open do, also when only a dialog changed it. The CALPRO.CFG
     ''' entries for executable, parameter file and working folder are written before the control
     ''' file is saved. When IsWriteOk is False, only a message is shown.
     ''' </summary>
     Private Sub frmMainPRTMET_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim FormChangedVar As Boolean
         Dim SaveDiag As New SaveFileDialog
+        ' Called for its side effect: it sets ParamsEdited when the boxes differ from the stored
+        ' values.
         FormChangedVar = FormChanged()
         If PrtmetParamCopy.ParamsEdited Then
             Dim Rep As MsgBoxResult = MsgBox("Do you want to save the changes before exiting?", MsgBoxStyle.YesNoCancel)
             If Rep = MsgBoxResult.Yes Then
 
-                If FormChangedVar Then
-                    If ParametersCorrect() Then
+                If ParametersCorrect() Then
 
-                        CopyParametersTo(PrtmetParamCopy)
-                        ConfigFileCopy.WorkDir = PrtmetParamCopy.WorkingDirectory
-                        ConfigFileCopy.Replace("PRTMET_EXE", PrtmetParamCopy.ExecutableFile)
-                        ConfigFileCopy.Replace("PRTMET_PARAM", PrtmetParamCopy.ParameterFile)
-                        ConfigFileCopy.Update()
-                        If Not ConfigFileCopy.IsWriteOk Then
-                            MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
-                        End If
-
-                        SavePRTMETControlFile()
-
-
-                    Else
-                        e.Cancel = True
+                    CopyParametersTo(PrtmetParamCopy)
+                    ConfigFileCopy.WorkDir = PrtmetParamCopy.WorkingDirectory
+                    ConfigFileCopy.Replace("PRTMET_EXE", PrtmetParamCopy.ExecutableFile)
+                    ConfigFileCopy.Replace("PRTMET_PARAM", PrtmetParamCopy.ParameterFile)
+                    ConfigFileCopy.Update()
+                    If Not ConfigFileCopy.IsWriteOk Then
+                        MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
                     End If
+
+                    SavePRTMETControlFile()
+
+
+                Else
+                    e.Cancel = True
                 End If
             ElseIf Rep = MsgBoxResult.Cancel Then
                 e.Cancel = True

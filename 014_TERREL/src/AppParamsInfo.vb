@@ -538,11 +538,12 @@ Public Class AppParamsInfo
         Easting = 0.0
         Northing = 0.0
         ' A list read from a CALPUFF file has xyValidFormatFilename set to a separate "_converted"
-        ' path. That list is first written out as plain comma-separated text, so that XYINP can
-        ' point at a file the processor accepts. Plain text input files are used as they are and
-        ' are not rewritten.
+        ' path, and points typed into the table go to the working directory's xyin_converted.dat
+        ' (also when that file is the one just opened). The list is written out as plain
+        ' comma-separated text, so that XYINP can point at a file the processor accepts. A user's
+        ' own plain text input file is used as it is and is not rewritten.
         If XYElevationsProcessed Then
-            If Not xyValidFormatFilename = xyInputFileName Then
+            If Not xyValidFormatFilename = xyInputFileName Or xyValidFormatFilename = WorkingDirectory & "\xyin_converted.dat" Then
                 Dim TxtLine As String
                 For i = 0 To RecList.GetUpperBound(0)
                     TxtLine = ""
@@ -1193,7 +1194,7 @@ Public Class AppParamsInfo
                 FileContent = FileContent.Replace(vbLf, "")
                 Lines = FileContent.Split(vbCr)
                 ' A plain list is used in place, so Save sees the same name as xyInputFileName and
-                ' does not rewrite it.
+                ' does not rewrite it (unless it is the working directory's xyin_converted.dat).
                 xyValidFormatFilename = FileName
                 ' Separators are tried in the order comma, space, tab. The first one that yields
                 ' at least one fully numeric row is kept, and later separators are not tried.

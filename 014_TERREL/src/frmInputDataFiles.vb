@@ -173,9 +173,10 @@ Public Class frmInputDataFiles
             Exit Sub
         End If
         ' The import targets the file name column, so the selection is moved off the format column
-        ' first.
+        ' first (both cells are in the same row).
         If DataFilesTable.SelectedCells(0).ColumnIndex = 0 Then
             DataFilesTable.Item(1, DataFilesTable.SelectedCells(0).RowIndex).Selected = True
+            DataFilesTable.Item(0, DataFilesTable.SelectedCells(0).RowIndex).Selected = False
         End If
         DataFilesTable.ImportFileList("Terrain data All (*.*)|*.*", True, "Choose one or more Terrain data File", AppParamsInfoCopy.WorkingDirectory, DataFilesTable.Item(0, DataFilesTable.SelectedCells(0).RowIndex).Value)
     End Sub
