@@ -602,11 +602,10 @@ Public Class frmMainPRTMET
     ''' file is saved. When IsWriteOk is False, only a message is shown.
     ''' </summary>
     Private Sub frmMainPRTMET_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim FormChangedVar As Boolean
         Dim SaveDiag As New SaveFileDialog
         ' Called for its side effect: it sets ParamsEdited when the boxes differ from the stored
         ' values.
-        FormChangedVar = FormChanged()
+        FormChanged()
         If PrtmetParamCopy.ParamsEdited Then
             Dim Rep As MsgBoxResult = MsgBox("Do you want to save the changes before exiting?", MsgBoxStyle.YesNoCancel)
             If Rep = MsgBoxResult.Yes Then
