@@ -105,6 +105,7 @@ Public Class AppParamsInfo
         DataOutputFile = "lu.dat"
 
         ContFile = "prev.dat" ' Input Group (0), in case LPREV=T, the name of the previous LU Dat file
+        PrevDatFile = "prev.dat"
         TextEditor = configFile.TxtEditor
         CoastLineProcessed = False ' Input Group (1), Is coastline data processed?  (LCOAST)
 
