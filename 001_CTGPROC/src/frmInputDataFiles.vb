@@ -27,11 +27,11 @@ Public Class frmInputDataFiles
             For i = 0 To p.LandUseFileName.GetUpperBound(0)
                 ' Entries that are Nothing are skipped.
                 If Not IsNothing(p.LandUseFileName(i)) Then
-                    Me.DataFilesTable.Rows.Insert(i)
-                    Me.DataFilesTable.Item(1, i).Value = p.LandUseFileName(i)
+                    Dim r As Integer = Me.DataFilesTable.Rows.Add()
+                    Me.DataFilesTable.Item(1, r).Value = p.LandUseFileName(i)
                     ' The returned text must match a Column2 item character for character, padding
                     ' included, or the combo cell will not show it.
-                    Me.DataFilesTable.Item(0, i).Value = GetLineFromFormat(p.LandUseFileFormat(i))
+                    Me.DataFilesTable.Item(0, r).Value = GetLineFromFormat(p.LandUseFileFormat(i))
                 End If
             Next i
             DataFilesTable.UpdateHeaderRowsIndex()
@@ -41,12 +41,12 @@ Public Class frmInputDataFiles
         Dim bRes As Boolean = False
         ' The grid counts one row more than the saved arrays hold, so a different count alone
         ' marks the form as changed.
-        If Me.DataFilesTable.Rows.Count - 1 <> AppParamsInfoCopy.LandUseFileName.GetUpperBound(0) Then
+        If Me.DataFilesTable.Rows.Count - 2 <> AppParamsInfoCopy.LandUseFileName.GetUpperBound(0) Then
             bRes = True
         Else
             Dim i As Integer
             For i = 0 To AppParamsInfoCopy.LandUseFileName.GetUpperBound(0)
-                If AppParamsInfoCopy.LandUseFileName(i) <> Me.DataFilesTable.Item(1, i).Value Or AppParamsInfoCopy.LandUseFileFormat(i) <> Me.DataFilesTable.Item(0, i).Value Then
+                If AppParamsInfoCopy.LandUseFileName(i) <> Me.DataFilesTable.Item(1, i).Value Or GetLineFromFormat(AppParamsInfoCopy.LandUseFileFormat(i)) <> Me.DataFilesTable.Item(0, i).Value Then
                     bRes = True
                 End If
             Next i
