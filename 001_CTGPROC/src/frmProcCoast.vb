@@ -189,7 +189,7 @@ Public Class frmProcCoast
     Handles Me.FormClosing
 
         ' Only user-initiated closes ask to save. Answering No closes without copying. Answering
-        ' Yes with invalid input shows the error, copies nothing and still closes.
+        ' Yes with invalid input shows the error, copies nothing and keeps the form open.
         If e.CloseReason = CloseReason.UserClosing Then
             Dim z As MsgBoxResult = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
             If z = MsgBoxResult.Yes Then
@@ -197,6 +197,8 @@ Public Class frmProcCoast
                     If FormChanged() Then
                         CopyParametersTo(AppParamsInfoCopy)
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf z = MsgBoxResult.Cancel Then
                 e.Cancel = True
