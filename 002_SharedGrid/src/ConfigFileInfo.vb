@@ -94,6 +94,7 @@ Public Class ConfigFileInfo
             ' Stored as "name, path", as the setter writes it; the part after the first comma is
             ' returned.
             I = Split(Find("Editor"), ",")
+            If I.Length < 2 Then Return ""
             Return Trim(I(1))
         End Get
         Set(ByVal Value As String)
