@@ -31,9 +31,11 @@ Public Class frmLayersheight
             MessageBox.Show("Cell face height number 1 MUST be zero", Utils.AppName(), MessageBoxButtons.OK)
             Return
         End If
+        If IsNothing(GridCopy.ZFaces) OrElse GridCopy.ZFaces.Length < LayersHeightTable.RowCount Then
+            ReDim Preserve GridCopy.ZFaces(LayersHeightTable.RowCount - 1)
+        End If
         For i = 0 To LayersHeightTable.RowCount - 1
-            ' Writes into the existing array; rows cannot be added, so the row count matches what
-            ' was loaded.
+            ' Writes into the array, which is sized above to hold every row; rows cannot be added.
             GridCopy.ZFaces(i) = LayersHeightTable.Item(0, i).Value
         Next
         Me.Close()
