@@ -14,7 +14,7 @@ Module Utils
             Me.Hour = iHour
             Me.Min = iMinute
             Me.sec = iSecond
-
+            Return Me
         End Function
     End Structure
 
@@ -158,14 +158,14 @@ Module Utils
         End If
     End Function
 
-    Public Sub ConvSecIntoMinAndSec(ByVal MinutesAndSeconds As Integer, ByVal Minutes As Integer, ByVal Seconds As Integer)
+    Public Sub ConvSecIntoMinAndSec(ByVal MinutesAndSeconds As Integer, ByRef Minutes As Integer, ByRef Seconds As Integer)
         '---------------------------------------------------------
         Minutes = MinutesAndSeconds \ 60
+        Seconds = MinutesAndSeconds Mod 60
         If Minutes = 60 Then
             Minutes = 59
             Seconds = 60
         End If
-        Seconds = MinutesAndSeconds Mod 60
         '---------------------------------------------------------
     End Sub
 
@@ -222,7 +222,7 @@ Module Utils
                     nx = CType(Trim(xxx.Substring(iFound)), Integer)
 
                     iFound = InStr(Trim(sNum(1)), "=")
-                    ny = CType(Trim(sNum(1).Substring(iFound)), Integer)
+                    ny = CType(Trim(Trim(sNum(1)).Substring(iFound)), Integer)
 
 
                     Return (True)
