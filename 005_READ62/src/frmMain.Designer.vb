@@ -163,8 +163,8 @@ Partial Class frmMain
         'SoundingSubstituteToolStripMenuItem
         '
         Me.SoundingSubstituteToolStripMenuItem.Name = "SoundingSubstituteToolStripMenuItem"
-        Me.SoundingSubstituteToolStripMenuItem.ShortcutKeyDisplayString = "Ctrl+R"
-        Me.SoundingSubstituteToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R), System.Windows.Forms.Keys)
+        Me.SoundingSubstituteToolStripMenuItem.ShortcutKeyDisplayString = "Ctrl+U"
+        Me.SoundingSubstituteToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.U), System.Windows.Forms.Keys)
         Me.SoundingSubstituteToolStripMenuItem.Size = New System.Drawing.Size(279, 22)
         Me.SoundingSubstituteToolStripMenuItem.Text = "Sounding repair and substitution"
         '
