@@ -108,8 +108,11 @@ Public Class READ62Tests
             d.Click("ProcessingOptionsToolStripMenuItem", Function(f)
                                                                Driver.Find(Of DateTimePicker)(f, "EndDateBox").Value = Driver.Find(Of DateTimePicker)(f, "StartDateBox").Value.AddDays(-2)
                                                                Return "OK"
-                                                           End Function, "OK", "Cancel", Closing)
+                                                           End Function, "OK", "Cancel", "Yes", "OK", "Cancel", "Cancel", Closing)
             Assert.Contains("Ending date must be greater than starting date", d.Shown(1))
+            ' Yes to saving on close shows the same error and keeps the dialog open (Mono asks
+            ' once more, as the Cancel button's result still stands, and Cancel keeps it).
+            Assert.Contains("Ending date must be greater than starting date", d.Shown(4))
         End Using
     End Sub
 

@@ -144,6 +144,8 @@ Public Class frmProcOptions
                         If FormChanged() Then
                             CopyParametersTo(AppParamsInfoCopy)
                         End If
+                    Else
+                        e.Cancel = True
                     End If
                 Case MsgBoxResult.Cancel
                     e.Cancel = True
