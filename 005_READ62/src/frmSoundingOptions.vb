@@ -204,8 +204,8 @@ Public Class frmSoundingOptions
 
             If result = MsgBoxResult.Yes Then
 
-                ' If the entries fail the check, the form still closes and nothing is copied,
-                ' because e.Cancel is set only for the Cancel answer.
+                ' If the entries fail the check, nothing is copied and the form stays open for
+                ' correction.
                 If ParametersCorrect() Then
 
                     ' Update the application parameters 
@@ -214,6 +214,10 @@ Public Class frmSoundingOptions
                         CopyParametersTo(AppParamsInfoCopy)
 
                     End If
+
+                Else
+
+                    e.Cancel = True
 
                 End If
 
