@@ -137,12 +137,13 @@ Public Class frmSoundingSub
             Dim response As MsgBoxResult = MsgBox("Do you want to save your changes before closing ? ", _
                                     MsgBoxStyle.OkCancel Or MsgBoxStyle.YesNoCancel)
             If response = MsgBoxResult.Yes Then     ' Save changes
-                ' If the check fails here, nothing is copied and the close still goes ahead,
-                ' because e.Cancel stays False.
+                ' If the check fails here, nothing is copied and the close is cancelled.
                 If ParametersCorrect() Then
                     If FormChanged() Then
                         CopyParametersTo(AppParamsInfoCopy)
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf response = MsgBoxResult.Cancel Then  ' Do not unload
                 e.Cancel = True
