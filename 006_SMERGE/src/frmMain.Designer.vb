@@ -404,7 +404,7 @@ Partial Class frmMain
         'StationInfoToolStripMenuItem
         '
         Me.StationInfoToolStripMenuItem.Name = "StationInfoToolStripMenuItem"
-        Me.StationInfoToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.StationInfoToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.I), System.Windows.Forms.Keys)
         Me.StationInfoToolStripMenuItem.Size = New System.Drawing.Size(229, 22)
         Me.StationInfoToolStripMenuItem.Text = "Station(s) information"
         '
