@@ -372,10 +372,10 @@ Public Class frmStations
         Try
             ReadOK = True
             Content = IO.File.ReadAllText(filename)
-            ' remove the \n char
-            Content = Content.Replace(vbLf, "")
-            ' LF is stripped before splitting on CR, so CRLF line endings give one array entry per
-            ' line.
+            ' turn every line ending into a \r char
+            Content = Content.Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
+            ' Line endings are turned into CR before splitting on CR, so CRLF and LF line endings
+            ' give one array entry per line.
             vLine = Content.Split(Chr(13))
 
             ' Check if the header is the valid header for file SURF.DAT Version 2.0 or greater
