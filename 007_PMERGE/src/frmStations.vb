@@ -106,8 +106,10 @@ Public Class frmStations
 
             p.PrevStationsSelectedCount = 0
 
-            ' The arrays grow by one per item. If the list box is empty, the loop does not run and
-            ' the previous arrays are left as they were.
+            ' The arrays are sized to the list box first. If the list box is empty, they end up
+            ' empty.
+            Array.Resize(p.PrevStationsName, PrevStationsListBox.Items.Count)
+            Array.Resize(p.PrevStationsSelected, PrevStationsListBox.Items.Count)
             For i = 0 To PrevStationsListBox.Items.Count - 1
 
                 Array.Resize(p.PrevStationsName, i + 1)
@@ -140,7 +142,8 @@ Public Class frmStations
         End If
 
         ' Stops before the trailing new-entry row. With only that row present, StationsInfoList
-        ' keeps its previous contents.
+        ' ends up empty.
+        Array.Resize(p.StationsInfoList, Math.Max(0, StationListBox.RowCount - 1))
         For j = 0 To StationListBox.RowCount - 2
 
             Array.Resize(p.StationsInfoList, j + 1)
