@@ -258,7 +258,7 @@ Public Class frmMain
                 Pesgo_ALVATROPlot.PeData.Points = NumOfRecords_File1
                 For i = 0 To NumOfRecords_File1 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(0, i) = Plot_DateTime_File1(i).ToOADate
-                    Pesgo_ALVATROPlot.PeData.Y(0, i) = Plot_XY1Data_File1(i)
+                    If Plot_XY1Data_File1(i) = CDbl(Trim(ALVATROVariable_MissingValue_File1(iVarXY1_File1))) Then Pesgo_ALVATROPlot.PeData.Y(0, i) = Pesgo_ALVATROPlot.PeData.NullDataValue Else Pesgo_ALVATROPlot.PeData.Y(0, i) = Plot_XY1Data_File1(i)
                 Next i
                 For i = 0 To NumOfRecords_File2 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(1, i) = Plot_DateTime_File2(i).ToOADate
@@ -272,7 +272,7 @@ Public Class frmMain
                 Pesgo_ALVATROPlot.PeData.Points = NumOfRecords_File2
                 For i = 0 To NumOfRecords_File1 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(0, i) = Plot_DateTime_File1(i).ToOADate
-                    Pesgo_ALVATROPlot.PeData.Y(0, i) = Plot_XY1Data_File1(i)
+                    If Plot_XY1Data_File1(i) = CDbl(Trim(ALVATROVariable_MissingValue_File1(iVarXY1_File1))) Then Pesgo_ALVATROPlot.PeData.Y(0, i) = Pesgo_ALVATROPlot.PeData.NullDataValue Else Pesgo_ALVATROPlot.PeData.Y(0, i) = Plot_XY1Data_File1(i)
                 Next i
                 For i = 0 To NumOfRecords_File2 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(1, i) = Plot_DateTime_File2(i).ToOADate
@@ -280,7 +280,7 @@ Public Class frmMain
                 Next i
                 For i = NumOfRecords_File1 To NumOfRecords_File2 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(0, i) = Plot_DateTime_File2(i).ToOADate
-                    Pesgo_ALVATROPlot.PeData.Y(0, i) = ALVATROVariable_MissingValue_File1(iVarXY1_File1)
+                    Pesgo_ALVATROPlot.PeData.Y(0, i) = Pesgo_ALVATROPlot.PeData.NullDataValue
                 Next i
             End If
 
@@ -482,7 +482,7 @@ Public Class frmMain
                 If optTimeSeries.Checked = True Then
                     ' Fields 5 to 9 are year, month, day, hour and a seconds count, and minute and
                     ' second come from the helpers. The date text is built month/day/year, and
-                    ' Date.Parse reads it under the current culture.
+                    ' Date.Parse reads it under the invariant culture.
                     DummyYear = DummyArray(5)
                     DummyMonth = DummyArray(6)
                     DummyDay = DummyArray(7)
@@ -497,10 +497,10 @@ Public Class frmMain
                     DummyTime = DummyHour + ":" + DummyMinute + ":" + DummySecond
                     If FileNumber = 1 Then
                         ReDim Preserve Plot_DateTime_File1(0 To NumOfRecords_File1)
-                        Plot_DateTime_File1(NumOfRecords_File1) = Date.Parse(DummyDate + " " + DummyTime)
+                        Plot_DateTime_File1(NumOfRecords_File1) = Date.Parse(DummyDate + " " + DummyTime, System.Globalization.CultureInfo.InvariantCulture)
                     ElseIf FileNumber = 2 Then
                         ReDim Preserve Plot_DateTime_File2(0 To NumOfRecords_File2)
-                        Plot_DateTime_File2(NumOfRecords_File2) = Date.Parse(DummyDate + " " + DummyTime)
+                        Plot_DateTime_File2(NumOfRecords_File2) = Date.Parse(DummyDate + " " + DummyTime, System.Globalization.CultureInfo.InvariantCulture)
                     End If
                 End If
 
