@@ -118,8 +118,9 @@ Public Class ConfigFileInfo
             Dim spl() As String
 
             ' Editor is stored as "name, path". The getter returns the second comma field, and a
-            ' value with no comma makes spl(1) raise IndexOutOfRangeException.
+            ' missing value or a value with no comma gives "".
             spl = Split(Find("Editor"), ",")
+            If spl.Length < 2 Then Return ""
             Return Trim(spl(1))
         End Get
         Set(ByVal Value As String)
