@@ -186,7 +186,11 @@ Public Class MainForm
         ' The config and append.inp are written before the batch starts, and the batch runs from
         ' the same working folder.
         UpdateCALPROConfig()
-        CreateControlFile()
+        Try
+            CreateControlFile()
+        Catch
+            Return
+        End Try
         ' A plain cd does not switch drives, so the first line selects the drive, for example
         ' "C:", before the cd.
         BatchCommands = Strings.Left(ShortWorkingDirectory, 2) & vbCrLf 'note if the output drive (c:) is the same use change option "/d"
@@ -282,6 +286,7 @@ Public Class MainForm
             File.WriteAllText(ControlFileName, ControlString)
         Catch exc As Exception
             MsgBox(exc.Message)
+            Throw
         End Try
 
     End Sub
