@@ -119,13 +119,13 @@ Module Utils
     '-----------------------------------------------------------------
     ' SUBROUTINE TO CONVERT A TIME IN SEC INOT A TIME IN MINUTES AND SEC
     '-----------------------------------------------------------------
-    Public Sub ConvSecIntoMinAndSec(ByVal MinutesAndSeconds As Integer, ByVal Minutes As Integer, ByVal Seconds As Integer)
+    Public Sub ConvSecIntoMinAndSec(ByVal MinutesAndSeconds As Integer, ByRef Minutes As Integer, ByRef Seconds As Integer)
         Minutes = CInt(MinutesAndSeconds) \ 60
+        Seconds = MinutesAndSeconds Mod 60
         If CInt(Minutes) = 60 Then
             Minutes = 59
             Seconds = 60
         End If
-        Seconds = MinutesAndSeconds Mod 60
     End Sub
     '-----------------------------------------------------------------
     ' SUBROUTINE TO CONVERT AN INTEGER SMALLER THAN 10 TO A STRING
@@ -194,7 +194,7 @@ Module Utils
                     Loc = InStr(Trim(variables2(0)), "=")
                     nx = Trim(variables2(0).Substring(Loc))
                     Loc = InStr(Trim(variables2(1)), "=")
-                    ny = Trim(variables2(1).Substring(Loc))
+                    ny = Trim(Trim(variables2(1)).Substring(Loc))
                     Return True
                 End If
             Next
