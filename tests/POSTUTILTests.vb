@@ -324,12 +324,20 @@ Public Class POSTUTILTests
             d.Click("MenuOpenFile", d.InDir("hand.inp"))
             Assert.Equal({"2010", "12", "31", "23", "2"}, {"StartYearLabel", "StartMonthLabel", "StartDayLabel", "StartHourLabel", "PeriodLengthLabel"}.Select(Function(n) d.Text(n)))
             Dim months As New List(Of String)
-            d.Click("XtraOptionsToolStripMenuItem", Function(f)
-                                                        Dim monthly = Driver.Find(Of DataGridView)(f, "MonthlyNH3Table")
-                                                        months.AddRange(Enumerable.Range(0, 12).Select(Function(m) CStr(monthly(m, 0).Value)))
-                                                        Return "Cancel"
-                                                    End Function)
+            Dim readMonths As Func(Of Form, Object) = Function(f)
+                                                          Dim monthly = Driver.Find(Of DataGridView)(f, "MonthlyNH3Table")
+                                                          months.AddRange(Enumerable.Range(0, 12).Select(Function(m) CStr(monthly(m, 0).Value)))
+                                                          Return "Cancel"
+                                                      End Function
+            d.Click("XtraOptionsToolStripMenuItem", readMonths)
             Assert.Equal({"1", "1", "1", "1.1", "1.4", "1.3", "1.3", "1.2", "1", "1", "1", "1"}, months)
+            ' One value stands for all twelve months, and a repeat count may come before other values.
+            For Each background As String In {"2.", "2*1.5, 1.1, 9*1."}
+                File.WriteAllText(d.InDir("more.inp"), File.ReadAllText(d.InDir("hand.inp")).Replace("1., 1., 1., 1.1, 1.4, 1.3, 1.3, 1.2, 4*1.", background))
+                d.Click("MenuOpenFile", d.InDir("more.inp"))
+                d.Click("XtraOptionsToolStripMenuItem", readMonths)
+            Next
+            Assert.Equal({"2", "2", "2", "2", "2", "2", "2", "2", "2", "2", "2", "2", "1.5", "1.5", "1.1", "1", "1", "1", "1", "1", "1", "1", "1", "1"}, months.Skip(12))
         End Using
     End Sub
 

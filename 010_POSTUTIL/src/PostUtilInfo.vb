@@ -297,6 +297,19 @@ Public Class PostUtilInfo
             ProjectTitle(i) = Lines(i)
         Next i
         If Not ReadKeywords(Lines, 3, FileName, AddressOf AssignPostUtilVar, False) Then Return False
+        ' The factor rows were read in subgroup 2d order. Save and the dialogs take them in
+        ' CalpuffFilesName order, so each row moves to its file's place in that order.
+        Dim Factors(,,) As Double = CType(CalpuffFileSpeciesScalingFactors.Clone(), Double(,,))
+        For i = 0 To IndexScaledFile - 1
+            Dim Row As Integer = 0
+            For k As Integer = 0 To IndexScaledFile - 1
+                If IndexCalpuffFileScaled(k) < IndexCalpuffFileScaled(i) Then Row += 1
+            Next k
+            For j As Integer = 0 To Factors.GetUpperBound(1)
+                CalpuffFileSpeciesScalingFactors(Row, j, 0) = Factors(i, j, 0)
+                CalpuffFileSpeciesScalingFactors(Row, j, 1) = Factors(i, j, 1)
+            Next j
+        Next i
         StartTime = New Date(StartYear, StartMonth, StartDay).AddHours(ProcStartHour - 1)
         ProcStartDate = StartTime.Date
         ProcStartHour = StartTime.Hour
@@ -686,18 +699,21 @@ Public Class PostUtilInfo
         Dim Posi As Integer
         Dim StartIndex As Integer
         Dim RepeatingValues As Integer
+        Dim MonthIndex As Integer
 
         Dim ConcentrationFactorsDividedByMonth() As String
 
         ConcentrationFactorsDividedByMonth = Split(s, ",")
 
         i = 0
-        ' A single numeric entry sets only t(0) and returns. Months 1 to 11 keep their earlier
-        ' values. Save and the BCKTNH3 check look only at element 0.
+        ' A single numeric entry sets all 12 months and returns. Save and the BCKTNH3 check look
+        ' only at element 0.
         If (ConcentrationFactorsDividedByMonth.Length = 1 AndAlso _
             IsNumeric(ConcentrationFactorsDividedByMonth(i))) _
         Then
-            t(i) = CDbl(ConcentrationFactorsDividedByMonth(0))
+            For i = 0 To 11
+                t(i) = CDbl(ConcentrationFactorsDividedByMonth(0))
+            Next i
             Return True
 
         End If
@@ -721,10 +737,10 @@ Public Class PostUtilInfo
                     Return False
                 End If
 
-                ' i is both the token index and the month index. Example: eight plain numbers
-                ' followed by "4*1." fill months 0 to 7, then token 8 fills months 8 to 11. A
-                ' count that runs past month 11 throws IndexOutOfRangeException.
-                For StartIndex = i To i + RepeatingValues - 1
+                ' i is the token index and MonthIndex the month index. Example: eight plain
+                ' numbers followed by "4*1." fill months 0 to 7, then token 8 fills months 8 to
+                ' 11. A count that runs past month 11 throws IndexOutOfRangeException.
+                For StartIndex = MonthIndex To MonthIndex + RepeatingValues - 1
                     If IsNumeric(Trim(Mid(ConcentrationFactorsDividedByMonth(i), Posi + 1))) Then
                         t(StartIndex) = CDbl(Trim(Mid(ConcentrationFactorsDividedByMonth(i), Posi + 1)))
                     Else
@@ -733,13 +749,14 @@ Public Class PostUtilInfo
                     End If
                 Next StartIndex
 
-                ' Skips ahead by the repeat count plus one. When the repeat group is the last
-                ' token, as in "…, 1.2, 4*1." where 8 + 4 + 1 = 13, this ends the loop.
-                i = i + RepeatingValues + 1
+                ' Moves the month index on by the repeat count and the token index on by one.
+                MonthIndex += RepeatingValues
+                i += 1
             Else
 
                 If IsNumeric(ConcentrationFactorsDividedByMonth(i)) Then
-                    t(i) = CDbl(ConcentrationFactorsDividedByMonth(i))
+                    t(MonthIndex) = CDbl(ConcentrationFactorsDividedByMonth(i))
+                    MonthIndex += 1
                     i += 1
                 Else
                     MsgBox("Unable to read the monthly background concentrations, check the fornmat", MsgBoxStyle.Exclamation)
@@ -1277,9 +1294,7 @@ Public Class PostUtilInfo
 
 
         Else
-            ' l counts flagged files in CalpuffFilesName order. Reading stored the factor rows in
-            ' the order the scaled files appeared in subgroup 2d. The rows line up only when both
-            ' orders agree.
+            ' l counts flagged files in CalpuffFilesName order, the order Read puts the factor rows in.
             l = 0
             For i = 0 To Me.CalpuffFilesName.Length - 1
                 If Me.CalpuffFilesToBeScaledList(i) Then
