@@ -181,7 +181,7 @@ Partial Class frmGeneralInfoPOSTUTIL
         'SpeciesInfoToolStripMenuItem
         '
         Me.SpeciesInfoToolStripMenuItem.Name = "SpeciesInfoToolStripMenuItem"
-        Me.SpeciesInfoToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.SpeciesInfoToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.I), System.Windows.Forms.Keys)
         Me.SpeciesInfoToolStripMenuItem.Size = New System.Drawing.Size(241, 22)
         Me.SpeciesInfoToolStripMenuItem.Text = "Species information"
         '
