@@ -383,7 +383,7 @@ Public Class POSTUTILTests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunPOSTUTILToolStripMenuItem", d.InDir("postutil.inp")))
+            d.Click("RunPOSTUTILToolStripMenuItem", d.InDir("postutil.inp"), "OK")
             Assert.Contains("! NFILES  = 0   !", File.ReadAllText(d.InDir("postutil.inp")))
             Assert.Contains(d.InDir("postutil.exe") & """ " & d.InDir("postutil.inp"), d.RunBatch("run_postutil.bat", "postutil.exe"))
         End Using

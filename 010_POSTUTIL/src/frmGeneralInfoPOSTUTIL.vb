@@ -100,7 +100,7 @@ Public Class frmGeneralInfoPOSTUTIL
         FileBrowseDlg.Title = "Choose a file to view or edit"
         If FileBrowseDlg.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             TextEditorProcess.StartInfo.FileName = PostUtilParamCopy.TextEditor
-            TextEditorProcess.StartInfo.Arguments = FileBrowseDlg.FileName
+            TextEditorProcess.StartInfo.Arguments = """" & FileBrowseDlg.FileName & """"
             ' The editor path is checked before starting. If the user picks another editor, it is
             ' stored in TextEditor so later views use it without asking again.
             If File.Exists(TextEditorProcess.StartInfo.FileName) Then
@@ -208,7 +208,7 @@ Public Class frmGeneralInfoPOSTUTIL
         If PostUtilParamCopy.ParamsEdited Then
             Ans = MsgBox("The parameters in the " & PostUtilParamCopy.PostutilControlFile & " control file have been changed, do you want to save it?", MsgBoxStyle.YesNoCancel, "Save control file")
             If Ans = MsgBoxResult.Yes Then
-                SaveControlFile()
+                If Not SaveControlFile() Then Exit Sub
                 If Not PostUtilParamCopy.UpdateCALPROConfig() Then
                     Exit Sub
                 End If
@@ -239,7 +239,7 @@ Public Class frmGeneralInfoPOSTUTIL
         If PostUtilParamCopy.ParamsEdited Then
             Ans = MsgBox("The parameters in the " & PostUtilParamCopy.PostutilControlFile & " control file have been changed, do you want to save it?", MsgBoxStyle.YesNoCancel, "Save control file")
             If Ans = MsgBoxResult.Yes Then
-                SaveControlFile()
+                If Not SaveControlFile() Then Exit Sub
                 If Not PostUtilParamCopy.UpdateCALPROConfig() Then
                     Exit Sub
                 End If
@@ -299,7 +299,7 @@ Public Class frmGeneralInfoPOSTUTIL
         TextLines = TextLines & "pause"
         Try
             ' The batch file is written into the working directory and replaces any earlier copy.
-            ' Only IOException is caught here.
+            ' Any error in writing or starting it is reported here.
             File.WriteAllText(ShortPath & CALPRO_BAT, TextLines)
             RunCalProBatch.StartInfo.FileName = ShortPath & CALPRO_BAT
             If File.Exists(RunCalProBatch.StartInfo.FileName) Then
@@ -307,7 +307,7 @@ Public Class frmGeneralInfoPOSTUTIL
             Else
                 MsgBox("Unable to find" & RunCalProBatch.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
             End If
-        Catch exp As IOException
+        Catch exp As Exception
             MsgBox(exp.Message)
         End Try
     End Sub
@@ -343,7 +343,7 @@ Public Class frmGeneralInfoPOSTUTIL
                 If Not ConfigFileInfoCopy.IsWriteOk Then
                     MsgBox(ConfigFileInfoCopy.ErrorMessage, MsgBoxStyle.Exclamation)
                 End If
-                SaveControlFile()
+                If Not SaveControlFile() Then e.Cancel = True
             ElseIf DialogResult = DialogResult.Cancel Then
                 ' Cancel keeps the window open.
                 e.Cancel = True
@@ -357,7 +357,7 @@ Public Class frmGeneralInfoPOSTUTIL
         If Directory.Exists(PostUtilParamCopy.WorkingDirectory) Then
             Dirdlg.SelectedPath = PostUtilParamCopy.WorkingDirectory
         Else
-            Dirdlg.SelectedPath = Application.ExecutablePath
+            Dirdlg.SelectedPath = Application.StartupPath
         End If
         Dirdlg.Description = "Select a Current Working Directory:"
         If Dirdlg.ShowDialog = Windows.Forms.DialogResult.OK Then
