@@ -146,7 +146,14 @@ Partial Public Class frmInputsPOSTUTIL
             L = 0
             For i = 0 To PostUtilParam.CalpuffFilesName.Length - 1
                 If PostUtilParam.CalpuffFilesName(i) <> CalpuffFilesTable.Item(0, i).Value Then
-                    Initialise(CalpuffFileSpeciesScalingFactors)
+                    If CBool(CalpuffFilesTable.Item(1, i).Value) Then
+                        For j = 0 To CalpuffFileSpeciesScalingFactors.GetUpperBound(1)
+                            CalpuffFileSpeciesScalingFactors(L, j, 0) = 1
+                            CalpuffFileSpeciesScalingFactors(L, j, 1) = 0
+                        Next
+                        L += 1
+                    End If
+                    If PostUtilParam.CalpuffFilesToBeScaledList(i) Then K += 1
                 ElseIf CalpuffFilesTable.Item(1, i).Value = True And Not PostUtilParam.CalpuffFilesToBeScaledList(i) Then
                     For j = 0 To CalpuffFileSpeciesScalingFactors.GetUpperBound(1)
                         CalpuffFileSpeciesScalingFactors(L, j, 0) = 1
@@ -245,6 +252,7 @@ Partial Public Class frmInputsPOSTUTIL
                 Return False
             ElseIf Not IsNumeric(PeriodLengthBox.Text) OrElse CInt(PeriodLengthBox.Text) < 0 Then
                 MessageBox.Show("The period length must be a positive number", "POSTUTIL", MessageBoxButtons.OK)
+                Return False
             End If
         End If
         Return True
@@ -271,6 +279,7 @@ Partial Public Class frmInputsPOSTUTIL
         'If The Title have been updated
         Dim Title() As String = Microsoft.VisualBasic.Split(Replace(ProjectTitleBox.Text, vbCr, ""), Microsoft.VisualBasic.vbLf)
         For ElemCounter As Integer = 0 To Title.Length - 1
+            If ElemCounter > 2 Then Exit For
             If Title(ElemCounter) <> PostUtilParamCopy.ProjectTitle(ElemCounter) Then Return True
         Next
         'Verify the Start and End Date
