@@ -188,6 +188,10 @@ Public Class frmSpeciesInfoPOSTUTIL
         SpeciesToBeWrittenOutTable.DeleteEmptyRows()
         SpeciesToBecomputedTable.DeleteEmptyRows()
 
+        Do While SpeciesToBecomputedTable.ColumnCount < SpeciesToBeProcessedTable.RowCount
+            SpeciesToBecomputedTable.Columns.Add("column" & SpeciesToBecomputedTable.ColumnCount - 2, Trim(SpeciesToBeProcessedTable(0, SpeciesToBecomputedTable.ColumnCount - 1).Value.ToString).ToUpper)
+        Loop
+
         If ErrorCheckerBox2.Checked = True Then
             For SpeciesID = 0 To SpeciesToBeWrittenOutTable.RowCount - 2
                 ' A written-out species must appear either in the species to be processed or among
@@ -222,7 +226,7 @@ Public Class frmSpeciesInfoPOSTUTIL
                 Next SpeciesID2
             Next SpeciesID
 
-            For FileID = 0 To FileToBeScaledTable.RowCount - 2
+            For FileID = 0 To FileToBeScaledTable.RowCount - If(FileToBeScaledTable.AllowUserToAddRows, 2, 1)
                 If Not (IsNumeric(FileToBeScaledTable(2, FileID).Value)) Then
                     MsgBox("The scaling factor A at row " & FileID + 1 & " is not numerical", MsgBoxStyle.Exclamation)
                     Return False
@@ -260,7 +264,7 @@ Public Class frmSpeciesInfoPOSTUTIL
                 If SpeciesToBecomputedTable(1 + SpeciesID, IntermediateSpeciesID).Value <> PostUtilParamCopy.ComputedSpeciesFactors(IntermediateSpeciesID, SpeciesID) Then Return True
             Next SpeciesID
         Next IntermediateSpeciesID
-        If FileToBeScaledTable.RowCount - 1 <> PostUtilParamCopy.CalpuffFilesToBeScaled Then Return True
+        If FileToBeScaledTable.RowCount - 1 <> PostUtilParamCopy.CalpuffFilesToBeScaled * PostUtilParamCopy.InputSpecies.Length Then Return True
         For FileID = 0 To FileToBeScaledTable.RowCount - 2
             ' Row FileID belongs to scaled file FileID \ N and species FileID Mod N, where N is
             ' the input species count. With N = 3, row 4 maps to file 1, species 1.
