@@ -62,7 +62,7 @@ Public Class frmSystemParamPOSTUTIL
             End If
         ElseIf sender.Equals(BrowseParamFileButton) Then
             ' Browse parameter file
-            openfile.Filter = "POSTUTIL Param (*.pmt)|*.utl|All (*.*)|*.*"
+            openfile.Filter = "POSTUTIL Param (*.utl)|*.utl|All (*.*)|*.*"
             openfile.InitialDirectory = PostUtilParamCopy.ConfigFileCopy.GuessBrowsingFolder(ParamFileBox.Text)
             openfile.Title = "Choose a POSTUTIL Parameter File"
             If openfile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
