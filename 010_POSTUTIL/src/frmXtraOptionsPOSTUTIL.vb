@@ -191,11 +191,11 @@ Public Class frmXtraOptionsPOSTUTIL
         Dim MET2dFilesEntered As Boolean = False
         ' Runs before the checker test, so it applies on every OK, Previous or Terminate.
         CalmetFilesTable.DeleteEmptyRows()
+        Met2dFilesTable.DeleteEmptyRows()
         ' With the checker off, none of the checks below run, including the non-negative test on
         ' the monthly NH3 values.
         If ErrorCheckerBox3.Checked Then
-            ' The loop exits at the first non-blank CALMET name once that file is found, so later
-            ' rows are not checked for existence.
+            ' Every non-blank CALMET name is checked for existence.
             For ic = 0 To CalmetFilesTable.RowCount - 1
                 FileName = Trim(CalmetFilesTable.Item(0, ic).Value)
                 If FileName.Length > 0 Then
@@ -208,7 +208,6 @@ Public Class frmXtraOptionsPOSTUTIL
                         Return False
                     Else
                         AtLeastOneCalmetFile = True
-                        Exit For
                     End If
                 End If
             Next
@@ -222,7 +221,6 @@ Public Class frmXtraOptionsPOSTUTIL
                     MET1dFileEntered = True
                 End If
             End If
-            Met2dFilesTable.DeleteEmptyRows()
             For ic = 0 To 2
                 ' Only row 0 decides whether 2d files were entered. Trim turns an empty cell
                 ' (Nothing) into "", so a blank cell counts as not entered.
@@ -369,17 +367,19 @@ Public Class frmXtraOptionsPOSTUTIL
             Return True
         End If
         ' Only the stored series for the currently selected NH3 type is compared with the table.
-        For jm = 0 To 11
-            If NH3Button.Checked Then
-                If PostUtilParamCopy.MonthlyGaseousNH3(jm) <> CDbl(MonthlyNH3Table.Item(jm, 0).Value) Then
-                    Return True
+        If MonthlyAverageConcentrationAloneButton.Checked Or MonthlyaveragedAndFileConcentrationButton.Checked Then
+            For jm = 0 To 11
+                If NH3Button.Checked Then
+                    If PostUtilParamCopy.MonthlyGaseousNH3(jm) <> CDbl(MonthlyNH3Table.Item(jm, 0).Value) Then
+                        Return True
+                    End If
+                Else
+                    If PostUtilParamCopy.MonthlyTotalNH3(jm) <> CDbl(MonthlyNH3Table.Item(jm, 0).Value) Then
+                        Return True
+                    End If
                 End If
-            Else
-                If PostUtilParamCopy.MonthlyTotalNH3(jm) <> CDbl(MonthlyNH3Table.Item(jm, 0).Value) Then
-                    Return True
-                End If
-            End If
-        Next
+            Next
+        End If
         Return False
 
     End Function
