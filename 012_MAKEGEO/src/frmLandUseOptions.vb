@@ -71,12 +71,12 @@ Public Class frmLandUseOptions
         If p.SplitLUList.GetUpperBound(0) >= 0 Then
             SplitLUTable.Rows.Clear()
             ' Resizing the columns to the input categories first makes the column loop below cover
-            ' every stored percentage column. It also enables the table, which starts disabled, so
+            ' every stored percentage column that fits them. It also enables the table, which starts disabled, so
             ' the table stays disabled when no splits are stored.
             UpdateSplitListRowHeaderIDs()
             For i = 0 To p.SplitLUList.GetUpperBound(0)
                 SplitLUTable.Rows.Insert(i)
-                For j = 0 To SplitLUTable.ColumnCount - 1
+                For j = 0 To Math.Min(SplitLUTable.ColumnCount - 1, p.SplitLUList.GetUpperBound(1))
                     If Not IsNothing(p.SplitLUList(i, j)) Then
                         SplitLUTable.Item(j, i).Value = p.SplitLUList(i, j)
                     End If
@@ -145,7 +145,7 @@ Public Class frmLandUseOptions
     End Function
     Private Function ParametersCorrect() As Boolean
         Dim i, j As Integer
-        Dim lineTotal As Double
+        Dim lineTotal As Decimal
         ParametersCorrect = True
 
         'If the user turned off the error checking, then no need to go futher
@@ -160,7 +160,7 @@ Public Class frmLandUseOptions
                     ' An empty cell is not numeric and fails this check. Column 0 is the ID, so j
                     ' counts percentage columns from 1.
                     If IsNumeric(SplitLUTable.Item(j, i).Value) Then
-                        lineTotal = lineTotal + CDbl(SplitLUTable.Item(j, i).Value)
+                        lineTotal = lineTotal + CDec(SplitLUTable.Item(j, i).Value)
                     Else
                         MessageBox.Show("Percentage value in cell(" & i & "," & j & ") must be a number", AppName, MessageBoxButtons.OK)
                         Return False
