@@ -505,7 +505,7 @@ Partial Class frmMain
         'SnowOptionsToolStripMenuItem
         '
         Me.SnowOptionsToolStripMenuItem.Name = "SnowOptionsToolStripMenuItem"
-        Me.SnowOptionsToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.SnowOptionsToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.W), System.Windows.Forms.Keys)
         Me.SnowOptionsToolStripMenuItem.Size = New System.Drawing.Size(234, 22)
         Me.SnowOptionsToolStripMenuItem.Text = "Snow Options"
         '
