@@ -225,6 +225,10 @@ Public Class MAKEGEOTests
     <Fact>
     Public Sub ExitAsksToSaveTheEditsAndYesSavesThem()
         Using d = Start()
+            d.SetText("DataOutputFileBox", "geo2km.dat")
+            ' A cancelled save dialog keeps the program open.
+            d.Click("MenuExitFile", "Yes", "Cancel")
+            Assert.False(d.Form.IsDisposed)
             d.Click("MenuSaveFile", d.InDir("makegeo.inp"))
             d.SetText("DataOutputFileBox", "geo1km.dat")
             d.Click("MenuExitFile", "Yes")

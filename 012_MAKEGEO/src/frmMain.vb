@@ -258,7 +258,7 @@ Public Class frmMain
                     ExecutableFile.Text = FileBrowser.FileName
                 End If
             ElseIf sender.Equals(BrowsePmt) Then
-                FileBrowser.Filter = AppName() & " Param (*.ctg)|*.ctg|All (*.*)|*.*"
+                FileBrowser.Filter = AppName() & " Param (*.geo)|*.geo|All (*.*)|*.*"
                 FileBrowser.InitialDirectory = GuessBrowsingFolder(ParameterFile.Text, AppParamsInfoCopy.ParameterFile)
                 FileBrowser.Title = "Choose a " & AppName() & " Parameter File"
                 If FileBrowser.ShowDialog() = DialogResult.OK Then
@@ -416,7 +416,7 @@ Public Class frmMain
             If MessageResult = MsgBoxResult.Yes Then
                 If ParametersCorrect() Then
                     CopyParametersTo(AppParamsInfoCopy)
-                    SaveControlFile()
+                    If Not SaveControlFile() Then Exit Sub
                     ' A failed config update stops here, leaving the saved parameters on screen
                     ' instead of resetting them.
                     If Not AppParamsInfoCopy.UpdateCALPROConfig() Then Exit Sub
@@ -481,7 +481,10 @@ Public Class frmMain
                         If Not ConfigFileCopy.IsWriteOk Then
                             MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
                         End If
-                        SaveControlFile()
+                        If Not SaveControlFile() Then
+                            e.Cancel = True
+                            Exit Sub
+                        End If
                         AppParamsInfoCopy.Grid.UpdateSharedGridFile(AppParamsInfoCopy.WorkingDirectory & "\ProjectGrid.cmn")
                     Else
                         e.Cancel = True
@@ -505,20 +508,20 @@ Public Class frmMain
             If MessageResult = MsgBoxResult.Yes Then
                 If ParametersCorrect() Then
                     CopyParametersTo(AppParamsInfoCopy)
-                    SaveControlFile()
+                    If Not SaveControlFile() Then Exit Sub
                     If Not AppParamsInfoCopy.UpdateCALPROConfig() Then Exit Sub
                 Else
                     Exit Sub
                 End If
             End If
         End If
-        AppParamsInfoCopy.Initialise(ConfigFileCopy)
         FileBrowser.FilterIndex = 1
         FileBrowser.RestoreDirectory = True
         FileBrowser.Filter = AppName() & " Input (*.inp)|*.inp|All (*.*)|*.*"
         FileBrowser.InitialDirectory = GuessBrowsingFolder(CurrentDirectory.Text)
         FileBrowser.Title = "Choose a " & AppName() & " Input File Name"
         If FileBrowser.ShowDialog = DialogResult.OK Then
+            AppParamsInfoCopy.Initialise(ConfigFileCopy)
             If AppParamsInfoCopy.Read(FileBrowser.FileName) Then
                 ' The working directory always becomes the folder of the opened file, whatever the
                 ' file itself holds.
