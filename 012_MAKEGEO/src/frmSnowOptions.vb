@@ -90,8 +90,8 @@ Public Class frmSnowOptions
         For i = 0 To SnowCoveredLUTable.RowCount - 2
             If Not IsNothing(SnowCoveredLUTable(0, i).Value) Then
                 SnowAgeAdjustTable.Columns(i).HeaderText = "ID=" & SnowCoveredLUTable(0, i).Value
-                ' Copies the width of column 1, so the table needs at least two columns here.
-                SnowAgeAdjustTable.Columns(i).Width = SnowAgeAdjustTable.Columns(1).Width
+                ' Copies the width of column 1 when the table has at least two columns.
+                If SnowAgeAdjustTable.ColumnCount > 1 Then SnowAgeAdjustTable.Columns(i).Width = SnowAgeAdjustTable.Columns(1).Width
             End If
         Next
         ' Only the columns added by this resize get "0.0" in both rows. Columns that already
@@ -125,12 +125,12 @@ Public Class frmSnowOptions
         End If
 
         'SnowAgeAdjustTable
-        If SnowAgeAdjustTable.Rows.Count - 2 <> AppParamsInfoCopy.SnowAgeAdjustList.GetUpperBound(0) Or SnowAgeAdjustTable.Columns.Count - 1 <> AppParamsInfoCopy.SnowAgeAdjustList.GetUpperBound(1) Then
+        If SnowAgeAdjustTable.Columns.Count - 1 <> AppParamsInfoCopy.SnowAgeAdjustList.GetUpperBound(0) Or SnowAgeAdjustTable.Rows.Count - 1 <> AppParamsInfoCopy.SnowAgeAdjustList.GetUpperBound(1) Then
             Modified = True
         Else
             For i = 0 To AppParamsInfoCopy.SnowAgeAdjustList.GetUpperBound(0)
                 For j = 0 To AppParamsInfoCopy.SnowAgeAdjustList.GetUpperBound(1)
-                    If AppParamsInfoCopy.SnowAgeAdjustList(i, j) <> SnowAgeAdjustTable(j, i).Value Then Modified = True
+                    If AppParamsInfoCopy.SnowAgeAdjustList(i, j) <> SnowAgeAdjustTable(i, j).Value Then Modified = True
                 Next
             Next
         End If
@@ -190,7 +190,7 @@ Public Class frmSnowOptions
         ReDim p.SnowAgeAdjustList(0 To SnowAgeAdjustTable.ColumnCount - 1, 0 To 1)
         For i = 0 To p.SnowAgeAdjustList.GetUpperBound(0)
             For j = 0 To p.SnowAgeAdjustList.GetUpperBound(1)
-                If Not IsNothing(SnowAgeAdjustTable.Item(j, 0).Value) Then p.SnowAgeAdjustList(i, j) = SnowAgeAdjustTable.Item(i, j).Value
+                If Not IsNothing(SnowAgeAdjustTable.Item(i, j).Value) Then p.SnowAgeAdjustList(i, j) = SnowAgeAdjustTable.Item(i, j).Value
             Next
         Next
 
@@ -248,14 +248,16 @@ Public Class frmSnowOptions
 
         'Ensures that form is saved
         If e.CloseReason = CloseReason.UserClosing Then
-            ' Yes saves only when the checks pass and something changed, yet the form still closes
-            ' either way. No closes without copying, and Cancel keeps the form open.
+            ' Yes saves only when the checks pass and something changed, and failed checks keep the
+            ' form open. No closes without copying, and Cancel keeps the form open.
             Dim Answer As MsgBoxResult = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
             If Answer = MsgBoxResult.Yes Then
                 If ParametersCorrect() Then
                     If FormChanged() Then
                         CopyParametersTo(AppParamsInfoCopy)
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf Answer = MsgBoxResult.Cancel Then
                 e.Cancel = True
