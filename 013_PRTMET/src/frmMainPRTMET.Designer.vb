@@ -346,7 +346,7 @@ Partial Class frmMainPRTMET
         'MenuExitFile
         '
         Me.MenuExitFile.Name = "MenuExitFile"
-        Me.MenuExitFile.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
+        Me.MenuExitFile.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         Me.MenuExitFile.Size = New System.Drawing.Size(163, 22)
         Me.MenuExitFile.Text = "Exit"
         '
@@ -391,7 +391,8 @@ Partial Class frmMainPRTMET
         'OutputFileOptionsToolStripMenuItem
         '
         Me.OutputFileOptionsToolStripMenuItem.Name = "OutputFileOptionsToolStripMenuItem"
-        Me.OutputFileOptionsToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.OutputFileOptionsToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+                    Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
         Me.OutputFileOptionsToolStripMenuItem.Size = New System.Drawing.Size(218, 22)
         Me.OutputFileOptionsToolStripMenuItem.Text = "Output File Options"
         '
