@@ -550,6 +550,9 @@ Public Class frmMainPRTMET
                 If ParametersCorrect() Then
                     CopyParametersTo(PrtmetParamCopy)
                     SavePRTMETControlFile()
+                    If PrtmetParamCopy.PrtmetControlFile = "Untitled" Then
+                        Exit Sub
+                    End If
 
                     If Not PrtmetParamCopy.UpdateCALPROConfig() Then
                         Exit Sub
@@ -642,6 +645,7 @@ Public Class frmMainPRTMET
         Dim OpenDiag As New OpenFileDialog
         Dim Rep As MsgBoxResult
 
+        FormChanged()
         If PrtmetParamCopy.ParamsEdited Then
             Rep = MsgBox("The parameters in the " & PrtmetParamCopy.PrtmetControlFile & " control file have been changed, do you want to save it?", _
             MsgBoxStyle.YesNoCancel, "Save control file")
@@ -703,6 +707,9 @@ Public Class frmMainPRTMET
                 End If
             End If
             SavePRTMETControlFile()
+            If PrtmetParamCopy.PrtmetControlFile = "Untitled" Then
+                Exit Sub
+            End If
 
             ' The folder gets one trailing backslash so it can be joined with the batch file name.
             ' For example, C:\RUNS becomes C:\RUNS\run_prtmet.bat.
