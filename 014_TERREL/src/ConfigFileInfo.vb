@@ -49,8 +49,8 @@ Public Class ConfigFileInfo
         ConfigFilePath = configFileName
         ' A missing or unreadable file throws here, and the exception reaches the caller.
         Dim ConfigLines As String = File.ReadAllText(configFileName)
-        ' Dropping LF and then splitting on CR turns each CRLF line end into one split point.
-        ConfigLines = ConfigLines.Replace(vbLf, "")
+        ' Turning CRLF and bare LF into CR and then splitting on CR makes each line end one split point.
+        ConfigLines = ConfigLines.Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
         Items = ConfigLines.Split(CChar(vbCr))
         ' Each array gets one more slot than there are lines. The extra slot stays Nothing, and
         ' Update skips it.
@@ -171,7 +171,7 @@ Public Class ConfigFileInfo
     Public Property TxtEditor() As String
         Get
             'Editor = Notepad, c:\windows\notepad.exe
-            Dim StrArray() As String = Split(Find("Editor"), ",")
+            Dim StrArray() As String = Split(Find("Editor"), ",", 2)
             ' The stored value is "Name, path", and this returns the text after the first comma. A
             ' value with no comma, or a missing Editor entry, throws IndexOutOfRangeException.
             Return Trim(StrArray(1))
