@@ -199,6 +199,10 @@ Public Class GridSettings
                 Me.ProjectionType = Trim(VarVal)
             Case "TTMTMSCALE"
                 Me.TTMTMSCALE = VarVal
+            Case "TTMRLAT0"
+                Me.TTMRlat0 = ConvLatStringToDbl(VarVal)
+            Case "TTMRLON0"
+                Me.TTMRLon0 = ConvLonStringToDbl(VarVal)
             Case "IUTMZN"
                 Me.UTMZone = VarVal
             Case "LSOHEM"
@@ -354,8 +358,8 @@ Public Class GridSettings
                 AddLineTo(data, "* PSRLAT1 =              *")
                 AddLineTo(data, "* EMRLAT0 =              *")
                 AddLineTo(data, "* EMRLON0 =              *")
-                AddLineTo(data, "! LAZAFEast =0.0     *")
-                AddLineTo(data, "! LAZAFNorth =0.0     *")
+                AddLineTo(data, "* LAZAFEast =0.0     *")
+                AddLineTo(data, "* LAZAFNorth =0.0     *")
                 AddLineTo(data, "* LZRLAT0 =              *")
                 AddLineTo(data, "* LZRLON0 =              *")
 
@@ -451,10 +455,10 @@ Public Class GridSettings
                 AddLineTo(data, "* EMRLON0 =              *")
                 AddLineTo(data, "! LAZAFEast = " + CStr(Me.LAZAFEast) + " !")
                 AddLineTo(data, "! LAZAFNorth = " + CStr(Me.LAZAFNorth) + " !")
-                ' These LZR keys are written from the LAZAR fields, while AssignVar stores LZRLAT0
-                ' and LZRLON0 in the LZR fields.
-                AddLineTo(data, "! LZRLAT0 = " + CStr(Me.LAZARLat0) + "  !")
-                AddLineTo(data, "! LZRLON0 = " + CStr(Me.LAZARLon0) + "  !")
+                ' These LZR keys are written from the LZR fields, where AssignVar stores LZRLAT0
+                ' and LZRLON0.
+                AddLineTo(data, "! LZRLAT0 = " + CStr(Me.LZRLat0) + "  !")
+                AddLineTo(data, "! LZRLON0 = " + CStr(Me.LZRLon0) + "  !")
         End Select
         AddLineTo(data, "! DATUM = " + Me.DatumCode + "   !")
         AddLineTo(data, "! XREFKM = " + CStr(Me.RefX) + "   !")
