@@ -266,6 +266,7 @@ Public Class frmDiscXYPoints
                 Case MsgBoxResult.Yes
                     'check if the entered parameters are satisfactory
                     If Not ParametersCorrect() Then
+                        e.Cancel = True
                         Exit Sub
                     End If
 
@@ -349,6 +350,7 @@ Public Class frmDiscXYPoints
     ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) _
     Handles DataXYTable.EditingControlShowing
         'Add the handlers to the control
+        RemoveHandler e.Control.KeyPress, AddressOf CellValidation
         AddHandler e.Control.KeyPress, AddressOf CellValidation
     End Sub
 
@@ -398,15 +400,15 @@ Public Class frmDiscXYPoints
 
         ' A difference in size or in either file name counts as a change before any cell-by-cell
         ' check.
-        If Me.DataXYTable.RowCount - 1 <> UBound(AppParamsInfoCopy.RecList, 1) Or _
-            Me.DataXYTable.ColumnCount <> UBound(AppParamsInfoCopy.RecList, 2) Or _
+        If Me.DataXYTable.RowCount - 2 <> UBound(AppParamsInfoCopy.RecList, 1) Or _
+            Me.DataXYTable.ColumnCount - 1 <> UBound(AppParamsInfoCopy.RecList, 2) Or _
             Me.RecInputFileBox.Text <> AppParamsInfoCopy.xyInputFileName Or _
             Me.RecOutputfileBox.Text <> AppParamsInfoCopy.xyOutputFileName Then
 
             Return True
         End If
 
-        For r = 0 To Me.DataXYTable.RowCount - 1
+        For r = 0 To UBound(AppParamsInfoCopy.RecList, 1)
             For c = 0 To Me.DataXYTable.ColumnCount - 1
                 If Me.DataXYTable.Item(c, r).Value <> AppParamsInfoCopy.RecList(r, c) Then
                     Return True
