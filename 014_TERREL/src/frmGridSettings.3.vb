@@ -174,7 +174,7 @@ Partial Public Class frmGridSettings
     Private Sub SetLatLonSign(ByVal t As TextBox, ByVal l As ComboBox)
         'if I enter a negative lat or lng then select the correct pull down and fixes the 
         'negative in the box
-        If Microsoft.VisualBasic.Left(Trim(t.Text), 1) = "-" Then
+        If Microsoft.VisualBasic.Left(Trim(t.Text), 1) = "-" AndAlso IsNumeric(t.Text) Then
             t.Text = Math.Abs(CType(t.Text, Double))
             ' With nothing selected, a negative value means S or W.
             If l.SelectedIndex = -1 Then
