@@ -28,9 +28,10 @@ Public Class frmInputDataFiles
         If p.TerrainFileName.GetUpperBound(0) >= 0 Then
             For I As Integer = 0 To p.TerrainFileName.GetUpperBound(0)
                 If Not (IsNothing(p.TerrainFileName(I))) Then
-                    DataFilesTable.Rows.Insert(I)
-                    DataFilesTable.Item(1, I).Value = p.TerrainFileName(I)
-                    DataFilesTable.Item(0, I).Value = GetLineFromFormat(p.TerrainFileFormat(I))
+                    Dim R As Integer = DataFilesTable.Rows.Count - 1
+                    DataFilesTable.Rows.Insert(R)
+                    DataFilesTable.Item(1, R).Value = p.TerrainFileName(I)
+                    DataFilesTable.Item(0, R).Value = GetLineFromFormat(p.TerrainFileFormat(I))
                 End If
             Next
         End If
@@ -40,12 +41,12 @@ Public Class frmInputDataFiles
         Dim Changed As Boolean = False
         ' A row count mismatch counts as a change without comparing any cells. The grid count
         ' includes the placeholder row.
-        If DataFilesTable.Rows.Count - 1 <> AppParamsInfoCopy.TerrainFileName.GetUpperBound(0) Then
+        If DataFilesTable.Rows.Count - 2 <> AppParamsInfoCopy.TerrainFileName.GetUpperBound(0) Then
             Changed = True
         Else
             For I = 0 To AppParamsInfoCopy.TerrainFileName.GetUpperBound(0)
                 If AppParamsInfoCopy.TerrainFileName(I) <> DataFilesTable.Item(1, I).Value _
-                    Or AppParamsInfoCopy.TerrainFileFormat(I) <> DataFilesTable.Item(0, I).Value Then
+                    Or GetLineFromFormat(AppParamsInfoCopy.TerrainFileFormat(I)) <> DataFilesTable.Item(0, I).Value Then
                     Changed = True
                 End If
             Next
