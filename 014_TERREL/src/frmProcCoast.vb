@@ -185,12 +185,14 @@ Public Class frmProcCoast
         If e.CloseReason = CloseReason.UserClosing Then
             Dim result As MsgBoxResult = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
             If result = MsgBoxResult.Yes Then
-                ' On Yes with invalid settings the message is shown and closing still goes ahead
-                ' with nothing copied.
+                ' On Yes with invalid settings the message is shown and the form stays open for
+                ' correction.
                 If ParametersCorrect() Then
                     If FormChanged() Then
                         CopyParametersTo(AppParamsInfoCopy)
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf result = MsgBoxResult.Cancel Then
                 e.Cancel = True
