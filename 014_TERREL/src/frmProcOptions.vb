@@ -179,6 +179,8 @@ Public Class frmProcOptions
                     If FormChanged() Then
                         CopyParametersTo(AppParamsInfoCopy)
                     End If
+                Else
+                    e.Cancel = True
                 End If
             Else
                 If Answer = MsgBoxResult.Cancel Then
