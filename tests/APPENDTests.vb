@@ -45,7 +45,7 @@ Public Class APPENDTests
             d.SetText("OutputFileBox", d.InDir("out.con"))
             d.SetText("ProjectTitleBox", "Joined" & vbLf & "two")
             ' The batch file is started last; there is no Windows shell here to run it.
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton"))
+            d.Click("RunButton", "OK")
             Assert.Equal(String.Join(vbCrLf, {"2 - File type (1=conc/flux files, 2=RH/visibility files)", _
                 "2 - Number of input data files", d.InDir("b.con"), "0, 24", d.InDir("a.con"), "24, 48", _
                 d.InDir("out.con"), "Joined", "two", "", ""}), File.ReadAllText(d.InDir("append.inp")))

@@ -141,7 +141,7 @@ Public Class CALSUMTests
         Using d = Start()
             WithFiles(d, "1", "a.con")
             ' The batch file is started last; there is no Windows shell here to run it.
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", d.InDir("mine.inp")))
+            d.Click("RunButton", d.InDir("mine.inp"), "OK")
             Assert.Equal(File.ReadAllText(d.InDir("mine.inp")), File.ReadAllText(d.InDir("CALSUM.INP")))
             d.RunBatch("run_calsum.bat", "calsum.exe")
         End Using

@@ -91,7 +91,7 @@ Public Class CTGCOMPTests
         Using d = Start()
             d.SetText("DataInputFileBox", d.InDir("edit.sh"))
             ' The batch file is started last; there is no Windows shell here to run it.
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", d.InDir("ctgcomp.inp")))
+            d.Click("RunButton", d.InDir("ctgcomp.inp"), "OK")
             Assert.True(File.Exists(d.InDir("ctgcomp.inp")))
             Assert.Contains(d.InDir("ctgcomp.exe") & """ " & d.InDir("ctgcomp.inp"), d.RunBatch("run_ctgcomp.bat", "ctgcomp.exe"))
         End Using
@@ -103,7 +103,7 @@ Public Class CTGCOMPTests
             Dim work As String = d.InDir("new")
             d.SetText("CurrentDirectory", work)
             d.SetText("DataInputFileBox", d.InDir("edit.sh"))
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", "Yes", Path.Combine(work, "ctgcomp.inp")))
+            d.Click("RunButton", "Yes", Path.Combine(work, "ctgcomp.inp"), "OK")
             Assert.True(File.Exists(Path.Combine(work, "run_ctgcomp.bat")))
             Assert.Contains("WorkDir = " & work & vbCrLf, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CALPRO.CFG")))
         End Using

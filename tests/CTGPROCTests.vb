@@ -214,7 +214,7 @@ Public Class CTGPROCTests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunAppToolStripMenuItem", d.InDir("ctgproc.inp")))
+            d.Click("RunAppToolStripMenuItem", d.InDir("ctgproc.inp"), "OK")
             Assert.Contains("! LUDAT", File.ReadAllText(d.InDir("ctgproc.inp")))
             Assert.Contains(d.InDir("ctgproc.exe") & """ " & d.InDir("ctgproc.inp"), d.RunBatch("run_ctgproc.bat", "ctgproc.exe"))
         End Using

@@ -240,7 +240,7 @@ Public Class MAKEGEOTests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunAppToolStripMenuItem", d.InDir("makegeo.inp")))
+            d.Click("RunAppToolStripMenuItem", d.InDir("makegeo.inp"), "OK")
             Assert.Contains("! GEODAT", File.ReadAllText(d.InDir("makegeo.inp")))
             Assert.Contains(d.InDir("makegeo.exe") & """ " & d.InDir("makegeo.inp"), d.RunBatch("run_makegeo.bat", "makegeo.exe"))
         End Using

@@ -177,7 +177,7 @@ Public Class PMERGETests
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
             ChooseTimeZone(d)
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunAppToolStripMenuItem", d.InDir("pmerge.inp")))
+            d.Click("RunAppToolStripMenuItem", d.InDir("pmerge.inp"), "OK")
             Assert.Contains("! PRECDAT", File.ReadAllText(d.InDir("pmerge.inp")))
             Assert.Contains(d.InDir("pmerge.exe") & """ " & d.InDir("pmerge.inp"), d.RunBatch("run_pmerge.bat", "pmerge.exe"))
         End Using

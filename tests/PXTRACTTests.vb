@@ -111,7 +111,7 @@ Public Class PXTRACTTests
         Using d = Start()
             d.Ctl(Of RadioButton)("ExtractAllStationsInFileButton").Checked = True
             ' The batch file is started last; there is no Windows shell here to run it.
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", d.InDir("pxtract.inp")))
+            d.Click("RunButton", d.InDir("pxtract.inp"), "OK")
             Assert.True(File.Exists(d.InDir("pxtract.inp")))
             Assert.Contains(d.InDir("pxtract.exe") & """ " & d.InDir("pxtract.inp"), d.RunBatch("run_pxtract.bat", "pxtract.exe"))
         End Using
@@ -123,7 +123,7 @@ Public Class PXTRACTTests
             Dim work As String = d.InDir("new")
             d.SetText("CurrentDirectory", work)
             d.Ctl(Of RadioButton)("ExtractAllStationsInFileButton").Checked = True
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunButton", "Yes", Path.Combine(work, "pxtract.inp")))
+            d.Click("RunButton", "Yes", Path.Combine(work, "pxtract.inp"), "OK")
             Assert.True(File.Exists(Path.Combine(work, "run_pxtract.bat")))
             Assert.Equal(work & "\pxtract.lst", d.Text("ListOutputFile"))
         End Using

@@ -199,7 +199,7 @@ Public Class READ62Tests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunAppToolStripMenuItem", d.InDir("read62.inp")))
+            d.Click("RunAppToolStripMenuItem", d.InDir("read62.inp"), "OK")
             Assert.Contains("! UPDAT", File.ReadAllText(d.InDir("read62.inp")))
             Assert.Contains(d.InDir("read62.exe") & """ " & d.InDir("read62.inp"), d.RunBatch("run_read62.bat", "read62.exe"))
         End Using

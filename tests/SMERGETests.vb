@@ -199,7 +199,7 @@ Public Class SMERGETests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunAppToolStripMenuItem", d.InDir("smerge.inp")))
+            d.Click("RunAppToolStripMenuItem", d.InDir("smerge.inp"), "OK")
             Assert.Contains("! SURFDAT", File.ReadAllText(d.InDir("smerge.inp")))
             Assert.Contains(d.InDir("smerge.exe") & """ " & d.InDir("smerge.inp"), d.RunBatch("run_smerge.bat", "smerge.exe"))
         End Using

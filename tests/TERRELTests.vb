@@ -305,7 +305,7 @@ Public Class TERRELTests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() d.Click("RunAppToolStripMenuItem", d.InDir("terrel.inp")))
+            d.Click("RunAppToolStripMenuItem", d.InDir("terrel.inp"), "OK")
             Assert.Contains("TERREL.DAT", File.ReadAllText(d.InDir("terrel.inp")).ToUpper)
             Assert.Contains(d.InDir("terrel.exe") & """ " & d.InDir("terrel.inp"), d.RunBatch("run_terrel.bat", "terrel.exe"))
         End Using

@@ -646,7 +646,7 @@ Public Class frmMain
                     MsgBox("Unable to find" & RunApp.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
                 End If
 
-            Catch ex As System.IO.IOException
+            Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
         End If

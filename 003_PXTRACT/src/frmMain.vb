@@ -884,7 +884,7 @@ Public Class frmMain
 
                     MsgBox("Unable to find" & RunPxtract.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
                 End If
-            Catch exc As IO.IOException
+            Catch exc As Exception
                 MsgBox(exc.Message)
             End Try
         End If

@@ -730,7 +730,7 @@ Public Class MainForm
                 Else : MsgBox("Unable to find" & P.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
                 End If
 
-            Catch ex As System.IO.IOException
+            Catch ex As Exception
 
                 MsgBox(ex.Message)
 

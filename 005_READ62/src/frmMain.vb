@@ -584,7 +584,7 @@ Public Class frmMain
                 Else
                     MsgBox("Unable to find" + AppProcess.StartInfo.FileName + "file", MsgBoxStyle.Exclamation)
                 End If
-            Catch ex As IOException
+            Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly)
             End Try
         End If

@@ -398,7 +398,6 @@ Public Class frmMain
             CalviewCFG = New ConfigFileInfo(CalviewPath & "CALVIEW.CFG")
             With CalviewCFG
                 ' The viewer's configuration file gets the current working folder before launch.
-                ' Only IOException is caught, so other failures here propagate.
                 .WorkDir = GuessBrowsingFolder(CurrentDirectory.Text)
                 .Update()
             End With
@@ -411,7 +410,7 @@ Public Class frmMain
                 Exit Sub
             End If
 
-        Catch ex As IO.IOException
+        Catch ex As Exception
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -656,7 +655,7 @@ Public Class frmMain
                     Exit Sub
                 End If
 
-            Catch ex As IO.IOException
+            Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
         End If

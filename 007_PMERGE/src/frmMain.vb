@@ -629,7 +629,7 @@ Public Class frmMain
                     Exit Sub
                 End If
 
-            Catch ex As IO.IOException
+            Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
         End If

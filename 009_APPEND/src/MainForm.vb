@@ -208,7 +208,7 @@ Public Class MainForm
             Else
                 MsgBox("Unable to find" & MyProcess.StartInfo.FileName & "file", vbExclamation)
             End If
-        Catch exc As IOException
+        Catch exc As Exception
             MsgBox(exc.Message)
         End Try
     End Sub

@@ -670,7 +670,7 @@ Public Class frmMain
                     MsgBox("Unable to find" & ProcessCALWrapper.StartInfo.FileName & "file", vbExclamation)
                 End If
 
-            Catch ex As IO.IOException
+            Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
 

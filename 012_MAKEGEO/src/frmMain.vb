@@ -363,7 +363,7 @@ Public Class frmMain
             Else
                 MsgBox("Unable to find" & CalviewProcess.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
             End If
-        Catch err As System.IO.IOException
+        Catch err As Exception
             MsgBox(err.Message, MsgBoxStyle.OkOnly)
         End Try
     End Sub
@@ -580,7 +580,7 @@ Public Class frmMain
                 Else
                     MsgBox("Unable to find" & RunSimulationProcess.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
                 End If
-            Catch err As System.IO.IOException
+            Catch err As Exception
                 MsgBox(err.Message, MsgBoxStyle.OkOnly)
             End Try
         End If

@@ -473,8 +473,7 @@ Public Class frmMainPRTMET
                                               Handles ViewMapsCALVIEWToolStripMenuItem.Click
 
         ' CALVIEW is looked for beside the application folder; for example, C:\PROG\PRTMET gives
-        ' C:\PROG\Calview\. Its config gets the current working folder before launch. Only
-        ' IOException is caught.
+        ' C:\PROG\Calview\. Its config gets the current working folder before launch.
         Dim CALVIEWDir As String = System.IO.Directory.GetParent(My.Application.Info.DirectoryPath).FullName & "\Calview\"
 
         Dim TextEditorProcess As New Process
@@ -494,7 +493,7 @@ Public Class frmMainPRTMET
                     MsgBox("Unable to find" & TextEditorProcess.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
 
                 End If
-            Catch ex As IOException
+            Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly)
             End Try
 
@@ -739,7 +738,7 @@ Public Class frmMainPRTMET
                     MsgBox("Unable to find" & BatProcess.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If
-            Catch ex As IOException
+            Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly)
             End Try
 

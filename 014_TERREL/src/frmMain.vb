@@ -426,7 +426,7 @@ Public Class frmMain
                 Else
                     MsgBox("Unable to find" & ViewEdit.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
                 End If
-            Catch ex As System.IO.IOException
+            Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
         Else
@@ -690,7 +690,7 @@ Public Class frmMain
                     MsgBox("Unable to find" & RunApp.StartInfo.FileName & "file", MsgBoxStyle.Exclamation)
                 End If
 
-            Catch ex As System.IO.IOException
+            Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
         End If
