@@ -152,14 +152,16 @@ Public Class frmInputDataFiles
     End Sub
     Private Sub frmProcOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If e.CloseReason = CloseReason.UserClosing Then
-            ' No closes without saving. Cancel keeps the form open. On Yes, the form still closes
-            ' even when the checks fail.
+            ' No closes without saving. Cancel keeps the form open. On Yes, the form stays open
+            ' when the checks fail.
             Select Case MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
                     If ParametersCorrect() Then
                         If FormChanged() Then
                             CopyParametersTo(AppParamsInfoCopy)
                         End If
+                    Else
+                        e.Cancel = True
                     End If
                 Case MsgBoxResult.Cancel
                     e.Cancel = True

@@ -189,12 +189,14 @@ Public Class frmProcOptions
             ' Ask the user to save data here
             Msg = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
             If Msg = MsgBoxResult.Yes Then
-                ' If the checks fail, the message is shown but the form still closes without
-                ' saving. No closes without copying.
+                ' If the checks fail, the message is shown and the form stays open. No closes
+                ' without copying.
                 If ParametersCorrect() Then
                     If FormChanged() Then
                         CopyParametersTo(AppParamsInfoCopy)
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf Msg = MsgBoxResult.Cancel Then
                 ' Cancel keeps the form open.

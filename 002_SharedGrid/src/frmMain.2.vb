@@ -369,12 +369,15 @@ Partial Public Class frmMain
             Dim ergs As MsgBoxResult
             ergs = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
             If ergs = MsgBoxResult.Yes Then
-                ' Yes saves only when the checks pass and something differs from Grid.
+                ' Yes saves only when the checks pass and something differs from Grid. Failed checks
+                ' keep the form open.
                 If ParametersCorrect() Then
                     If FormChanged() Then
                         CopyParamsToGrid(Grid)
                         SaveCmnFile(False)
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf ergs = MsgBoxResult.Cancel Then
                 e.Cancel = True

@@ -216,8 +216,8 @@ Public Class frmProcOptions
         Dim result As MsgBoxResult
 
         ' Only a user close asks to save. No closes without saving, and Cancel keeps the form
-        ' open. On Yes, values that fail ParametersCorrect show its message and the form still
-        ' closes without copying.
+        ' open. On Yes, values that fail ParametersCorrect show its message and the form stays
+        ' open.
         If e.CloseReason = CloseReason.UserClosing Then
             result = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
             If result = MsgBoxResult.Yes Then
@@ -227,6 +227,8 @@ Public Class frmProcOptions
                         CopyParametersTo(AppParamsInfoCopy)
 
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf result = MsgBoxResult.Cancel Then
                 e.Cancel = True

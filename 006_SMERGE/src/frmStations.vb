@@ -284,12 +284,14 @@ Public Class frmStations
         If e.CloseReason = CloseReason.UserClosing Then
             action = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
             If action = MsgBoxResult.Yes Then
-                ' If the entries are invalid, nothing is copied.
+                ' If the entries are invalid, nothing is copied and the form stays open.
                 If ParametersCorrect() Then
                     If FormChanged() Then
                         CopyParametersTo(AppParamsInfoCopy)
 
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf action = MsgBoxResult.Cancel Then
                 e.Cancel = True

@@ -277,6 +277,8 @@ Public Class frmStations
                         CopyParametersTo(AppParamsInfoCopy)
 
                     End If
+                Else
+                    e.Cancel = True
                 End If
 
             ElseIf Req = MsgBoxResult.Cancel Then

@@ -308,7 +308,7 @@ Public Class frmLandUseOptions
     End Sub
     Private Sub frmProcOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only closes started by the user are prompted. On Yes, changes are saved only if
-        ' validation passes, and the close goes ahead either way. Cancel keeps the form open.
+        ' validation passes, and failed validation keeps the form open, as Cancel does.
         If e.CloseReason = CloseReason.UserClosing Then
             Dim result As MsgBoxResult = MsgBox("Do you want to save your changes before closing ? ", vbYesNoCancel)
             If result = vbYes Then
@@ -316,6 +316,8 @@ Public Class frmLandUseOptions
                     If FormChanged() = True Then
                         CopyParametersTo(AppParamsInfoCopy)
                     End If
+                Else
+                    e.Cancel = True
                 End If
             ElseIf result = vbCancel Then
                 e.Cancel = True

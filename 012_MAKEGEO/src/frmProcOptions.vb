@@ -193,6 +193,8 @@ Public Class frmProcOptions
             If Response = MsgBoxResult.Yes Then
                 If ParametersCorrect() Then
                     If FormChanged() Then CopyParametersTo(AppParamsInfoCopy)
+                Else
+                    e.Cancel = True
                 End If
             ElseIf Response = MsgBoxResult.Cancel Then
                 e.Cancel = True

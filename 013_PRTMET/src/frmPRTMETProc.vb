@@ -268,8 +268,8 @@ Public Class frmPRTMETProc
 
             Dim reponse As Microsoft.VisualBasic.MsgBoxResult
 
-            ' Yes saves only when the entries pass the checks. Otherwise the form still closes
-            ' unsaved after the warning. Cancel keeps it open, and No closes without saving.
+            ' Yes saves only when the entries pass the checks. Otherwise the form stays open after
+            ' the warning. Cancel keeps it open, and No closes without saving.
             reponse = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
 
             Select Case reponse
@@ -282,6 +282,8 @@ Public Class frmPRTMETProc
 
 
                         End If
+                    Else
+                        e.Cancel = True
                     End If
 
                 Case MsgBoxResult.Cancel

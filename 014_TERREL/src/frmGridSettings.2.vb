@@ -477,8 +477,11 @@ Partial Public Class frmGridSettings
 
       Select Case MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
          Case MsgBoxResult.Yes
-            ' If the check fails, the close still goes ahead, without copying.
-            If Not ParametersCorrect() Then Exit Sub
+            ' If the check fails, the form stays open, without copying.
+            If Not ParametersCorrect() Then
+               e.Cancel = True
+               Exit Sub
+            End If
             If FormChanged() Then
                CopyParametersTo(AppParamsInfoCopy)
             End If

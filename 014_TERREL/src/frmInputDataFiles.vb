@@ -156,11 +156,13 @@ Public Class frmInputDataFiles
         If e.CloseReason = CloseReason.UserClosing Then
             Select Case MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
-                    ' If validation fails, the form still closes with nothing copied.
+                    ' If validation fails, nothing is copied and the form stays open.
                     If ParametersCorrect() Then
                         If FormChanged() Then
                             CopyParametersTo(AppParamsInfoCopy)
                         End If
+                    Else
+                        e.Cancel = True
                     End If
                 Case MsgBoxResult.Cancel
                     e.Cancel = True
