@@ -136,7 +136,7 @@ Partial Class frmMain
         'MenuExitFile
         '
         Me.MenuExitFile.Name = "MenuExitFile"
-        Me.MenuExitFile.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
+        Me.MenuExitFile.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         Me.MenuExitFile.Size = New System.Drawing.Size(163, 22)
         Me.MenuExitFile.Text = "Exit"
         '

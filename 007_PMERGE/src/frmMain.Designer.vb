@@ -370,7 +370,7 @@ Partial Class frmMain
         'MenuExitFile
         '
         Me.MenuExitFile.Name = "MenuExitFile"
-        Me.MenuExitFile.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
+        Me.MenuExitFile.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         Me.MenuExitFile.Size = New System.Drawing.Size(163, 22)
         Me.MenuExitFile.Text = "Exit"
         '
@@ -403,7 +403,7 @@ Partial Class frmMain
         'StationInfoToolStripMenuItem
         '
         Me.StationInfoToolStripMenuItem.Name = "StationInfoToolStripMenuItem"
-        Me.StationInfoToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.StationInfoToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.I), System.Windows.Forms.Keys)
         Me.StationInfoToolStripMenuItem.Size = New System.Drawing.Size(229, 22)
         Me.StationInfoToolStripMenuItem.Text = "Station(s) information"
         '
