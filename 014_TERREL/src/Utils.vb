@@ -16,6 +16,7 @@ Public Module Utils
             Hour = iHour
             Min = iMinute
             sec = iSecond
+            Return Me
         End Function
     End Structure
 #End Region
@@ -287,7 +288,7 @@ Public Module Utils
                     ' non-numeric value throws.
                     nx = CType(Trim(pArgs(0).Substring(iPos)), Integer)
                     iPos = InStr(Trim(pArgs(1)), "=")
-                    ny = CType(Trim(pArgs(1).Substring(iPos)), Integer)
+                    ny = CType(Trim(Trim(pArgs(1)).Substring(iPos)), Integer)
                     Return True
                 End If
             Next
