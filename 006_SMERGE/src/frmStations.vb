@@ -144,6 +144,8 @@ Public Class frmStations
             p.PrevSurfDatName = PrevSurfFileBox.Text
             ' The count is reset so it reflects only the boxes checked now.
             p.PrevStationsSelectedCount = 0
+            ' The arrays are sized to the list first, so an empty list leaves them empty.
+            ReDim p.PrevStationsName(PrevStationsListBox.Items.Count - 1), p.PrevStationsSelected(PrevStationsListBox.Items.Count - 1)
             For i = 0 To PrevStationsListBox.Items.Count - 1
                 ' Each ReDim Preserve sets the upper bound to i, so the arrays end with one entry
                 ' per list item.

@@ -351,8 +351,8 @@ Public Class frmStations
         Dim StationStop As String
         Dim LatLongRef As String
 
-        ' LF characters are removed first and the text is then split on CR. CRLF files therefore
-        ' yield one entry per line.
+        ' Line endings are turned into CR first and the text is then split on CR. CRLF and LF files
+        ' therefore yield one entry per line.
         Try
             'We start by checking if the file is valid
 
@@ -360,9 +360,9 @@ Public Class frmStations
 
             'Read the content of the file into a string
             text = IO.File.ReadAllText(filename)
-            'We remove the \n
+            'We turn every line ending into a \r
 
-            text = text.Replace(ControlChars.Lf, "")
+            text = text.Replace(ControlChars.CrLf, ControlChars.Cr).Replace(ControlChars.Lf, ControlChars.Cr)
 
             'We parse it using CR+LF
             splitted1 = text.Split(ControlChars.CrLf)
