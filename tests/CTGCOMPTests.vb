@@ -14,6 +14,11 @@ Public Class CTGCOMPTests
             Assert.Equal(d.InDir("params.txt"), d.Text("ParameterFile"))
             Assert.Equal(d.Dir & "\ctgcomp.lst", d.Text("ListOutputFile"))
             Assert.Equal("Untitled -CTGCOMP", d.Form.Text)
+            ' A CALPRO.CFG with LF line ends is read line by line too.
+            Dim cfg As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CALPRO.CFG")
+            File.WriteAllText(cfg, File.ReadAllText(cfg).Replace(vbCrLf, vbLf))
+            d.Restart()
+            Assert.Equal(d.InDir("ctgcomp.exe"), d.Text("ExecutableFile"))
         End Using
     End Sub
 

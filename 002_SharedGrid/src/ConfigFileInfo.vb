@@ -93,7 +93,7 @@ Public Class ConfigFileInfo
             Dim I() As String
             ' Stored as "name, path", as the setter writes it; the part after the first comma is
             ' returned.
-            I = Split(Find("Editor"), ",")
+            I = Split(Find("Editor"), ",", 2)
             If I.Length < 2 Then Return ""
             Return Trim(I(1))
         End Get

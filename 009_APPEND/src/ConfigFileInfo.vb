@@ -24,9 +24,9 @@ Public Class ConfigFileInfo
         ' READ-IN FROM THE CONFIG FILE THE VARIABLE NAME AND THE ASSOCIATED VALUE
         '
         str = File.ReadAllText(configFileName)
-        ' Line feeds are removed before splitting on carriage returns, so a file with CRLF line
-        ' ends gives one entry per line.
-        str = str.Replace(vbLf, "")
+        ' Line ends are turned into carriage returns before splitting on them, so a file with CRLF
+        ' or LF line ends gives one entry per line.
+        str = str.Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
         SplittedConfigFile = str.Split(vbCr)
         ' The arrays are one slot longer than the number of lines. That extra slot, and the slot
         ' of any line without "=", stay Nothing, which is why every lookup checks IsNothing first.
@@ -117,9 +117,9 @@ Public Class ConfigFileInfo
         Get
             Dim spl() As String
 
-            ' Editor is stored as "name, path". The getter returns the second comma field, and a
+            ' Editor is stored as "name, path". The getter returns all after the first comma, and a
             ' missing value or a value with no comma gives "".
-            spl = Split(Find("Editor"), ",")
+            spl = Split(Find("Editor"), ",", 2)
             If spl.Length < 2 Then Return ""
             Return Trim(spl(1))
         End Get
