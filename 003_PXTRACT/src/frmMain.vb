@@ -375,7 +375,7 @@ Public Class frmMain
 
         If OpenFb.ShowDialog() = DialogResult.OK Then
             Editor.StartInfo.FileName = ConfigFileCopy.TxtEditor
-            Editor.StartInfo.Arguments = OpenFb.FileName
+            Editor.StartInfo.Arguments = """" & OpenFb.FileName & """"
             If IO.File.Exists(Editor.StartInfo.FileName) Then
                 Editor.Start()
             Else

@@ -358,7 +358,7 @@ Public Class frmMain
             ' The editor path must name an existing file. A bare program name with no folder fails
             ' File.Exists and leads to the prompt below.
             SEInfo.StartInfo.FileName = AppParamsInfoCopy.TextEditor
-            SEInfo.StartInfo.Arguments = OpenFileDialog.FileName
+            SEInfo.StartInfo.Arguments = """" & OpenFileDialog.FileName & """"
 
             If File.Exists(SEInfo.StartInfo.FileName) Then
                 SEInfo.Start()

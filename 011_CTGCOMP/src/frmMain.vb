@@ -319,7 +319,7 @@ Public Class frmMain
 
         If OpenFile.ShowDialog = DialogResult.OK Then
             EditFile.StartInfo.FileName = ConfigFileCopy.TxtEditor
-            EditFile.StartInfo.Arguments = OpenFile.FileName
+            EditFile.StartInfo.Arguments = """" & OpenFile.FileName & """"
 
             If File.Exists(EditFile.StartInfo.FileName) Then
                 EditFile.Start()
