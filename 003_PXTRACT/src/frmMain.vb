@@ -636,7 +636,7 @@ Public Class frmMain
                 ' If the parameters fail the check after the user chose Yes, the form is left as
                 ' it is.
                 If ParametersCorrect() Then
-                    SaveControlFile()
+                    If Not SaveControlFile() Then Exit Sub
                     ' If the config file cannot be written, the form is not reset.
                     If Not UpdateCALPROConfig() Then
                         Exit Sub
@@ -710,9 +710,8 @@ Public Class frmMain
                     If Not ConfigFileCopy.IsWriteOk Then
                         MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
                     End If
-                    ' Closing goes on whatever SaveControlFile returns, including when its dialog
-                    ' is cancelled.
-                    SaveControlFile()
+                    ' A cancelled save dialog keeps the form open.
+                    If Not SaveControlFile() Then e.Cancel = True
                 Else
                     ' Parameters that fail the check keep the form open until they are fixed or No
                     ' is chosen.
@@ -734,7 +733,7 @@ Public Class frmMain
             Dim Save As MsgBoxResult = MsgBox("The parameters in the " & ControlFile & " control file have been changed, do you want to save it?", MsgBoxStyle.YesNoCancel, "Save control file")
             If Save = MsgBoxResult.Yes Then
                 If ParametersCorrect() Then
-                    SaveControlFile()
+                    If Not SaveControlFile() Then Exit Sub
                     If Not UpdateCALPROConfig() Then
                         Exit Sub
                     End If

@@ -390,7 +390,7 @@ Public Class MainForm
             QuestionDlg = MsgBox("The parameters in the " & CalsumControlFile & " control file have been changed, do you want to save it?", MsgBoxStyle.YesNoCancel, "Save control file")
             If QuestionDlg = MsgBoxResult.Yes Then
 
-                SaveControlFile()
+                If Not SaveControlFile() Then Exit Sub
                 ' The open goes on only if the configuration write succeeds.
                 If Not UpdateCALPROConfig() Then Exit Sub
 
@@ -750,7 +750,7 @@ Public Class MainForm
             ' Yes saves before closing, and Cancel keeps the form open.
             If DialogResult = DialogResult.Yes Then
 
-                SaveControlFile(False)
+                If Not SaveControlFile(False) Then e.Cancel = True
 
             ElseIf DialogResult = DialogResult.Cancel Then
                 e.Cancel = True

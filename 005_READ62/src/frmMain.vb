@@ -409,7 +409,7 @@ Public Class frmMain
                 ' it is.
                 If (ParametersCorrect()) Then
                     CopyParametersTo(AppParamsInfoCopy)
-                    SaveControlFile()
+                    If Not SaveControlFile() Then Exit Sub
                     ' If updating the config fails, the current parameters are kept instead of
                     ' being reset.
                     If (Not AppParamsInfoCopy.UpdateCALPROConfig) Then Exit Sub
@@ -474,7 +474,7 @@ Public Class frmMain
                         If (Not ConfigFileCopy.IsWriteOk) Then
                             MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
                         End If
-                        SaveControlFile()
+                        If Not SaveControlFile() Then e.Cancel = True
                     Else
                         ' Invalid parameters cancel the close, so the user can correct them and
                         ' try again.
@@ -499,7 +499,7 @@ Public Class frmMain
                 ' Invalid parameters stop the open, so unsaved edits are not lost.
                 If (Not ParametersCorrect) Then Exit Sub
                 CopyParametersTo(AppParamsInfoCopy)
-                SaveControlFile()
+                If Not SaveControlFile() Then Exit Sub
                 If (Not AppParamsInfoCopy.UpdateCALPROConfig) Then Exit Sub
             End If
         End If

@@ -538,7 +538,7 @@ Public Class frmMain
                         ConfigFileCopy.Replace("SMERGE_PARAM", AppParamsInfoCopy.ParameterFile)
                         ConfigFileCopy.Update()
                         If Not ConfigFileCopy.IsWriteOk Then MsgBox(ConfigFileCopy.ErrorMessage, MsgBoxStyle.Exclamation)
-                        SaveControlFile()
+                        If Not SaveControlFile() Then e.Cancel = True
                     Else
                         ' Setting e.Cancel keeps the form open when validation fails.
                         e.Cancel = True
@@ -569,7 +569,7 @@ Public Class frmMain
                     Exit Sub
                 Else
                     CopyParametersTo(AppParamsInfoCopy)
-                    SaveControlFile()
+                    If Not SaveControlFile() Then Exit Sub
                     'Update the configuration file
                     If Not AppParamsInfoCopy.UpdateCALPROConfig Then Exit Sub
                 End If

@@ -463,7 +463,7 @@ Public Class frmMain
             Answer = MsgBox("The parameters in the " & ControlFile & " control file have been changed, do you want to save it?", vbYesNoCancel, "Save control file")
             If Answer = vbYes Then
                 If Me.ParametersCorrect Then
-                    SaveControlFile(False)
+                    If Not SaveControlFile(False) Then Exit Sub
                     If Not Me.UpdateCALPROConfig Then
                         Exit Sub ' problem while writting
                     Else
@@ -538,7 +538,7 @@ Public Class frmMain
                         ConfigFileCopy.Replace("CTGCOMP_PARAM", ParameterFile.Text)
                         ConfigFileCopy.Update()
                         If Not ConfigFileCopy.IsWriteOk Then MsgBox(ConfigFileCopy.ErrorMessage, vbExclamation)
-                        SaveControlFile(False)
+                        If Not SaveControlFile(False) Then e.Cancel = True
                     Else ' the fields are incorrect
                         e.Cancel = True
                     End If
@@ -562,7 +562,7 @@ Public Class frmMain
             Answer = MsgBox("The parameters in the " & ControlFile & " control file have been changed, do you want to save it?", vbYesNoCancel, "Save control file")
             If Answer = vbYes Then
                 If Me.ParametersCorrect Then
-                    SaveControlFile(False)
+                    If Not SaveControlFile(False) Then Exit Sub
                     If Not Me.UpdateCALPROConfig Then Exit Sub
                 Else
                     Exit Sub

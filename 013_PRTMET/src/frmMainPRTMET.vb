@@ -624,6 +624,7 @@ Public Class frmMainPRTMET
                     End If
 
                     SavePRTMETControlFile()
+                    If PrtmetParamCopy.PrtmetControlFile = "Untitled" Then e.Cancel = True
 
 
                 Else
@@ -654,6 +655,9 @@ Public Class frmMainPRTMET
                 End If
                 CopyParametersTo(PrtmetParamCopy)
                 SavePRTMETControlFile()
+                If PrtmetParamCopy.PrtmetControlFile = "Untitled" Then
+                    Exit Sub
+                End If
                 If Not PrtmetParamCopy.UpdateCALPROConfig() Then
                     Exit Sub
                 End If

@@ -487,7 +487,7 @@ Public Class frmMain
             If select1 = MsgBoxResult.Yes Then
                 If ParametersCorrect() Then
                     CopyParametersTo(AppParamsInfoCopy)
-                    SaveControlFile(False)
+                    If Not SaveControlFile(False) Then Return
 
                     ' Try to update the config file 
                     If Not (AppParamsInfoCopy.UpdateCALPROConfig) Then
@@ -571,7 +571,10 @@ Public Class frmMain
 
                         ' The configuration file is written before the control file, so its paths
                         ' match the form even if the save dialog is then cancelled.
-                        SaveControlFile(False)
+                        If Not SaveControlFile(False) Then
+                            e.Cancel = True
+                            Exit Sub
+                        End If
                         AppParamsInfoCopy.Grid.UpdateSharedGridFile(AppParamsInfoCopy.WorkingDirectory & "\ProjectGrid.cmn")
                     Else
                         ' Don't allow the form to be closed since the syntax in the control file should be corrected
@@ -598,7 +601,7 @@ Public Class frmMain
             If select1 = MsgBoxResult.Yes Then
                 If ParametersCorrect() Then
                     CopyParametersTo(AppParamsInfoCopy)
-                    SaveControlFile(False)
+                    If Not SaveControlFile(False) Then Return
 
                     ' If the update of the config file is canceled by the user then don't open another file
                     If Not (AppParamsInfoCopy.UpdateCALPROConfig) Then
