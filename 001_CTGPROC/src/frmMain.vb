@@ -568,9 +568,6 @@ Public Class frmMain
             End If
         End If
 
-        ' Initialise an empty Control File 
-        AppParamsInfoCopy.Initialise(ConfigFileCopy)
-
         ' Ask to open a file
         OpenFD.FilterIndex = 1
         OpenFD.RestoreDirectory = True
@@ -579,6 +576,8 @@ Public Class frmMain
         OpenFD.Title = "Choose a " & AppName() & " Input File Name"
 
         If OpenFD.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' Initialise an empty Control File 
+            AppParamsInfoCopy.Initialise(ConfigFileCopy)
             ' Open the Control file selected by the user
             If AppParamsInfoCopy.Read(OpenFD.FileName) Then
                 ' The working directory is forced to the folder of the opened file, replacing

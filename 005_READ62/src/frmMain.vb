@@ -503,14 +503,13 @@ Public Class frmMain
                 If (Not AppParamsInfoCopy.UpdateCALPROConfig) Then Exit Sub
             End If
         End If
-        ' This resets to defaults whether or not a file is then chosen.
-        AppParamsInfoCopy.Initialise(ConfigFileCopy)
         OFD.FilterIndex = 1 'needed for cancel to work
         OFD.RestoreDirectory = True
         OFD.Filter = Utils.AppName() & " Input (*.inp)|*.inp|All (*.*)|*.*"
         OFD.InitialDirectory = GuessBrowsingFolder(CurrentDirectory.Text)
         OFD.Title = "Choose a " & Utils.AppName() & " Input File Name"
         If (OFD.ShowDialog = Windows.Forms.DialogResult.OK) Then
+            AppParamsInfoCopy.Initialise(ConfigFileCopy)
             If (AppParamsInfoCopy.Read(OFD.FileName)) Then
                 ' The working directory becomes the opened file's folder. ParamsEdited is set so
                 ' that closing will prompt to save.

@@ -575,11 +575,6 @@ Public Class frmMain
                 End If
             End If
         End If
-        ' The parameters are reset to the configuration defaults before the dialog is shown,
-        ' whatever the dialog's outcome.
-        AppParamsInfoCopy.Initialise(ConfigFileCopy)
-
-
         OpenFileDialog.FilterIndex = 1
         OpenFileDialog.RestoreDirectory = True
         OpenFileDialog.Filter = AppName() & " Input (*.inp)|*.inp|All (*.*)|*.*"
@@ -587,6 +582,7 @@ Public Class frmMain
         OpenFileDialog.Title = "Choose a " & AppName() & " Input File Name"
 
         If OpenFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            AppParamsInfoCopy.Initialise(ConfigFileCopy)
             If AppParamsInfoCopy.Read(OpenFileDialog.FileName) Then
                 ' The working directory always becomes the folder holding the opened control file.
                 AppParamsInfoCopy.WorkingDirectory = Path.GetDirectoryName(OpenFileDialog.FileName)

@@ -664,7 +664,6 @@ Public Class frmMainPRTMET
 
             End If
         End If
-        PrtmetParamCopy.Initialise(ConfigFileCopy)
         MenuMain.Items(1).Enabled = False
         MenuMain.Items(2).Enabled = False
         OpenDiag.FilterIndex = 1
@@ -674,6 +673,7 @@ Public Class frmMainPRTMET
         OpenDiag.InitialDirectory = GuessBrowsingFolder(CurrentDirectory.Text)
         OpenDiag.Title = "Choose a PRTMET Input File Name"
         If OpenDiag.ShowDialog = Windows.Forms.DialogResult.OK Then
+            PrtmetParamCopy.Initialise(ConfigFileCopy)
             If PrtmetParamCopy.Read(OpenDiag.FileName) Then
                 PrtmetParamCopy.ParamsEdited = True
                 PrtmetParamCopy.PrtmetControlFile = OpenDiag.FileName

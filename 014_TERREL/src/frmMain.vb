@@ -615,9 +615,6 @@ Public Class frmMain
             End If
         End If
 
-        ' Initialise an empty Control File 
-        AppParamsInfoCopy.Initialise(ConfigFileCopy)
-
         ' Ask to open a file
         OpenFD.FilterIndex = 1
         OpenFD.RestoreDirectory = True
@@ -626,6 +623,8 @@ Public Class frmMain
         OpenFD.Title = "Choose a " & AppName() & " Input File Name"
 
         If OpenFD.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' Initialise an empty Control File 
+            AppParamsInfoCopy.Initialise(ConfigFileCopy)
             ' Open the Control file selected by the user
             If AppParamsInfoCopy.Read(OpenFD.FileName) Then
                 ' The working directory is forced to the folder of the opened file, replacing
