@@ -217,7 +217,7 @@ Partial Public Class frmMain
     ''' side.
     ''' </summary>
     Private Sub SetLatLonSign(ByVal t As TextBox, ByVal l As ComboBox)
-        If Microsoft.VisualBasic.Left(Trim(t.Text), 1) = "-" Then
+        If Microsoft.VisualBasic.Left(Trim(t.Text), 1) = "-" AndAlso IsNumeric(t.Text) Then
             ' CDbl runs on the untrimmed text. Abs drops the sign because the sign now lives in
             ' the list.
             t.Text = System.Math.Abs(CDbl(t.Text))

@@ -114,7 +114,7 @@ Public Class MainForm
         FolderDlg.RootFolder = System.Environment.SpecialFolder.MyComputer
         If System.IO.Directory.Exists(WorkingDirectory) Then
             FolderDlg.SelectedPath = WorkingDirectory
-        Else : FolderDlg.SelectedPath = Application.ExecutablePath
+        Else : FolderDlg.SelectedPath = Application.StartupPath
         End If
         FolderDlg.Description = "Select a Current Working Directory:"
         If FolderDlg.ShowDialog() = DialogResult.OK Then
