@@ -150,7 +150,7 @@ Public Class frmInputDataFiles
             End If
         End If
     End Sub
-    Private Sub frmProcOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmInputDataFiles_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If e.CloseReason = CloseReason.UserClosing Then
             ' No closes without saving. Cancel keeps the form open. On Yes, the form stays open
             ' when the checks fail.

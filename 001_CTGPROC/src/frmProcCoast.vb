@@ -185,7 +185,7 @@ Public Class frmProcCoast
         End If
     End Sub
 
-    Private Sub frmStations_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
+    Private Sub frmProcCoast_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
     Handles Me.FormClosing
 
         ' Only user-initiated closes ask to save. Answering No closes without copying. Answering

@@ -129,7 +129,7 @@ Public Class frmSoundingSub
     End Sub
 
 
-    Private Sub frmStations_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmSoundingSub_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Only user-initiated closes ask about saving.
         If e.CloseReason = CloseReason.UserClosing Then
             ' OkCancel (1) Or YesNoCancel (3) gives 3, so the box shows Yes/No/Cancel. No closes

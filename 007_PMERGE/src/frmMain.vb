@@ -487,7 +487,7 @@ Public Class frmMain
     End Sub
 
     '------------------------------------------------------------------------------------
-    Private Sub frmMainPRTMET_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim MsgBoxAnswer As MsgBoxResult
         Dim SaveFileDialog As New SaveFileDialog
         Dim FormHasChanged As Boolean

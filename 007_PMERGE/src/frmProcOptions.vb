@@ -215,7 +215,7 @@ Public Class frmProcOptions
     'why?
     'Because a check if the parameters changed is perofmred upon the window close event for ANY command button
     'clicked or botton not clicked ('X').
-    Private Sub frmPRTMETProc_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmProcOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim result As MsgBoxResult
 
         ' Only a user close asks to save. No closes without saving, and Cancel keeps the form

@@ -306,7 +306,7 @@ Public Class frmLandUseOptions
             End If
         End If
     End Sub
-    Private Sub frmProcOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmLandUseOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only closes started by the user are prompted. On Yes, changes are saved only if
         ' validation passes, and failed validation keeps the form open, as Cancel does.
         If e.CloseReason = CloseReason.UserClosing Then

@@ -244,7 +244,7 @@ Public Class frmSnowOptions
 
     End Sub
 
-    Private Sub frmProcOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmSnowOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'Ensures that form is saved
         If e.CloseReason = CloseReason.UserClosing Then

@@ -254,7 +254,7 @@ Public Class frmDiscXYPoints
 
 #Region "Eventhandlers"
 
-    Private Sub frmStations_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmDiscXYPoints_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim ans As MsgBoxResult
 
         'see if app is closing by user link

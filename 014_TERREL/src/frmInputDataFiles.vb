@@ -151,7 +151,7 @@ Public Class frmInputDataFiles
             End If
         End If
     End Sub
-    Private Sub frmProcOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmInputDataFiles_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Only closes started by the user prompt for saving.
         If e.CloseReason = CloseReason.UserClosing Then
             Select Case MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)

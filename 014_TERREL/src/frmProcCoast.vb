@@ -180,7 +180,7 @@ Public Class frmProcCoast
             End If
         End If
     End Sub
-    Private Sub frmStations_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmProcCoast_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Only user-initiated closes are asked about. Cancel keeps the form open.
         If e.CloseReason = CloseReason.UserClosing Then
             Dim result As MsgBoxResult = MsgBox("Do you want to save your changes before closing ? ", MsgBoxStyle.YesNoCancel)
