@@ -16,6 +16,8 @@ Public Class Driver
     ' and gives the caption of the button to press (Nothing when it closed the form itself).
     Private ReadOnly Answers As New Queue(Of Object)
     Private ReadOnly Ticker As New Timer With {.Interval = 50}
+    ''' <summary>The dialog found on top at the last tick, not yet answered.</summary>
+    Private OnTop As Form
     Public Form As Form
     Private ReadOnly Make As Func(Of Driver, Form)
     ''' <summary>The text of every dialog answered, in order; "UNEXPECTED: ..." when none was queued.</summary>
@@ -167,45 +169,55 @@ Public Class Driver
     End Sub
 
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
-        Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If dialog Is Nothing Then Return
-        Dim owner As FieldInfo = dialog.GetType().GetField("owner", Flags)
-        Dim answer As Object = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
-        Dim acted As Boolean = TypeOf answer Is [Delegate]
-        If acted Then answer = CType(answer, [Delegate]).DynamicInvoke(dialog)
-        If owner IsNot Nothing AndAlso TypeOf owner.GetValue(dialog) Is CommonDialog Then
-            Dim common As CommonDialog = owner.GetValue(dialog)
-            Shown.Add(If(answer Is Nothing, "UNEXPECTED: ", "") & dialog.Text)
-            If answer Is Nothing OrElse answer = "Cancel" Then
-                dialog.DialogResult = DialogResult.Cancel
-            ElseIf TypeOf common Is FolderBrowserDialog Then
-                CType(common, FolderBrowserDialog).SelectedPath = answer
-                dialog.DialogResult = DialogResult.OK
+        ' Mono's timer never ticks again once a Tick handler throws (the test then hangs), so an
+        ' exception here is recorded, and the test fails on it.
+        Try
+            Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+            ' A dialog is answered on the tick after the one that first finds it on top, once it
+            ' has settled (Mono's file dialog fills its boxes after it shows).
+            If dialog IsNot OnTop Then OnTop = dialog : Return
+            OnTop = Nothing
+            If dialog Is Nothing Then Return
+            Dim owner As FieldInfo = dialog.GetType().GetField("owner", Flags)
+            Dim answer As Object = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+            Dim acted As Boolean = TypeOf answer Is [Delegate]
+            If acted Then answer = CType(answer, [Delegate]).DynamicInvoke(dialog)
+            If owner IsNot Nothing AndAlso TypeOf owner.GetValue(dialog) Is CommonDialog Then
+                Dim common As CommonDialog = owner.GetValue(dialog)
+                Shown.Add(If(answer Is Nothing, "UNEXPECTED: ", "") & dialog.Text)
+                If answer Is Nothing OrElse answer = "Cancel" Then
+                    dialog.DialogResult = DialogResult.Cancel
+                ElseIf TypeOf common Is FolderBrowserDialog Then
+                    CType(common, FolderBrowserDialog).SelectedPath = answer
+                    dialog.DialogResult = DialogResult.OK
+                Else
+                    Dim names() As String = CStr(answer).Split("|"c)
+                    CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(common), ComboBox).Text = _
+                        If(names.Length > 1, String.Join(" ", names.Select(Function(n) """" & n & """")), answer)
+                    Later(dialog, CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(common), Button))
+                End If
             Else
-                Dim names() As String = CStr(answer).Split("|"c)
-                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(common), ComboBox).Text = _
-                    If(names.Length > 1, String.Join(" ", names.Select(Function(n) """" & n & """")), answer)
-                Later(dialog, CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(common), Button))
+                Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", Flags)
+                Dim said As String = If(message IsNot Nothing, CStr(message.GetValue(dialog)), dialog.Text & ": " & _
+                    String.Join(" ", AllControls(dialog).OfType(Of Label).Select(Function(l) l.Text)))
+                ' A function that closed the dialog itself gives back no caption.
+                If acted AndAlso answer Is Nothing Then
+                    Shown.Add(said)
+                    Return
+                End If
+                Dim button As Button = AllControls(dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Visible AndAlso (b.Text.Replace("&", "") = answer OrElse b.Name = answer))
+                If button Is Nothing Then
+                    Shown.Add("UNEXPECTED: " & said & " (answer: " & CStr(answer) & ")")
+                    ' Disposed rather than closed: its closing handler could open another dialog.
+                    dialog.BeginInvoke(New MethodInvoker(AddressOf dialog.Dispose))
+                Else
+                    Shown.Add(said)
+                    Later(dialog, button)
+                End If
             End If
-        Else
-            Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", Flags)
-            Dim said As String = If(message IsNot Nothing, CStr(message.GetValue(dialog)), dialog.Text & ": " & _
-                String.Join(" ", AllControls(dialog).OfType(Of Label).Select(Function(l) l.Text)))
-            ' A function that closed the dialog itself gives back no caption.
-            If acted AndAlso answer Is Nothing Then
-                Shown.Add(said)
-                Return
-            End If
-            Dim button As Button = AllControls(dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Visible AndAlso (b.Text.Replace("&", "") = answer OrElse b.Name = answer))
-            If button Is Nothing Then
-                Shown.Add("UNEXPECTED: " & said & " (answer: " & CStr(answer) & ")")
-                ' Disposed rather than closed: its closing handler could open another dialog.
-                dialog.BeginInvoke(New MethodInvoker(AddressOf dialog.Dispose))
-            Else
-                Shown.Add(said)
-                Later(dialog, button)
-            End If
-        End If
+        Catch ex As Exception
+            Shown.Add("UNEXPECTED: " & ex.ToString())
+        End Try
     End Sub
 
     ''' <summary>Clicks after this tick returns, so that the timer can answer a dialog the click opens.</summary>
