@@ -253,12 +253,14 @@ Public Class frmMain
             Pesgo_ALVATROPlot.PeLegend.Show = False
             ' Both subsets share one PeData.Points value, so the shorter series is padded to the
             ' longer length. Example: 100 records in file 1 and 80 in file 2 give 100 points, and
-            ' subset 1 indices 80 to 99 take file 1's times and file 2's missing value.
+            ' subset 1 indices 80 to 99 take file 1's times and file 2's missing value. File 1's
+            ' missing values are plotted as the chart's null value, file 2's.
+            Dim MissingValue_File1 As Double = CDbl(Trim(ALVATROVariable_MissingValue_File1(iVarXY1_File1)))
             If NumOfRecords_File1 > NumOfRecords_File2 Then
                 Pesgo_ALVATROPlot.PeData.Points = NumOfRecords_File1
                 For i = 0 To NumOfRecords_File1 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(0, i) = Plot_DateTime_File1(i).ToOADate
-                    If Plot_XY1Data_File1(i) = CDbl(Trim(ALVATROVariable_MissingValue_File1(iVarXY1_File1))) Then Pesgo_ALVATROPlot.PeData.Y(0, i) = Pesgo_ALVATROPlot.PeData.NullDataValue Else Pesgo_ALVATROPlot.PeData.Y(0, i) = Plot_XY1Data_File1(i)
+                    If Plot_XY1Data_File1(i) = MissingValue_File1 Then Pesgo_ALVATROPlot.PeData.Y(0, i) = Pesgo_ALVATROPlot.PeData.NullDataValue Else Pesgo_ALVATROPlot.PeData.Y(0, i) = Plot_XY1Data_File1(i)
                 Next i
                 For i = 0 To NumOfRecords_File2 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(1, i) = Plot_DateTime_File2(i).ToOADate
@@ -272,7 +274,7 @@ Public Class frmMain
                 Pesgo_ALVATROPlot.PeData.Points = NumOfRecords_File2
                 For i = 0 To NumOfRecords_File1 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(0, i) = Plot_DateTime_File1(i).ToOADate
-                    If Plot_XY1Data_File1(i) = CDbl(Trim(ALVATROVariable_MissingValue_File1(iVarXY1_File1))) Then Pesgo_ALVATROPlot.PeData.Y(0, i) = Pesgo_ALVATROPlot.PeData.NullDataValue Else Pesgo_ALVATROPlot.PeData.Y(0, i) = Plot_XY1Data_File1(i)
+                    If Plot_XY1Data_File1(i) = MissingValue_File1 Then Pesgo_ALVATROPlot.PeData.Y(0, i) = Pesgo_ALVATROPlot.PeData.NullDataValue Else Pesgo_ALVATROPlot.PeData.Y(0, i) = Plot_XY1Data_File1(i)
                 Next i
                 For i = 0 To NumOfRecords_File2 - 1
                     Pesgo_ALVATROPlot.PeData.Xii(1, i) = Plot_DateTime_File2(i).ToOADate
