@@ -186,11 +186,7 @@ Public Class MainForm
         ' The config and append.inp are written before the batch starts, and the batch runs from
         ' the same working folder.
         UpdateCALPROConfig()
-        Try
-            CreateControlFile()
-        Catch
-            Return
-        End Try
+        If Not CreateControlFile() Then Return
         ' A plain cd does not switch drives, so the first line selects the drive, for example
         ' "C:", before the cd.
         BatchCommands = Strings.Left(ShortWorkingDirectory, 2) & vbCrLf 'note if the output drive (c:) is the same use change option "/d"
@@ -234,7 +230,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub CreateControlFile()
+    Private Function CreateControlFile() As Boolean
 
         Dim CurrentRow As Integer
         Dim ControlFileName As String
@@ -286,10 +282,10 @@ Public Class MainForm
             File.WriteAllText(ControlFileName, ControlString)
         Catch exc As Exception
             MsgBox(exc.Message)
-            Throw
+            Return False
         End Try
-
-    End Sub
+        Return True
+    End Function
 
     Private Sub SetWorkingDirectoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
