@@ -147,11 +147,7 @@ Public Class frmStations
             ' The arrays are sized to the list first, so an empty list leaves them empty.
             ReDim p.PrevStationsName(PrevStationsListBox.Items.Count - 1), p.PrevStationsSelected(PrevStationsListBox.Items.Count - 1)
             For i = 0 To PrevStationsListBox.Items.Count - 1
-                ' Each ReDim Preserve sets the upper bound to i, so the arrays end with one entry
-                ' per list item.
-                ReDim Preserve p.PrevStationsName(i)
                 p.PrevStationsName(i) = CStr(PrevStationsListBox.Items(i))
-                ReDim Preserve p.PrevStationsSelected(i)
                 If PrevStationsListBox.GetItemChecked(i) Then
                     p.PrevStationsSelected(i) = True
                     p.PrevStationsSelectedCount += 1

@@ -112,11 +112,7 @@ Public Class frmStations
             Array.Resize(p.PrevStationsSelected, PrevStationsListBox.Items.Count)
             For i = 0 To PrevStationsListBox.Items.Count - 1
 
-                Array.Resize(p.PrevStationsName, i + 1)
                 p.PrevStationsName(i) = PrevStationsListBox.Items.Item(i)
-
-                Array.Resize(p.PrevStationsSelected, i + 1)
-
 
                 If (PrevStationsListBox.GetItemChecked(i)) Then
                     p.PrevStationsSelected(i) = True
@@ -146,7 +142,6 @@ Public Class frmStations
         Array.Resize(p.StationsInfoList, Math.Max(0, StationListBox.RowCount - 1))
         For j = 0 To StationListBox.RowCount - 2
 
-            Array.Resize(p.StationsInfoList, j + 1)
             p.StationsInfoList(j).FileName = StationListBox.Item(0, j).Value
             p.StationsInfoList(j).Number = StationListBox.Item(1, j).Value
             p.StationsInfoList(j).TimeZone = StationListBox.Item(2, j).Value
