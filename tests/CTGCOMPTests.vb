@@ -71,8 +71,11 @@ Public Class CTGCOMPTests
             d.SetText("DataInputFileBox", d.InDir("edit.sh"))
             d.Click("MenuSaveFile", d.InDir("ctgcomp.inp"))
             d.Click("MenuOpenFile", d.InDir("ctgcomp.inp"))
+            ' Open asks too, and Cancel opens nothing.
+            d.Click("MenuOpenFile", "Cancel")
             d.Click("MenuNewFile", "No")
             Assert.Contains("have been changed", d.Shown(2))
+            Assert.Contains("have been changed", d.Shown(3))
             Assert.Equal("Untitled -CTGCOMP", d.Form.Text)
             Assert.Equal("ctgout.dat", d.Text("DataOutputFileBox"))
         End Using
@@ -105,6 +108,7 @@ Public Class CTGCOMPTests
     <Fact>
     Public Sub RunCreatesAMissingWorkingFolderAndWorksThere()
         Using d = Start()
+            d.RefusesAFolderThatCannotBeMade("RunButton")
             Dim work As String = d.InDir("new")
             d.SetText("CurrentDirectory", work)
             d.SetText("DataInputFileBox", d.InDir("edit.sh"))

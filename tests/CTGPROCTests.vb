@@ -65,6 +65,11 @@ Public Class CTGPROCTests
             d.Click("MenuNewFile", "No")
             Assert.Contains("have been changed", d.Shown(0))
             Assert.Equal("lu.dat", d.Text("DataOutputFile"))
+            ' Open asks too, and Cancel keeps the edit and opens nothing.
+            d.SetText("DataOutputFile", "landuse2.dat")
+            d.Click("MenuOpenFile", "Cancel")
+            Assert.Contains("have been changed", d.Shown(1))
+            Assert.Equal("landuse2.dat", d.Text("DataOutputFile"))
         End Using
     End Sub
 
@@ -214,6 +219,7 @@ Public Class CTGPROCTests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
+            d.RefusesAFolderThatCannotBeMade("RunAppToolStripMenuItem")
             d.Click("RunAppToolStripMenuItem", d.InDir("ctgproc.inp"), "OK")
             Assert.Contains("! LUDAT", File.ReadAllText(d.InDir("ctgproc.inp")))
             Assert.Contains(d.InDir("ctgproc.exe") & """ " & d.InDir("ctgproc.inp"), d.RunBatch("run_ctgproc.bat", "ctgproc.exe"))

@@ -144,6 +144,14 @@ Public Class Driver
         Assert.Equal(InDir("params.txt"), File.ReadAllText(InDir("edited.txt")).Trim())
     End Sub
 
+    ''' <summary>Runs with a working folder that cannot be made (under a file): the program says so. The folder is then set back to Dir.</summary>
+    Public Sub RefusesAFolderThatCannotBeMade(ByVal runItem As String)
+        SetText("CurrentDirectory", InDir("params.txt") & "\sub")
+        Click(runItem, "Yes", "OK")
+        Assert.Contains("Unable to create specified directory", Shown.Last())
+        SetText("CurrentDirectory", Dir)
+    End Sub
+
     ''' <summary>The batch file that Run wrote in Dir: it changes to Dir and calls the processor named in CALPRO.CFG.</summary>
     Public Function RunBatch(ByVal name As String, ByVal exe As String) As String
         Dim batch As String = File.ReadAllText(InDir(name))

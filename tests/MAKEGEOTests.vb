@@ -77,6 +77,11 @@ Public Class MAKEGEOTests
             d.Click("MenuNewFile", "No")
             Assert.Contains("have been changed", d.Shown(0))
             Assert.Equal("geo.dat", d.Text("DataOutputFileBox"))
+            ' Open asks too, and Cancel keeps the edit and opens nothing.
+            d.SetText("DataOutputFileBox", "geo2.dat")
+            d.Click("MenuOpenFile", "Cancel")
+            Assert.Contains("have been changed", d.Shown(1))
+            Assert.Equal("geo2.dat", d.Text("DataOutputFileBox"))
         End Using
     End Sub
 
@@ -240,6 +245,7 @@ Public Class MAKEGEOTests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
+            d.RefusesAFolderThatCannotBeMade("RunAppToolStripMenuItem")
             d.Click("RunAppToolStripMenuItem", d.InDir("makegeo.inp"), "OK")
             Assert.Contains("! GEODAT", File.ReadAllText(d.InDir("makegeo.inp")))
             Assert.Contains(d.InDir("makegeo.exe") & """ " & d.InDir("makegeo.inp"), d.RunBatch("run_makegeo.bat", "makegeo.exe"))

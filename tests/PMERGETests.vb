@@ -69,6 +69,12 @@ Public Class PMERGETests
             d.Click("MenuNewFile", "No")
             Assert.Contains("have been changed", d.Shown(0))
             Assert.Equal("precip.dat", d.Text("DataOutputFile"))
+            ' Once a file is opened, Open asks again, and Cancel opens nothing.
+            ChooseTimeZone(d)
+            d.Click("MenuSaveAsFile", d.InDir("pmerge.inp"))
+            d.Click("MenuOpenFile", d.InDir("pmerge.inp"))
+            d.Click("MenuOpenFile", "Cancel")
+            Assert.Contains("have been changed", d.Shown.Last())
         End Using
     End Sub
 
@@ -177,6 +183,7 @@ Public Class PMERGETests
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
             ChooseTimeZone(d)
+            d.RefusesAFolderThatCannotBeMade("RunAppToolStripMenuItem")
             d.Click("RunAppToolStripMenuItem", d.InDir("pmerge.inp"), "OK")
             Assert.Contains("! PRECDAT", File.ReadAllText(d.InDir("pmerge.inp")))
             Assert.Contains(d.InDir("pmerge.exe") & """ " & d.InDir("pmerge.inp"), d.RunBatch("run_pmerge.bat", "pmerge.exe"))

@@ -203,9 +203,15 @@ Public Class POSTUTILTests
                                                 End Function, "OK", Function(f)
                                                                         Driver.Find(Of DataGridView)(f, "CalpuffFilesTable").Rows.RemoveAt(0)
                                                                         Return "OK"
-                                                                    End Function, "OK", "Cancel")
+                                                                    End Function, "OK", Function(f)
+                                                                                            Driver.Find(Of CheckBox)(f, "ErrorCheckerBox1").Checked = False
+                                                                                            Driver.Find(Of TextBox)(f, "PeriodLengthBox").Text = "ten"
+                                                                                            Return "OK"
+                                                                                        End Function, "OK", "Cancel")
             Assert.Contains("gone.con does not exist", d.Shown(1))
             Assert.Contains("must be smaller", d.Shown(3))
+            ' With the checker off, a period that is not a number is still refused.
+            Assert.Contains("Period lenght format is not correct", d.Shown(5))
             Assert.False(d.Ctl(Of ToolStripMenuItem)("XtraOptionsToolStripMenuItem").Enabled)
         End Using
     End Sub

@@ -120,6 +120,7 @@ Public Class PXTRACTTests
     <Fact>
     Public Sub RunCreatesAMissingWorkingFolderAndWorksThere()
         Using d = Start()
+            d.RefusesAFolderThatCannotBeMade("RunButton")
             Dim work As String = d.InDir("new")
             d.SetText("CurrentDirectory", work)
             d.Ctl(Of RadioButton)("ExtractAllStationsInFileButton").Checked = True

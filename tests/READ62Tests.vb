@@ -75,6 +75,11 @@ Public Class READ62Tests
             d.Click("MenuNewFile", "No")
             Assert.Contains("have been changed", d.Shown(0))
             Assert.Equal("up.dat", d.Text("DataOutputFileBox"))
+            ' Open asks too, and Cancel keeps the edit and opens nothing.
+            d.SetText("DataOutputFileBox", d.InDir("up2.dat"))
+            d.Click("MenuOpenFile", "Cancel")
+            Assert.Contains("have been changed", d.Shown(1))
+            Assert.Equal(d.InDir("up2.dat"), d.Text("DataOutputFileBox"))
         End Using
     End Sub
 
@@ -199,6 +204,7 @@ Public Class READ62Tests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
+            d.RefusesAFolderThatCannotBeMade("RunAppToolStripMenuItem")
             d.Click("RunAppToolStripMenuItem", d.InDir("read62.inp"), "OK")
             Assert.Contains("! UPDAT", File.ReadAllText(d.InDir("read62.inp")))
             Assert.Contains(d.InDir("read62.exe") & """ " & d.InDir("read62.inp"), d.RunBatch("run_read62.bat", "read62.exe"))

@@ -66,6 +66,11 @@ Public Class SMERGETests
             d.Click("MenuNewFile", "No")
             Assert.Contains("have been changed", d.Shown(0))
             Assert.Equal("surf.dat", d.Text("DataOutputFile"))
+            ' Once a file is opened, Open asks again, and Cancel opens nothing.
+            d.Click("MenuSaveAsFile", d.InDir("smerge.inp"))
+            d.Click("MenuOpenFile", d.InDir("smerge.inp"))
+            d.Click("MenuOpenFile", "Cancel")
+            Assert.Contains("have been changed", d.Shown.Last())
         End Using
     End Sub
 
@@ -77,11 +82,12 @@ Public Class SMERGETests
                                                                Driver.Find(Of DateTimePicker)(f, "EndDateBox").Value = New Date(2009, 2, 3)
                                                                Driver.Find(Of NumericUpDown)(f, "StartMinBox").Value = 5
                                                                Driver.Find(Of NumericUpDown)(f, "StartSecBox").Value = 30
-                                                               Driver.Find(Of ComboBox)(f, "TimeZoneBox").SelectedIndex = 49
+                                                               Driver.Find(Of ComboBox)(f, "TimeZoneBox").SelectedIndex = 16
                                                                Return "OK"
                                                            End Function, Closing)
             SaveAndOpenBack(d)
             Assert.Contains("! IBSEC = 330  !", File.ReadAllText(d.InDir("smerge.inp")))
+            Assert.Contains("! ABTZ = UTC+0330  !", File.ReadAllText(d.InDir("smerge.inp")))
             Dim shown As String() = Nothing
             d.Click("ProcessingOptionsToolStripMenuItem", Function(f)
                                                                shown = {Driver.Find(Of DateTimePicker)(f, "StartDateBox").Value.ToString("yyyyMMdd"), _
@@ -91,7 +97,7 @@ Public Class SMERGETests
                                                                         CStr(Driver.Find(Of ComboBox)(f, "TimeZoneBox").SelectedIndex)}
                                                                Return "Cancel"
                                                            End Function, Closing)
-            Assert.Equal({"20090102", "20090203", "34", "5", "30", "49"}, shown)
+            Assert.Equal({"20090102", "20090203", "34", "5", "30", "16"}, shown)
         End Using
     End Sub
 
@@ -199,6 +205,7 @@ Public Class SMERGETests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
+            d.RefusesAFolderThatCannotBeMade("RunAppToolStripMenuItem")
             d.Click("RunAppToolStripMenuItem", d.InDir("smerge.inp"), "OK")
             Assert.Contains("! SURFDAT", File.ReadAllText(d.InDir("smerge.inp")))
             Assert.Contains(d.InDir("smerge.exe") & """ " & d.InDir("smerge.inp"), d.RunBatch("run_smerge.bat", "smerge.exe"))

@@ -74,7 +74,12 @@ Public Class SharedGridTests
             Assert.Equal(projection, d.Ctl(Of ComboBox)("ProjectionTypeList").SelectedIndex)
             Assert.Equal(values.Select(Function(v) v(1)), values.Select(Function(v) d.Text(v(0))))
             Assert.Equal(22, d.Ctl(Of ComboBox)("TimeZoneBox").SelectedIndex)
-            Leave(d)
+            ' The UTM zone box is not used by this projection: left empty, Exit's Yes still saves.
+            d.SetText("UTMZoneBox", "")
+            d.SetText("NxBox", "7")
+            d.Click("MenuExitFile", "Yes")
+            Assert.True(d.Form.IsDisposed)
+            Assert.Contains("! NX = 7 ", File.ReadAllText(d.InDir("grid.cmn")))
         End Using
     End Sub
 
@@ -136,6 +141,10 @@ Public Class SharedGridTests
             ellipsoids.SelectedItem = "North American 1983"
             Assert.Equal("Alaska, Canada, CONUS, Central America, Mexico", d.Ctl(Of ListBox)("RegionListBox").SelectedItem)
             Assert.Equal("NAR-C", d.Text("DatumCodeBox"))
+            ' Both global datums share their region; each lists its own code alone.
+            d.Ctl(Of ComboBox)("ContinentBox").SelectedItem = "GLOBAL"
+            ellipsoids.SelectedItem = "World Geodetic System 1972"
+            Assert.Equal({"WGS-72"}, d.Ctl(Of ComboBox)("DatumCodeBox").Items.Cast(Of String))
             Leave(d)
         End Using
     End Sub

@@ -26,11 +26,17 @@ Public Class TERRELTests
         End If
     End Sub
 
-    ''' <summary>Answer for the grid settings dialog: a datum code and TTM with its scale factor, then the button.</summary>
+    ''' <summary>
+    ''' Answer for the grid settings dialog: a datum code (from the continent and datum lists: both
+    ''' global datums share their region), TTM with its scale factor and an empty UTM zone (a
+    ''' projection not chosen), then the button.
+    ''' </summary>
     Private Shared Function TTMGrid(ByVal button As String) As Func(Of Form, String)
         Return Function(f)
                    Driver.Find(Of ComboBox)(f, "ProjectionTypeList").SelectedIndex = 3
-                   Driver.Find(Of ComboBox)(f, "DatumCodeBox").Text = "WGS-84"
+                   Driver.Find(Of ComboBox)(f, "ContinentBox").SelectedItem = "GLOBAL"
+                   Driver.Find(Of ComboBox)(f, "ElGeBox").SelectedItem = "World Geodetic System 1984"
+                   Driver.Find(Of TextBox)(f, "UTMZoneBox").Text = ""
                    Driver.Find(Of TextBox)(f, "TTMLat0Box").Text = "45"
                    Driver.Find(Of ComboBox)(f, "TTMLat0NSBox").Text = "S"
                    Driver.Find(Of TextBox)(f, "TTMLon0Box").Text = "100"
@@ -279,6 +285,11 @@ Public Class TERRELTests
             d.Click("MenuNewFile", "No")
             Assert.Contains("have been changed", d.Shown(0))
             Assert.Equal("terrel.dat", d.Text("DataOutputFile"))
+            ' Open asks too, and Cancel keeps the edit and opens nothing.
+            d.SetText("DataOutputFile", "out2.dat")
+            d.Click("MenuOpenFile", "Cancel")
+            Assert.Contains("have been changed", d.Shown(1))
+            Assert.Equal("out2.dat", d.Text("DataOutputFile"))
             Assert.Equal("Untitled - TERREL", d.Form.Text)
         End Using
     End Sub
@@ -305,6 +316,7 @@ Public Class TERRELTests
     <Fact>
     Public Sub RunSavesAndWritesTheBatchFile()
         Using d = Start()
+            d.RefusesAFolderThatCannotBeMade("RunAppToolStripMenuItem")
             d.Click("RunAppToolStripMenuItem", d.InDir("terrel.inp"), "OK")
             Assert.Contains("TERREL.DAT", File.ReadAllText(d.InDir("terrel.inp")).ToUpper)
             Assert.Contains(d.InDir("terrel.exe") & """ " & d.InDir("terrel.inp"), d.RunBatch("run_terrel.bat", "terrel.exe"))

@@ -147,9 +147,13 @@ Public Class frmMain
                 select1 = MsgBox("The current working directory " & CurrentDirectory.Text & " does not exist, would you like to create it?", MsgBoxStyle.YesNo)
                 If select1 = MsgBoxResult.Yes Then
                     ' Create directory
-                    newDir = System.IO.Directory.CreateDirectory(CurrentDirectory.Text)
+                    Try
+                        newDir = System.IO.Directory.CreateDirectory(CurrentDirectory.Text)
+                    Catch ex As Exception
+                        newDir = Nothing
+                    End Try
                     ' Handle exception
-                    If Not (newDir.Exists) Then
+                    If newDir Is Nothing OrElse Not (newDir.Exists) Then
                         MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                         Return False
                     End If
@@ -547,6 +551,8 @@ Public Class frmMain
     Private Sub MenuOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuOpenFile.Click
         Dim select1 As MsgBoxResult
         Dim OpenFD As OpenFileDialog = New OpenFileDialog
+        ' As in MenuNewFile, FormChanged sets ParamsEdited when the fields differ.
+        FormChanged()
         If AppParamsInfoCopy.ParamsEdited Then
             select1 = MsgBox("The parameters in the " & AppParamsInfoCopy.ControlFile & " control file have been changed, do you want to save it?", MsgBoxStyle.YesNoCancel, "Save control file")
 
@@ -628,9 +634,9 @@ Public Class frmMain
             BatchContent = BatchContent & "cd " & Chr(34) & WorkDir & Chr(34) & vbCrLf
 
             BatchContent = BatchContent & Chr(34) & Utils.GetShortPathName(AppParamsInfoCopy.ExecutableFile, Utils.DirectoryPathLength.WindowsXP) & Chr(34) & " "
-            ' Only the control file's name is passed, so the model resolves it against the folder
-            ' set by the cd line.
-            BatchContent = BatchContent & Utils.GetJustFileName(Utils.GetShortPathName(AppParamsInfoCopy.ControlFile, Utils.DirectoryPathLength.WindowsXP)) & vbCrLf
+            ' The control file goes with its short path, so it is found wherever it was saved; the
+            ' cd line above sets the folder the run works in.
+            BatchContent = BatchContent & Utils.GetShortPathName(AppParamsInfoCopy.ControlFile, Utils.DirectoryPathLength.WindowsXP) & vbCrLf
             ' The pause keeps the console window open so the model's output can be read.
             BatchContent = BatchContent & "pause"
 

@@ -50,8 +50,8 @@ Partial Public Class frmMain
 
     Private Function FormChanged() As Boolean
         Dim DataChanged As Boolean = False
-        ' Or evaluates every operand, unlike OrElse. Every projection's boxes are therefore
-        ' converted and compared, whichever projection is selected.
+        ' Or evaluates every operand, unlike OrElse. Only the selected projection's boxes are
+        ' converted and compared: the others are not saved, and may hold no number.
         With Me
             If CBool(.XRefBox.Text <> Grid.RefX) Or _
                 CBool(.YRefBox.Text <> Grid.RefY) Or _
@@ -61,12 +61,12 @@ Partial Public Class frmMain
                 CBool(.ResolutionBox.Text <> Grid.Resolution) Or _
                 CBool(.DatumCodeBox.Text <> Grid.DatumCode) Or _
                 .ProjectionTypeList.SelectedItem <> Grid.ProjectionType Or _
-                LCCProjChanged() Or _
-                EMProjChanged() Or _
-                TTMProjChanged() Or _
-                PSProjChanged() Or _
-                UTMProjChanged() Or _
-                LAZAProjChanged() _
+                (.ProjectionTypeList.SelectedIndex = 1 AndAlso LCCProjChanged()) Or _
+                (.ProjectionTypeList.SelectedIndex = 5 AndAlso EMProjChanged()) Or _
+                (.ProjectionTypeList.SelectedIndex = 3 AndAlso TTMProjChanged()) Or _
+                (.ProjectionTypeList.SelectedIndex = 4 AndAlso PSProjChanged()) Or _
+                (.ProjectionTypeList.SelectedIndex = 0 AndAlso UTMProjChanged()) Or _
+                (.ProjectionTypeList.SelectedIndex = 6 AndAlso LAZAProjChanged()) _
                 Then
                 DataChanged = True
             End If
@@ -478,8 +478,9 @@ Partial Public Class frmMain
         ' search all items
         j = Grid.DatumInfoList.GetUpperBound(0)
         For i = i To j
-            ' Only the region is matched here, not the datum or continent chosen above.
-            If RegionListBox.SelectedItem = Grid.DatumInfoList(i).Region Then
+            ' The region is matched under the datum chosen above, as one region can belong to
+            ' several datums.
+            If ElGeBox.SelectedItem = Grid.DatumInfoList(i).DATUM And RegionListBox.SelectedItem = Grid.DatumInfoList(i).Region Then
                 If DatumCodeBox.FindString(Grid.DatumInfoList(i).DATUMCode) < 0 Then
                     DatumCodeBox.Items.Add(Grid.DatumInfoList(i).DATUMCode)
                 End If

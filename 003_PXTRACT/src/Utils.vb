@@ -323,7 +323,7 @@ Module Utils
     ''' Callers keep indices into this array, so reordering or inserting entries changes their
     ''' meaning.
     ''' </summary>
-    Public TimeZone As String() = New String() {"(UTC+00:00) Azores, Cape Verde Island",
+    Public TimeZone As String() = New String() {"(UTC-01:00) Azores, Cape Verde Island",
         "(UTC+00:00) Casablanca, Monrovia",
         "(UTC+00:00) Greenwich Mean Time: Dublin, Edinburgh, Lisbon, London",
         "(UTC+01:00) Amsterdam, Copenhagen, Madrid, Paris, Vilnius",
@@ -339,7 +339,7 @@ Module Utils
         "(UTC+03:00) Saudi Arabia",
         "(UTC+03:00) Moscow, St. Petersburg, Volgograd",
         "(UTC+03:00) Nairobi",
-        "(UTC+03:00) Tehran",
+        "(UTC+03:30) Tehran",
         "(UTC+04:00) Abu Dhabi, Muscat",
         "(UTC+04:00) Baku, Tbilisi",
         "(UTC+04:30) Kabul",

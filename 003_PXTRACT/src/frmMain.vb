@@ -216,8 +216,12 @@ Public Class frmMain
 
         If Not IO.Directory.Exists(CurrentDirectory.Text) Then
             If MsgBox("The current working directory " & CurrentDirectory.Text & " does not exist, would you like to create it?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                NewDirectory = IO.Directory.CreateDirectory(CurrentDirectory.Text)
-                If NewDirectory.Exists = False Then
+                Try
+                    NewDirectory = IO.Directory.CreateDirectory(CurrentDirectory.Text)
+                Catch ex As Exception
+                    NewDirectory = Nothing
+                End Try
+                If NewDirectory Is Nothing OrElse NewDirectory.Exists = False Then
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                     Return False
                 Else
@@ -867,9 +871,9 @@ Public Class frmMain
             BatFileContent = DriveName & ControlChars.NewLine
             BatFileContent += "cd " & Chr(34) & WorkingDirectoryShortPath & Chr(34) & ControlChars.NewLine
             BatFileContent += Chr(34) & GetShortPathName(ExecutableFile.Text, DirectoryPathLength.WindowsXP) & Chr(34) & " "
-            ' Only the control file's name is passed. The processor finds it only if it sits in
-            ' the directory the batch file changed to.
-            BatFileContent += GetJustFileName(GetShortPathName(ControlFile, DirectoryPathLength.WindowsXP)) & ControlChars.NewLine
+            ' The control file goes with its short path, so it is found wherever it was saved; the
+            ' cd line above sets the folder the run works in.
+            BatFileContent += GetShortPathName(ControlFile, DirectoryPathLength.WindowsXP) & ControlChars.NewLine
             ' pause keeps the console window open after the processor ends, so its messages stay
             ' readable.
             BatFileContent += "pause"

@@ -111,11 +111,12 @@ Public Class frmMain
     End Sub
 
     Private Function FormChanged() As Boolean
-        If (Trim(CurrentDirectory.Text) <> AppParamsInfoCopy.WorkingDirectory _
-              Or Trim(ExecutableFile.Text) <> AppParamsInfoCopy.ExecutableFile _
-              Or Trim(ParameterFile.Text) <> AppParamsInfoCopy.ParameterFile _
-              Or Trim(ListOutputFile.Text) <> AppParamsInfoCopy.ListOutputFile _
-              Or Trim(DataOutputFileBox.Text) <> AppParamsInfoCopy.DataOutputFile _
+        ' The names are compared case-insensitively, as the boxes show them in the chosen case.
+        If (Trim(CurrentDirectory.Text).ToLower <> AppParamsInfoCopy.WorkingDirectory.ToLower _
+              Or Trim(ExecutableFile.Text).ToLower <> AppParamsInfoCopy.ExecutableFile.ToLower _
+              Or Trim(ParameterFile.Text).ToLower <> AppParamsInfoCopy.ParameterFile.ToLower _
+              Or Trim(ListOutputFile.Text).ToLower <> AppParamsInfoCopy.ListOutputFile.ToLower _
+              Or Trim(DataOutputFileBox.Text).ToLower <> AppParamsInfoCopy.DataOutputFile.ToLower _
               Or ((DataOutputFileFormatBox.SelectedIndex <> AppParamsInfoCopy.DataOutputFileFormat)) _
               Or ((ConvertToUpperCaseButtonNo.Checked <> AppParamsInfoCopy.ConvertFileNameToLowerCase))) Then
             ' ParamsEdited is only ever set here, never cleared. Only a successful save clears it.
@@ -141,8 +142,12 @@ Public Class frmMain
                   MsgBox("The current working directory " + CurrentDirectory.Text + " does not exist, would you like to create it?", _
                         MsgBoxStyle.YesNo)
             If (Reply = vbYes) Then
-                NewDirectory = Directory.CreateDirectory(CurrentDirectory.Text)
-                If (Not (NewDirectory.Exists)) Then
+                Try
+                    NewDirectory = Directory.CreateDirectory(CurrentDirectory.Text)
+                Catch ex As Exception
+                    NewDirectory = Nothing
+                End Try
+                If (NewDirectory Is Nothing OrElse Not (NewDirectory.Exists)) Then
                     MsgBox("Unable to create specified directory, the name must be invalid" + CurrentDirectory.Text _
                               + "please specify a valid directory name", vbExclamation)
                     Return False
@@ -491,6 +496,8 @@ Public Class frmMain
         Dim OFD As OpenFileDialog
         OFD = New OpenFileDialog
 
+        ' As in MenuNewFile, this call sets ParamsEdited when the boxes were edited.
+        FormChanged()
         If (AppParamsInfoCopy.ParamsEdited) Then
             Reply = _
                   MsgBox("The parameters in the " + AppParamsInfoCopy.ControlFile + " control file have been changed, do you want to save it?", _
@@ -501,6 +508,8 @@ Public Class frmMain
                 CopyParametersTo(AppParamsInfoCopy)
                 If Not SaveControlFile() Then Exit Sub
                 If (Not AppParamsInfoCopy.UpdateCALPROConfig) Then Exit Sub
+            ElseIf (Reply = vbCancel) Then
+                Exit Sub
             End If
         End If
         OFD.FilterIndex = 1 'needed for cancel to work
@@ -564,15 +573,15 @@ Public Class frmMain
             Line1 = "cd " + ControlChars.Quote + ShortPath + ControlChars.Quote + vbNewLine
             AppBatString = CurrentDisk + Line1
             ' Example of the finished batch text: "C:" / cd "C:\WORK~1\" / "C:\PROGRA~1\APP.EXE"
-            ' RUN.INP / pause, one per line. The last line keeps the console window open after the
-            ' run ends.
+            ' C:\WORK~1\RUN.INP / pause, one per line. The last line keeps the console window open
+            ' after the run ends.
             AppBatString = _
                   AppBatString + ControlChars.Quote + Utils.GetShortPathName(AppParamsInfoCopy.ExecutableFile, Utils.DirectoryPathLength.WindowsXP) _
                   + ControlChars.Quote + " "
-            ' The executable gets only the control file's name, with no folder. It finds the file
-            ' relative to the directory set by the cd line above.
+            ' The control file goes with its short path, so it is found wherever it was saved; the
+            ' cd line above sets the folder the run works in.
             AppBatString = _
-                  AppBatString + Utils.GetJustFileName(Utils.GetShortPathName(AppParamsInfoCopy.ControlFile, Utils.DirectoryPathLength.WindowsXP)) + vbNewLine
+                  AppBatString + Utils.GetShortPathName(AppParamsInfoCopy.ControlFile, Utils.DirectoryPathLength.WindowsXP) + vbNewLine
             AppBatString = AppBatString + "pause"
             Try
                 File.WriteAllText(ShortPath + AppBatName, AppBatString)

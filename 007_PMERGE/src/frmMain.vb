@@ -158,8 +158,12 @@ Public Class frmMain
                 If MsgBoxAnswer = MsgBoxResult.Yes Then
                     ' The directory is created only after the user agrees. Answering No cancels
                     ' the whole operation.
-                    DirInfo = Directory.CreateDirectory(CurrentDirectory.Text)
-                    If Not DirInfo.Exists Then
+                    Try
+                        DirInfo = Directory.CreateDirectory(CurrentDirectory.Text)
+                    Catch ex As Exception
+                        DirInfo = Nothing
+                    End Try
+                    If DirInfo Is Nothing OrElse Not DirInfo.Exists Then
                         MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & _
                                "please specify a valid directory name", MsgBoxStyle.Exclamation)
                         Return False
@@ -547,6 +551,8 @@ Public Class frmMain
                     'Update the configuration file
                     If Not AppParamsInfoCopy.UpdateCALPROConfig Then Exit Sub
                 End If
+            ElseIf MsgBoxAnswer = MsgBoxResult.Cancel Then
+                Exit Sub
             End If
         End If
         OpenFileDialog.FilterIndex = 1
@@ -603,9 +609,9 @@ Public Class frmMain
             BatchLines = Strings.Left(RunAppDirectory, 2) & vbCrLf
             BatchLines += "cd " & Chr(34) & RunAppDirectory & Chr(34) & vbCrLf
             BatchLines += Chr(34) & GetShortPathName(AppParamsInfoCopy.ExecutableFile, DirectoryPathLength.WindowsXP) & Chr(34) & " "
-            ' The control file is passed after the cd, so a relative name resolves against the
-            ' working folder.
-            BatchLines += GetJustFileName(GetShortPathName(AppParamsInfoCopy.ControlFile, DirectoryPathLength.WindowsXP)) & vbCrLf
+            ' The control file goes with its short path, so it is found wherever it was saved; the
+            ' cd line above sets the folder the run works in.
+            BatchLines += GetShortPathName(AppParamsInfoCopy.ControlFile, DirectoryPathLength.WindowsXP) & vbCrLf
             ' The pause keeps the console window open after the program ends so its messages can
             ' be read.
             BatchLines += "pause"

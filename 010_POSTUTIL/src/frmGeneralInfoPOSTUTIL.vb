@@ -292,9 +292,10 @@ Public Class frmGeneralInfoPOSTUTIL
         TextLines = Microsoft.VisualBasic.Left(ShortPath, 2) & vbCrLf
         TextLines = TextLines & "cd """ & ShortPath & """" & vbCrLf
         TextLines = TextLines & """" & Utils.GetShortPathName(PostUtilParamCopy.ExecutableFile, Utils.DirectoryPathLength.WindowsXP) & """ "
-        ' Only the control file's name is passed, so the executable finds it relative to the
-        ' working directory. Short paths keep spaces out of the command line.
-        TextLines = TextLines & Utils.GetJustFileName(Utils.GetShortPathName(PostUtilParamCopy.PostutilControlFile, Utils.DirectoryPathLength.WindowsXP)) & vbCrLf
+        ' The control file goes with its short path, so it is found wherever it was saved; the
+        ' cd line above sets the folder the run works in. Short paths keep spaces out of the
+        ' command line.
+        TextLines = TextLines & Utils.GetShortPathName(PostUtilParamCopy.PostutilControlFile, Utils.DirectoryPathLength.WindowsXP) & vbCrLf
         ' pause keeps the console open so the run output can be read.
         TextLines = TextLines & "pause"
         Try

@@ -254,6 +254,10 @@ Partial Public Class frmInputsPOSTUTIL
                 MessageBox.Show("The period length must be a positive number", "POSTUTIL", MessageBoxButtons.OK)
                 Return False
             End If
+        ElseIf Not IsNumeric(PeriodLengthBox.Text) Then
+            ' With the checker off the period is still stored as a number, so other text stops here.
+            MsgBox("The Period lenght format is not correct", 48)
+            Return False
         End If
         Return True
     End Function

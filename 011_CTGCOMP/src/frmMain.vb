@@ -149,9 +149,13 @@ Public Class frmMain
             Answer = MsgBox("The current working directory " & CurrentDirectory.Text & " does not exist, would you like to create it?", vbYesNo)
 
             If Answer = vbYes Then
-                NewDir = Directory.CreateDirectory(CurrentDirectory.Text)
+                Try
+                    NewDir = Directory.CreateDirectory(CurrentDirectory.Text)
+                Catch ex As Exception
+                    NewDir = Nothing
+                End Try
 
-                If Not NewDir.Exists Then
+                If NewDir Is Nothing OrElse Not NewDir.Exists Then
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", vbExclamation)
                     Return (False)
                 Else
@@ -555,7 +559,7 @@ Public Class frmMain
     Private Sub MenuOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuOpenFile.Click
         Dim OpenFile As New OpenFileDialog
 
-        ' Only a Yes answer is acted on. No and Cancel both go on to reset and open.
+        ' Yes saves first and Cancel stops; No goes on to reset and open.
         If ParamsEdited Then
 
             Dim Answer As MsgBoxResult
@@ -567,6 +571,8 @@ Public Class frmMain
                 Else
                     Exit Sub
                 End If
+            ElseIf Answer = vbCancel Then
+                Exit Sub
             End If
 
         End If
@@ -653,9 +659,9 @@ Public Class frmMain
             RunBuffer = Microsoft.VisualBasic.Left(ShortDir, 2) & vbCrLf
             RunBuffer = RunBuffer & "cd " & """" & ShortDir & """" & vbCrLf
             RunBuffer = RunBuffer & """" & Utils.GetShortPathName(ExecutableFile.Text, Utils.DirectoryPathLength.WindowsXP) & """" & " "
-            ' Only the control file's name is passed. The tool resolves it against the folder set
-            ' by the cd line, so the control file is expected in WorkingDirectory.
-            RunBuffer = RunBuffer & Utils.GetJustFileName(Utils.GetShortPathName(ControlFile, Utils.DirectoryPathLength.WindowsXP)) & vbCrLf
+            ' The control file goes with its short path, so it is found wherever it was saved; the
+            ' cd line above sets the folder the run works in.
+            RunBuffer = RunBuffer & Utils.GetShortPathName(ControlFile, Utils.DirectoryPathLength.WindowsXP) & vbCrLf
             ' Pause keeps the console window open after the tool ends so its output can be read.
             RunBuffer = RunBuffer & "pause"
 

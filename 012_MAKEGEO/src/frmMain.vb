@@ -139,8 +139,12 @@ Public Class frmMain
         If Not System.IO.Directory.Exists(CurrentDirectory.Text) Then
             MessageResult = MsgBox("The current working directory " & CurrentDirectory.Text & " does not exist, would you like to create it?", MsgBoxStyle.YesNo)
             If MessageResult = MsgBoxResult.Yes Then
-                NewFolder = System.IO.Directory.CreateDirectory(CurrentDirectory.Text)
-                If Not NewFolder.Exists Then
+                Try
+                    NewFolder = System.IO.Directory.CreateDirectory(CurrentDirectory.Text)
+                Catch ex As Exception
+                    NewFolder = Nothing
+                End Try
+                If NewFolder Is Nothing OrElse Not NewFolder.Exists Then
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                     Return False
                 Else
@@ -502,7 +506,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub MenuOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuOpenFile.Click
         Dim FileBrowser As New OpenFileDialog
-        If AppParamsInfoCopy.ParamsEdited Then
+        If FormChanged() Then
             Dim MessageResult As MsgBoxResult
             MessageResult = MsgBox("The parameters in the " & AppParamsInfoCopy.ControlFile & " control file have been changed, do you want to save it?", MsgBoxStyle.YesNoCancel, "Save control file")
             If MessageResult = MsgBoxResult.Yes Then
@@ -513,6 +517,8 @@ Public Class frmMain
                 Else
                     Exit Sub
                 End If
+            ElseIf MessageResult = MsgBoxResult.Cancel Then
+                Exit Sub
             End If
         End If
         FileBrowser.FilterIndex = 1
@@ -567,9 +573,9 @@ Public Class frmMain
             FileContent = Microsoft.VisualBasic.Left(WorkDir, 2) & vbCrLf
             FileContent = FileContent & "cd """ & WorkDir & """" & vbCrLf
             FileContent = FileContent & """" & GetShortPathName(AppParamsInfoCopy.ExecutableFile, DirectoryPathLength.WindowsXP) & """ "
-            ' Only the control file's name is passed, so the program looks for it in the working
-            ' folder the batch has changed to.
-            FileContent = FileContent & GetJustFileName(GetShortPathName(AppParamsInfoCopy.ControlFile, DirectoryPathLength.WindowsXP)) & vbCrLf
+            ' The control file goes with its short path, so it is found wherever it was saved; the
+            ' cd line above sets the folder the run works in.
+            FileContent = FileContent & GetShortPathName(AppParamsInfoCopy.ControlFile, DirectoryPathLength.WindowsXP) & vbCrLf
             ' pause keeps the console window open after the run so its messages can be read.
             FileContent = FileContent & "pause"
             Try

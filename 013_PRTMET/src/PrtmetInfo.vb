@@ -1199,9 +1199,8 @@ Public Class PrtmetInfo
         AddLineTo(prtmetFileContent, "     Format used when printing wind speeds")
         AddLineTo(prtmetFileContent, "        0 = use self-scaling exponential format")
         AddLineTo(prtmetFileContent, "        1 = use fixed decimal format")
-        ' FWS is taken from slot 0's wind format, not from AllLayersWindFormatLF. Example: if slot
-        ' 0 was read with wind flag 0, FWS is written as 0 even when 1 was read.
-        AddLineTo(prtmetFileContent, "     (FWS)                      Default: 0      ! FWS = " & ConvFormatLFToWindFormat(Me.SelectedLayers(0).HorizontalWind.FormatLF) & "  !")
+        ' FWS is the all-layer wind format that was read or chosen, whatever flag slot 0 holds.
+        AddLineTo(prtmetFileContent, "     (FWS)                      Default: 0      ! FWS = " & ConvFormatLFToWindFormat(Me.AllLayersWindFormatLF) & "  !")
         AddLineTo(prtmetFileContent, "")
         AddLineTo(prtmetFileContent, "     Number of layers of 3-D meteorological data printed")
         AddLineTo(prtmetFileContent, "     (Identify data for each layer in Subgroup 2b)")
@@ -1276,8 +1275,8 @@ Public Class PrtmetInfo
         AddLineTo(prtmetFileContent, "")
         AddLineTo(prtmetFileContent, "")
         AddLineTo(prtmetFileContent, "     Create automatic plotfiles for each timestep?")
-        ' LVECT, LTEMP and MVECT all come from slot 0's plot-side fields. Slot 0 must therefore
-        ' exist even when no layers are selected.
+        ' LVECT and LTEMP come from slot 0's plot-side fields. Slot 0 must therefore exist even
+        ' when no layers are selected.
         AddLineTo(prtmetFileContent, "        (LVECT)  Wind Vectors  (*.wsp,*.wdr)    Default: F      ! LVECT = " & ConvFormatPFToBoolValue(Me.SelectedLayers(0).HorizontalWind.FormatPF) & "  !")
         AddLineTo(prtmetFileContent, "                               (*wsp.asc,*wdr.asc)")
         AddLineTo(prtmetFileContent, "                     -- or --  (*.usp,*.vsp)")
@@ -1299,7 +1298,7 @@ Public Class PrtmetInfo
         AddLineTo(prtmetFileContent, "     (LSNAPTXT)                                 Default: T      ! LSNAPTXT = " & ConvBool(Me.IsOutputFormatAllText) & "  !")
         AddLineTo(prtmetFileContent, "")
         AddLineTo(prtmetFileContent, "     Type of file created for the Wind Vector option")
-        AddLineTo(prtmetFileContent, "     (MVECT)                                    Default: 0      ! MVECT = " & ConvFormatPFToWindFormat(Me.SelectedLayers(0).HorizontalWind.FormatPF) & "  !")
+        AddLineTo(prtmetFileContent, "     (MVECT)                                    Default: 0      ! MVECT = " & ConvFormatPFToWindFormat(Me.AllLayersWindFormatPF) & "  !")
         AddLineTo(prtmetFileContent, "        0   = *.vec               (CALVIEW/SURFER file)")
         AddLineTo(prtmetFileContent, "              *vec.csv            (ArcMap/ArcGIS file)")
         AddLineTo(prtmetFileContent, "        1   = *.wsp,    *.wdr     (speed and direction CALVIEW/SURFER GRD files)")
@@ -1350,10 +1349,12 @@ Public Class PrtmetInfo
         If Me.NumberOfLayersSelectedPlotFile = 0 Then
             AddLineTo(prtmetFileContent, "* X =    0,        0,          0      *  *END*")
         Else
-            ' Plot rows are the first NZPLOT slots of the same array used for listfile rows.
-            ' SelectedLayers must hold at least NZPLOT slots, or indexing fails here.
-            For LayerInc = 0 To Me.NumberOfLayersSelectedPlotFile - 1
-                AddLineTo(prtmetFileContent, "! X =    " & Me.SelectedLayers(LayerInc).LayerIndex & ",        " & ConvFormatPFToIntValue(Me.SelectedLayers(LayerInc).HorizontalWind.FormatPF) & ",          " & ConvBoolToIntValue(Me.SelectedLayers(LayerInc).Temperature.PF) & "      !  !END!")
+            ' Plot rows are the slots of the same array used for listfile rows that carry a plot
+            ' flag, as Read puts each plot row in the slot of its layer.
+            For LayerInc = 0 To Me.SelectedLayers.Length - 1
+                If Me.SelectedLayers(LayerInc).HorizontalWind.FormatPF <> TFormatPF.Undef Or Me.SelectedLayers(LayerInc).Temperature.PF Then
+                    AddLineTo(prtmetFileContent, "! X =    " & Me.SelectedLayers(LayerInc).LayerIndex & ",        " & ConvFormatPFToIntValue(Me.SelectedLayers(LayerInc).HorizontalWind.FormatPF) & ",          " & ConvBoolToIntValue(Me.SelectedLayers(LayerInc).Temperature.PF) & "      !  !END!")
+                End If
             Next LayerInc
         End If
         AddLineTo(prtmetFileContent, "")

@@ -187,8 +187,13 @@ Public Class frmMainPRTMET
             Rep = MsgBox("The current working directory " & CurrentDirectory.Text & _
                          " does not exist, would you like to create it?", MsgBoxStyle.YesNo)
             If Rep = MsgBoxResult.Yes Then
-                Dim NewDir As DirectoryInfo = Directory.CreateDirectory(CurrentDirectory.Text)
-                If Not (NewDir.Exists) Then
+                Dim NewDir As DirectoryInfo
+                Try
+                    NewDir = Directory.CreateDirectory(CurrentDirectory.Text)
+                Catch ex As Exception
+                    NewDir = Nothing
+                End Try
+                If NewDir Is Nothing OrElse Not (NewDir.Exists) Then
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                     Return False
                 Else
@@ -728,9 +733,9 @@ Public Class frmMainPRTMET
             BatBuilder = Strings.Left(BatConstantPart, 2) & vbCrLf
             BatBuilder = BatBuilder & "cd " & Chr(34) & BatConstantPart & Chr(34) & vbCrLf
             BatBuilder = BatBuilder & Chr(34) & Utils.GetShortPathName(PrtmetParamCopy.ExecutableFile, Utils.DirectoryPathLength.WindowsXP) & Chr(34) & " "
-            ' Only the file name of the control file is passed, so the tool finds it relative to
-            ' the folder set by the cd line.
-            BatBuilder = BatBuilder & Utils.GetJustFileName(Utils.GetShortPathName(PrtmetParamCopy.PrtmetControlFile, Utils.DirectoryPathLength.WindowsXP)) & vbCrLf
+            ' The control file goes with its short path, so it is found wherever it was saved; the
+            ' cd line above sets the folder the run works in.
+            BatBuilder = BatBuilder & Utils.GetShortPathName(PrtmetParamCopy.PrtmetControlFile, Utils.DirectoryPathLength.WindowsXP) & vbCrLf
             BatBuilder = BatBuilder & "pause"
             Try
                 File.WriteAllText(BatConstantPart & BatWindowName, BatBuilder)

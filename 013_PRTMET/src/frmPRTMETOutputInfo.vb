@@ -53,7 +53,7 @@ Public Class frmPRTMETOutputInfo
         SnapShotsBox.Value = p.NumberOfSnapShots
 
         ' Row i is slot i of SelectedLayers: the list file takes the first N3D rows and the plot
-        ' files the first NZPLOT rows.
+        ' files the rows ticked in the plot columns.
         ListLayersBox.Maximum = Math.Max(p.NumberOfLayers, p.NumberOfLayersSelectedListFile)
         PlotLayersBox.Maximum = Math.Max(p.NumberOfLayers, p.NumberOfLayersSelectedPlotFile)
         ListLayersBox.Value = p.NumberOfLayersSelectedListFile

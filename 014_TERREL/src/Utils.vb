@@ -26,7 +26,7 @@ Public Module Utils
     ''' Positions in this array are the indices that GetTimeZoneIndex returns, so reordering entries
     ''' changes which zone an index stands for.
     ''' </summary>
-    Public TimeZone() As String = {"(UTC+00:00) Azores, Cape Verde Island", _
+    Public TimeZone() As String = {"(UTC-01:00) Azores, Cape Verde Island", _
                                     "(UTC+00:00) Casablanca, Monrovia", _
                                     "(UTC+00:00) Greenwich Mean Time: Dublin, Edinburgh, Lisbon, London", _
                                     "(UTC+01:00) Amsterdam, Copenhagen, Madrid, Paris, Vilnius", _
@@ -42,7 +42,7 @@ Public Module Utils
                                     "(UTC+03:00) Saudi Arabia", _
                                     "(UTC+03:00) Moscow, St. Petersburg, Volgograd", _
                                     "(UTC+03:00) Nairobi", _
-                                    "(UTC+03:00) Tehran", _
+                                    "(UTC+03:30) Tehran", _
                                     "(UTC+04:00) Abu Dhabi, Muscat", _
                                     "(UTC+04:00) Baku, Tbilisi", _
                                     "(UTC+04:30) Kabul", _

@@ -76,8 +76,8 @@ Partial Public Class frmGridSettings
 
    ''' <summary>
    ''' Compares every field with AppParamsInfoCopy. And binds tighter than Or, so each radio test
-   ''' pairs with its own GridType. Or does not short-circuit, so the boxes of every projection are
-   ''' converted, not just the selected one. CDbl/CLng on empty or non-numeric text throws
+   ''' pairs with its own GridType. Only the selected projection's boxes are converted: the others
+   ''' are not saved, and may hold no number. CDbl/CLng on empty or non-numeric text throws
    ''' InvalidCastException.
    ''' </summary>
    Private Function FormChanged() As Boolean
@@ -93,8 +93,12 @@ Partial Public Class frmGridSettings
          CDbl(ResolutionBox.Text) <> AppParamsInfoCopy.Grid.Resolution Or _
          DatumCodeBox.Text <> AppParamsInfoCopy.Grid.DatumCode Or _
          ProjectionTypeList.SelectedItem <> AppParamsInfoCopy.Grid.ProjectionType Or _
-         LCCProjChanged() Or EMProjChanged() Or TTMProjChanged() Or PSProjChanged() Or _
-         UTMProjChanged() Or LAZAProjChanged() Then
+         (ProjectionTypeList.SelectedIndex = 1 AndAlso LCCProjChanged()) Or _
+         (ProjectionTypeList.SelectedIndex = 5 AndAlso EMProjChanged()) Or _
+         (ProjectionTypeList.SelectedIndex = 3 AndAlso TTMProjChanged()) Or _
+         (ProjectionTypeList.SelectedIndex = 4 AndAlso PSProjChanged()) Or _
+         (ProjectionTypeList.SelectedIndex = 0 AndAlso UTMProjChanged()) Or _
+         (ProjectionTypeList.SelectedIndex = 6 AndAlso LAZAProjChanged()) Then
          FormChanged = True
       End If
    End Function
@@ -579,7 +583,10 @@ Partial Public Class frmGridSettings
 
       Dim datumCounter As Integer
       For datumCounter = 0 To Grid.DatumInfoList.GetUpperBound(0)
-         If RegionListBox.SelectedItem = Grid.DatumInfoList(datumCounter).Region Then
+         ' The region is matched under the datum chosen above, as one region can belong to
+         ' several datums.
+         If ElGeBox.SelectedItem = Grid.DatumInfoList(datumCounter).DATUM And _
+            RegionListBox.SelectedItem = Grid.DatumInfoList(datumCounter).Region Then
             If DatumCodeBox.FindString(Grid.DatumInfoList(datumCounter).DATUMCode) < 0 Then _
                DatumCodeBox.Items.Add(Grid.DatumInfoList(datumCounter).DATUMCode)
          End If
