@@ -147,11 +147,7 @@ Public Class frmMain
                 select1 = MsgBox("The current working directory " & CurrentDirectory.Text & " does not exist, would you like to create it?", MsgBoxStyle.YesNo)
                 If select1 = MsgBoxResult.Yes Then
                     ' Create directory
-                    Try
-                        newDir = System.IO.Directory.CreateDirectory(CurrentDirectory.Text)
-                    Catch ex As Exception
-                        newDir = Nothing
-                    End Try
+                    newDir = Utils.CreateFolder(CurrentDirectory.Text)
                     ' Handle exception
                     If newDir Is Nothing OrElse Not (newDir.Exists) Then
                         MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)

@@ -216,11 +216,7 @@ Public Class frmMain
 
         If Not IO.Directory.Exists(CurrentDirectory.Text) Then
             If MsgBox("The current working directory " & CurrentDirectory.Text & " does not exist, would you like to create it?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                Try
-                    NewDirectory = IO.Directory.CreateDirectory(CurrentDirectory.Text)
-                Catch ex As Exception
-                    NewDirectory = Nothing
-                End Try
+                NewDirectory = Utils.CreateFolder(CurrentDirectory.Text)
                 If NewDirectory Is Nothing OrElse NewDirectory.Exists = False Then
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                     Return False

@@ -142,11 +142,7 @@ Public Class frmMain
                   MsgBox("The current working directory " + CurrentDirectory.Text + " does not exist, would you like to create it?", _
                         MsgBoxStyle.YesNo)
             If (Reply = vbYes) Then
-                Try
-                    NewDirectory = Directory.CreateDirectory(CurrentDirectory.Text)
-                Catch ex As Exception
-                    NewDirectory = Nothing
-                End Try
+                NewDirectory = Utils.CreateFolder(CurrentDirectory.Text)
                 If (NewDirectory Is Nothing OrElse Not (NewDirectory.Exists)) Then
                     MsgBox("Unable to create specified directory, the name must be invalid" + CurrentDirectory.Text _
                               + "please specify a valid directory name", vbExclamation)

@@ -158,11 +158,7 @@ Public Class frmMain
                 If MsgBoxAnswer = MsgBoxResult.Yes Then
                     ' The directory is created only after the user agrees. Answering No cancels
                     ' the whole operation.
-                    Try
-                        DirInfo = Directory.CreateDirectory(CurrentDirectory.Text)
-                    Catch ex As Exception
-                        DirInfo = Nothing
-                    End Try
+                    DirInfo = Utils.CreateFolder(CurrentDirectory.Text)
                     If DirInfo Is Nothing OrElse Not DirInfo.Exists Then
                         MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & _
                                "please specify a valid directory name", MsgBoxStyle.Exclamation)

@@ -149,11 +149,7 @@ Public Class frmMain
             Answer = MsgBox("The current working directory " & CurrentDirectory.Text & " does not exist, would you like to create it?", vbYesNo)
 
             If Answer = vbYes Then
-                Try
-                    NewDir = Directory.CreateDirectory(CurrentDirectory.Text)
-                Catch ex As Exception
-                    NewDir = Nothing
-                End Try
+                NewDir = Utils.CreateFolder(CurrentDirectory.Text)
 
                 If NewDir Is Nothing OrElse Not NewDir.Exists Then
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", vbExclamation)

@@ -139,11 +139,7 @@ Public Class frmMain
         If Not System.IO.Directory.Exists(CurrentDirectory.Text) Then
             MessageResult = MsgBox("The current working directory " & CurrentDirectory.Text & " does not exist, would you like to create it?", MsgBoxStyle.YesNo)
             If MessageResult = MsgBoxResult.Yes Then
-                Try
-                    NewFolder = System.IO.Directory.CreateDirectory(CurrentDirectory.Text)
-                Catch ex As Exception
-                    NewFolder = Nothing
-                End Try
+                NewFolder = Utils.CreateFolder(CurrentDirectory.Text)
                 If NewFolder Is Nothing OrElse Not NewFolder.Exists Then
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                     Return False

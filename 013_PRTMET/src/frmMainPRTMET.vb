@@ -187,12 +187,7 @@ Public Class frmMainPRTMET
             Rep = MsgBox("The current working directory " & CurrentDirectory.Text & _
                          " does not exist, would you like to create it?", MsgBoxStyle.YesNo)
             If Rep = MsgBoxResult.Yes Then
-                Dim NewDir As DirectoryInfo
-                Try
-                    NewDir = Directory.CreateDirectory(CurrentDirectory.Text)
-                Catch ex As Exception
-                    NewDir = Nothing
-                End Try
+                Dim NewDir As DirectoryInfo = Utils.CreateFolder(CurrentDirectory.Text)
                 If NewDir Is Nothing OrElse Not (NewDir.Exists) Then
                     MsgBox("Unable to create specified directory, the name must be invalid" & CurrentDirectory.Text & "please specify a valid directory name", MsgBoxStyle.Exclamation)
                     Return False

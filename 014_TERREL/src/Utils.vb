@@ -478,6 +478,18 @@ Public Module Utils
         s1 = s1 & s2 & Cr
     End Sub
 
+    ''' <summary>
+    ''' Creates the folder and returns it, or Nothing when that name cannot be created; the
+    ''' callers then show their "Unable to create" message.
+    ''' </summary>
+    Public Function CreateFolder(ByVal sPath As String) As System.IO.DirectoryInfo
+        Try
+            Return System.IO.Directory.CreateDirectory(sPath)
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
+
     Public Function GetJustFileName(ByVal spath As String) As String
         Dim [Char] As Integer
         Dim sChar As String = ""
